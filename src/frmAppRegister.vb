@@ -177,9 +177,9 @@ Public Class frmAppRegister
             End Try
         End If
         'OK, the key file and lic file have been downloaded. Continue now.
-        Dim tmpstr(1) As String
-        Dim iFileNo As Integer = 1 : FileOpen(iFileNo, AppConstants.bfo & "Lprx.ini", OpenMode.Input) : Input(iFileNo, tmpstr(0)) : FileClose(iFileNo)
-        Dim strTmp0 As String = StringEncryption.Decrypt(tmpstr(0), AppConfig.aev & Strings.Left(AppConstants.ber, AppConstants.ber.IndexOf(ResourceStringReader.ResolveString(39322432))) & "SvPuKy_1_0_0_0_905.bfr")
+        Dim strLicLine(1) As String
+        Dim iFileNo As Integer = 1 : FileOpen(iFileNo, AppConstants.bfo & "Lprx.ini", OpenMode.Input) : Input(iFileNo, strLicLine(0)) : FileClose(iFileNo)
+        Dim strTmp0 As String = StringEncryption.Decrypt(strLicLine(0), AppConfig.aev & Strings.Left(AppConstants.ber, AppConstants.ber.IndexOf(ResourceStringReader.ResolveString(39322432))) & "SvPuKy_1_0_0_0_905.bfr")
 
 
         If Len(strTmp0) = 0 Then
