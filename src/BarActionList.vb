@@ -299,7 +299,7 @@ Friend NotInheritable Class BarActionList
     End Property
     Public Property LabelPosition As BarControl.LabelPosition
         Get
-            Return _ProgBar.LabelPosition
+            Return _ProgBar.TextPlacement
         End Get
         Set(ByVal Value As BarControl.LabelPosition)
             SetValue(ResourceStringReader.ResolveString(39354939), Value)

@@ -34,7 +34,6 @@ Module StartupModule
 
     Public Sub Main()
 
-        Thread.CurrentThread.SetApartmentState(ApartmentState.STA)
 
         ThreadedInit()
 
@@ -48,7 +47,6 @@ Module StartupModule
         End Try
 
 
-        Thread.CurrentThread.SetApartmentState(ApartmentState.STA)
 
         If Not AppConfig.intergity Then
             Dim myCurrentDomain As AppDomain = AppDomain.CurrentDomain

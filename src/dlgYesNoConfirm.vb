@@ -97,4 +97,17 @@ Public Class dlgYesNoConfirm
         ctrlNext = Nothing
 
     End Sub
+
+    Friend Function GetDontAskAgainCheck() As CheckBox
+        Return chkDontAskAgain
+    End Function
+
+    Friend Function GetCancelButton() As Button
+        Return Cancel_Button
+    End Function
+
+    Friend Function GetMessageLabel() As TextBox
+        Return txtConfirmText
+    End Function
+
 End Class

@@ -35,7 +35,7 @@ Partial Public Class frmMainForm
     Friend WithEvents HelpMenu As MenuItem
     Friend WithEvents AboutItem As MenuItem
     Friend WithEvents MainStatusBar As StatusBar
-    Friend WithEvents FileListView As DraggableListView
+    Friend WithEvents FileListView As PowerFileRenamer.FileListView
     Friend WithEvents FileNameColumn As ColumnHeader
     Friend WithEvents PlaylistAddFolderButton As Button
     Friend WithEvents PlaylistAddFilesButton As Button

@@ -51,7 +51,7 @@ Public Class frmPicViewer
         PictureBox1.Image = Nothing
 
         ' Clears the main window's preview option so it matches the hidden viewer.
-        MyHelpers.GetFormsInstance().frmMain.mnuThumbnailShow.Checked = False
+        MyHelpers.GetFormsInstance().frmMain.GetImageThumbnailMenu().Checked = False
         MyHelpers.GetFormsInstance().frmMain.m_booShowPicPreview = False
 
         ' Cancelling the close keeps this instance alive so it can be shown again; the window is
@@ -166,5 +166,9 @@ Public Class frmPicViewer
         b = Nothing
     End Sub
 #End Region
+
+    Friend Function GetPictureBox50() As PictureBox
+        Return PictureBox1
+    End Function
 
 End Class

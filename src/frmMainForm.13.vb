@@ -1,0 +1,220 @@
+Imports System.IO
+
+''' <summary>
+''' The main window's own events and the members its routines call that had no body.
+''' </summary>
+Partial Public Class frmMainForm
+    Inherits System.Windows.Forms.Form
+
+#Region "Form Events"
+
+    ''' <summary>
+    ''' Restores what the menu handlers keep in AppConfig and starts the back stack at the tree's
+    ''' selection.
+    ''' </summary>
+    Private Sub frmMainForm_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        GetDisableTreeMenu().Checked = AppConfig.UiSettings.ShowTree
+        GetSplitContainer().Panel1Collapsed = Not AppConfig.UiSettings.ShowTree
+        GetShowHiddenFilesMenu().Checked = AppConfig.UiSettings.ShowHiddenFiles
+        GetDirectoryTree().ShowHiddenFolders = AppConfig.UiSettings.ShowHiddenFiles
+        If Len(AppConfig.FontSettings.Font) > 0 Then
+            GetDirectoryTree().Font = New Font(AppConfig.FontSettings.Font, AppConfig.FontSettings.FontSize, CType(AppConfig.FontSettings.FontStyle, FontStyle))
+        End If
+        If Len(AppConfig.FontSettings.ListFont) > 0 Then
+            GetFileListView().Font = New Font(AppConfig.FontSettings.ListFont, AppConfig.FontSettings.ListFontSize, CType(AppConfig.FontSettings.ListFontStyle, FontStyle))
+        End If
+        IsBusy = AppConfig.UiSettings.HoverEffects
+        UseXpStyleButtonsMenu.Checked = IsBusy
+        SetMainPanelVisible(Me, IsBusy)
+        SetRightPanelVisible(Me, Not IsBusy)
+        BuildNavigationStack(GetDirectoryTree().SelectedItem)
+    End Sub
+
+    Private Sub frmMainForm_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
+        If AppConfig.UiSettings.ShowEulaAtStartup Then AppDialogs.ShowEula(False)
+        If AppConfig.UiSettings.ShowAd Then
+            Using frmAd As New frmAd_MP3TE
+                frmAd.ShowDialog(Me)
+            End Using
+        End If
+    End Sub
+
+    Private Sub frmMainForm_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize
+        booFormMaximized = (WindowState = FormWindowState.Maximized)
+    End Sub
+
+    Private Sub frmMainForm_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
+        PictureViewerForm.Dispose()
+    End Sub
+
+    ''' <summary>
+    ''' F2 renames the selected file, F5 lists the tree's folder again, Alt+Left goes back in the
+    ''' tree.
+    ''' </summary>
+    Private Sub frmMainForm_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
+        Select Case e.KeyData
+            Case Keys.F2
+                RenameSelectedFile(sender, e)
+            Case Keys.F5
+                RefreshFileList(sender, e)
+            Case Keys.Alt Or Keys.Left
+                If GetButton1().Enabled Then OnGoBackClick(sender, e)
+            Case Else
+                Return
+        End Select
+        e.Handled = True
+    End Sub
+
+    ''' <summary>
+    ''' A folder picked in the tree goes on the back stack (not while going back) and is listed.
+    ''' </summary>
+    Private Sub DirectoryTree_FolderSelected(ByVal item As ExpTreeLib.CShItem) Handles DirectoryTree.FolderSelected
+        If Not IsScanning Then PushNavigationEntry(item, True)
+        RefreshFileList(DirectoryTree, EventArgs.Empty)
+    End Sub
+
+    ''' <summary>
+    ''' A click on a column sorts the list by it; a second click on the same column reverses the
+    ''' order.
+    ''' </summary>
+    Private Sub FileListView_ColumnClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ColumnClickEventArgs) Handles FileListView.ColumnClick
+        Dim order As SortOrder = SortOrder.Ascending
+        If SortColumnHeader Is GetFileListView().Columns(e.Column) Then
+            order = SortOrder.Descending
+            SortColumnHeader = Nothing
+        Else
+            SortColumnHeader = GetFileListView().Columns(e.Column)
+        End If
+        GetFileListView().ListViewItemSorter = New ListViewItemSorter(e.Column, order)
+    End Sub
+
+#End Region
+
+#Region "List Rows"
+
+    ''' <summary>
+    ''' Appends a row for a file or folder and returns True. Folder rows carry the folder's path
+    ''' in the name column; file rows count towards the listing's row cap.
+    ''' </summary>
+    Private Function AddFileListItem(ByVal booGroupRow As Boolean, ByVal strFolder As String, ByVal strFullPath As String, ByVal booIsFolder As Boolean, ByVal booSelect As Boolean) As Boolean
+        Dim row(GetFileListView().Columns.Count - 1) As String
+        For i As Integer = 0 To row.Length - 1
+            row(i) = String.Empty
+        Next
+        If booIsFolder Then
+            row(GetColumnHeader1().Index) = strFullPath
+            row(GetTypeColumnHeader().Index) = ResourceStringReader.ResolveString(39323611)
+        Else
+            row(GetColumnHeader1().Index) = FileHelpers.GetSuffixAfterLastDot(strFullPath)
+            row(GetTypeColumnHeader().Index) = ResourceStringReader.ResolveString(39329711)
+            row(FileExtensionColumn.Index) = Path.GetExtension(strFullPath)
+            AppConfig.TotalSelectedFiles += 1
+        End If
+        row(ColumnHeader6.Index) = strFolder
+        row(GetColumnHeader2().Index) = strFullPath
+        FileHelpers.AddLateBoundRow(GetFileListView(), New ArrayList(row), Color.Black, -1)
+        GetFileListView().Items(GetFileListView().Items.Count - 1).Selected = booSelect
+        Return True
+    End Function
+
+    ''' <summary>
+    ''' Shows how many rows the list holds.
+    ''' </summary>
+    Private Sub UpdateProgressInfo()
+        SecondLabel.Text = GetFileListView().Items.Count.ToString()
+    End Sub
+
+    ''' <summary>
+    ''' Sets the pattern the folder listing uses (an empty one lists every file) and lists the
+    ''' folder again.
+    ''' </summary>
+    Private Sub ApplyFileFilter(ByVal strFilter As String)
+        If strFilter = String.Empty Then strFilter = "*"
+        AppConfig.FileFilter = strFilter
+        RefreshFileList(Me, EventArgs.Empty)
+    End Sub
+
+#End Region
+
+#Region "Rename Log"
+
+    ''' <summary>
+    ''' Writes one renamed file (old path, new path, its status before) to the log file that the
+    ''' folder listing starts afresh.
+    ''' </summary>
+    Public Sub OnListItemFilenameChanged(ByVal strNewFullPath As String, ByVal strOldFullPath As String, ByVal strOldStatus As String)
+        File.AppendAllText(AppConstants.AppPath & ResourceStringReader.ResolveString(39334809), strOldFullPath & vbTab & strNewFullPath & vbTab & strOldStatus & vbCrLf)
+    End Sub
+
+    Public Sub UpdateLogFile(ByVal strNewFullPath As String, ByVal strOldFullPath As String, ByVal strOldStatus As String)
+        OnListItemFilenameChanged(strNewFullPath, strOldFullPath, strOldStatus)
+    End Sub
+
+    Private Sub ChangeLvItem(ByVal strNewFullPath As String, ByVal strOldFullPath As String, ByVal strOldStatus As String)
+        OnListItemFilenameChanged(strNewFullPath, strOldFullPath, strOldStatus)
+    End Sub
+
+    Private Sub ccz(ByVal strNewFullPath As String, ByVal strOldFullPath As String, ByVal strOldStatus As String)
+        OnListItemFilenameChanged(strNewFullPath, strOldFullPath, strOldStatus)
+    End Sub
+
+    Private Sub WriteToErrorLog(ByVal strNewFullPath As String, ByVal strOldFullPath As String, ByVal strOldStatus As String)
+        OnListItemFilenameChanged(strNewFullPath, strOldFullPath, strOldStatus)
+    End Sub
+
+    ''' <summary>
+    ''' After a batch: the list is no longer dirty, the row count is shown again and the status
+    ''' bar tells how many files were changed.
+    ''' </summary>
+    Private Sub SetListviewItemAfterFileAction(ByVal intCount As Integer)
+        booFileListDirtyFlag = False
+        UpdateProgressInfo()
+        GetStatusBar().Text = intCount.ToString()
+    End Sub
+
+    Private Sub RefreshFileInformation(ByVal intCount As Integer)
+        SetListviewItemAfterFileAction(intCount)
+    End Sub
+
+    Private Sub SetGroupNumberOfItems(ByVal intCount As Integer)
+        SetListviewItemAfterFileAction(intCount)
+    End Sub
+
+    Private Sub cdb(ByVal intCount As Integer)
+        SetListviewItemAfterFileAction(intCount)
+    End Sub
+
+    Private Sub SetNumFiles(ByVal intCount As Integer)
+        SetListviewItemAfterFileAction(intCount)
+    End Sub
+
+#End Region
+
+#Region "Views"
+
+    ''' <summary>
+    ''' Shows the focused file in the picture viewer.
+    ''' </summary>
+    Private Sub OnPreviewClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ViewImagePreviewerItem.Click
+        If GetFileListView().FocusedItem Is Nothing Then Return
+        Dim strFullPath As String = GetFileListView().FocusedItem.SubItems(GetColumnHeader2().Index).Text
+        Try
+            GetPreviewForm().GetPictureBox50().Image = FileHelpers.LoadImageFile(strFullPath)
+        Catch ex As Exception
+            MsgBox(ResourceStringReader.ResolveString(39339374) & ex.Message)
+            Return
+        End Try
+        GetPreviewForm().FullFileName = strFullPath
+        m_booShowPicPreview = True
+        GetPreviewForm().Show()
+    End Sub
+
+    Private Sub SetMainPanelVisible(ByVal frm As Form, ByVal booVisible As Boolean)
+    End Sub
+
+    Private Sub SetRightPanelVisible(ByVal frm As Form, ByVal booVisible As Boolean)
+    End Sub
+
+#End Region
+
+End Class
