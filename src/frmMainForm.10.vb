@@ -63,7 +63,7 @@ Partial Public Class frmMainForm
                         strNewName = StrConv(strCurrentFileName, VbStrConv.ProperCase)
 
                         'Convert the Extension to Lowercase
-                        strNewName = Microsoft.VisualBasic.Left(strNewName, strNewName.Length - 3) & LCase(FileHelpers.GetFileNameFromPath(strNewName))
+                        strNewName = Microsoft.VisualBasic.Left(strNewName, strNewName.Length - Len(Mid(Path.GetExtension(strNewName), 2))) & LCase(Mid(Path.GetExtension(strNewName), 2))
 
                         'make error corrections
                         Try

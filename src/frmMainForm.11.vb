@@ -169,7 +169,7 @@ Partial Public Class frmMainForm
     ''' Renames only the first selected row, using the text box contents as the new name within the
     ''' same folder.
     ''' </summary>
-    Private Sub ApplyFirstItemRename(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ApplyFirstItemRename(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button6.Click
 
         If GetFileListView().SelectedItems.Count = 0 Then
             MsgBox(ResourceStringReader.ResolveString(39337387))
@@ -199,7 +199,7 @@ Partial Public Class frmMainForm
                 ' The path column is overwritten below, so ccz has to run first while it still
                 ' holds the old path.
                 tempLVI.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39330094))).Text = strRenameSelection_Text
-                tempLVI.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39330256))).Text = FileHelpers.GetFileNameFromPath(strRenameSelection_Text)
+                tempLVI.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39330256))).Text = Mid(IO.Path.GetExtension(strRenameSelection_Text), 2)
                 tempLVI.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text = strNewFullPath & ResourceStringReader.ResolveString(39322866) & strRenameSelection_Text
                 tempLVI.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329893))).Text = ResourceStringReader.ResolveString(39339361)
 

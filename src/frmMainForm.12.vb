@@ -70,9 +70,9 @@ Partial Public Class frmMainForm
                     Dim NewFilePath As String = FileHelpers.GetPrefixBeforeLastDot(Item.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text)
                     Dim NewNameFileNoPath As String = Item.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39330094))).Text
                     Dim NewFileName As String = String.Empty
-                    Dim FilenameNew As String = FileHelpers.GetFileNameFromPath(NewNameFileNoPath)
+                    Dim FilenameNew As String = Mid(Path.GetExtension(NewNameFileNoPath), 2)
                     ' The new name keeps the start of the name column, drops as many trailing
-                    ' characters as GetFileNameFromPath returns for it, and appends the chosen
+                    ' characters as its extension has, and appends the chosen
                     ' extension.
                     NewFileName = Strings.Left(NewNameFileNoPath, Len(NewNameFileNoPath) - Len(FilenameNew)) + strNewExt
 
@@ -193,7 +193,7 @@ Partial Public Class frmMainForm
     ''' The check mark is set by hand, and the tree setting is saved in AppConfig so the layout
     ''' persists.
     ''' </summary>
-    Private Sub DisableTreeMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub DisableTreeMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FileExplorerMenu.Click
         If GetDisableTreeMenu().Checked Then
             AppConfig.UiSettings.ShowTree = False
             GetDisableTreeMenu().Checked = False
@@ -214,7 +214,7 @@ Partial Public Class frmMainForm
     Private Sub Timer2_Tick(ByVal sender As Object, ByVal e As System.EventArgs)
         GetTextBox21().Text = ResourceStringReader.ResolveString(39322738)
     End Sub
-    Private Sub ImageThumbnailMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ImageThumbnailMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ImageThumbnailMenu.Click
         ' Outside normal mode the click is ignored and the check mark does not change.
         If Not AppConfig.NormalMode Then Exit Sub
         If GetImageThumbnailMenu().Checked = False Then
@@ -249,7 +249,7 @@ Partial Public Class frmMainForm
         GetFileListView().Focus()
     End Sub
 
-    Private Sub ShowHiddenFilesMenu_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ShowHiddenFilesMenu_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ShowHiddenFilesMenu.Click
         If GetShowHiddenFilesMenu().Checked Then
             AppConfig.UiSettings.ShowHiddenFiles = False
 
@@ -260,6 +260,7 @@ Partial Public Class frmMainForm
         End If
         ' The check mark always mirrors the saved setting after the toggle.
         GetShowHiddenFilesMenu().Checked = AppConfig.UiSettings.ShowHiddenFiles
+        GetDirectoryTree().ShowHiddenFolders = AppConfig.UiSettings.ShowHiddenFiles
     End Sub
 
 End Class

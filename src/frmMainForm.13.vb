@@ -107,7 +107,7 @@ Partial Public Class frmMainForm
         Else
             row(GetColumnHeader1().Index) = FileHelpers.GetSuffixAfterLastDot(strFullPath)
             row(GetTypeColumnHeader().Index) = ResourceStringReader.ResolveString(39329711)
-            row(FileExtensionColumn.Index) = Path.GetExtension(strFullPath)
+            row(FileExtensionColumn.Index) = Mid(Path.GetExtension(strFullPath), 2)
             AppConfig.TotalSelectedFiles += 1
         End If
         row(ColumnHeader6.Index) = strFolder
@@ -213,6 +213,93 @@ Partial Public Class frmMainForm
     End Sub
 
     Private Sub SetRightPanelVisible(ByVal frm As Form, ByVal booVisible As Boolean)
+    End Sub
+
+#End Region
+
+#Region "Control Events"
+
+    Private Sub ShowCopyMenu(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button32.Click
+        CopyFilesContextMenu.Show(Button32, 0, Button32.Height)
+    End Sub
+
+    Private Sub OnDeleteFilesClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItem22.Click
+        DeleteSelectedFiles()
+    End Sub
+
+    Private Sub OnChangeExtensionsClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles RenameExtensionsMenu.Click, BulkRenameExtensionButton.Click
+        mnuEditFilesChangeExt(String.Empty)
+    End Sub
+
+    Private Sub OnRenameWithMaskClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItem25.Click, Button52.Click
+        mnuEditFilesRenameName(String.Empty)
+    End Sub
+
+    ''' <summary>
+    ''' Numbers the selected files with the window's mask, step and separator; the append button
+    ''' and menu item put the number after the name, the others before it.
+    ''' </summary>
+    Private Sub OnNumberFilesClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button20.Click, Button41.Click, MenuItem20.Click, MenuItem04.Click
+        RenameSelectedFilesWithNumbering(TextBox28.Text, CInt(Val(TextBox37.Text)), sender Is Button41 OrElse sender Is MenuItem04, TextBox40.Text, String.Empty)
+    End Sub
+
+    Private Sub OnInsertTextClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button23.Click
+        RenameSelectedFiles(GetTextBox29().Text, CInt(Val(TextBox25.Text)), False)
+    End Sub
+
+    Private Sub OnInsertBeforeExtensionClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button26.Click
+        RenameSelectedFiles(GetTextBox29().Text, 0, True)
+    End Sub
+
+    Private Sub OnReplaceStringClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button5.Click, MenuItem28.Click
+        ReplaceStringInSelectedFiles()
+    End Sub
+
+    Private Sub OnTrimSpecialClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button16.Click, MenuItem27.Click
+        TrimSelectedFileNames()
+    End Sub
+
+    Private Sub OnTrimLeadingDigitsClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button17.Click, MenuItem29.Click
+        RenameSelectedFilesByDigits()
+    End Sub
+
+    Private Sub OnTrimTrailingDigitsClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button42.Click, MenuItem46.Click
+        RenameSelectedFilesByExtension()
+    End Sub
+
+    Private Sub OnProperCaseClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button02.Click, MenuItem03.Click
+        RenameSelectedFiles(ResourceStringReader.ResolveString(39329711))
+    End Sub
+
+    Private Sub OnAboutClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItem5.Click
+        Using frm As New frmAbout
+            frm.ShowDialog(Me)
+        End Using
+    End Sub
+
+    Private Sub OnRegisterClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItem07.Click
+        Using frm As New frmAppRegister
+            frm.ShowDialog(Me)
+        End Using
+    End Sub
+
+    Private Sub OnRevisionHistoryClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItem38.Click
+        Using frm As New frmChangeLog
+            frm.booShowRevisionHistory = True
+            frm.ShowDialog(Me)
+        End Using
+    End Sub
+
+    Private Sub OnMaxUndoLevelsClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItem09.Click
+        Using frm As New frmSetMaxUndoLevels
+            frm.ShowDialog(Me)
+        End Using
+    End Sub
+
+    Private Sub OnWaitWindowClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItem122.Click
+        Using frm As New frmWaitWindow
+            frm.ShowDialog(Me)
+        End Using
     End Sub
 
 #End Region

@@ -14,7 +14,7 @@ Partial Public Class frmMainForm
 #Region "Directory Methods"
 
 #Region "Command Button Methods"
-    Private Sub RefreshFileList(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub RefreshFileList(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click, ToolStripMenuItem1.Click
         Dim item As ListViewItem
 
         Cursor = Cursors.WaitCursor
@@ -192,7 +192,7 @@ theend:
         objDir = Nothing
     End Sub
 
-    Private Sub OnGoBackClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnGoBackClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button1.Click
         NavigateBack()
     End Sub
 
@@ -277,7 +277,7 @@ theend:
 #End Region '"Command Button Methods"
 
 #Region "Popup Menu Methods"
-    Private Sub OpenSelectedFolder(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OpenSelectedFolder(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button48.Click
         If GetFileListView().SelectedItems.Count = 0 Then
             MsgBox(ResourceStringReader.ResolveString(39339106))
             Return
@@ -294,7 +294,7 @@ theend:
 
     End Sub
 
-    Private Sub OpenSelectedFileItem(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OpenSelectedFileItem(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItem49.Click
         'Make sure that we have a file listview item.
         If GetFileListView().SelectedItems(0).SubItems(GetTypeColumnHeader().Index).Text <> ResourceStringReader.ResolveString(39329711) Then Return
 
@@ -311,7 +311,7 @@ theend:
         OnPreviewClick(New Object(), New System.EventArgs())
     End Sub
 
-    Private Sub AppendDateStamp(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub AppendDateStamp(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button51.Click
         Dim dtCurDate As DateTime = System.DateTime.Now
         Dim strCurDate As String = dtCurDate.ToShortDateString()
         ' ToShortDateString follows the current culture, so the separator being replaced may be
@@ -320,11 +320,11 @@ theend:
         GetTextBox29().Text = GetTextBox29().Text & strCurDate
     End Sub
 
-    Private Sub OnRefreshClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnRefreshClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem54.Click
         MoveSelectedFiles()
     End Sub
 
-    Private Sub OnMoveFilesClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnMoveFilesClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItem55.Click
         MoveSelectedFiles2()
     End Sub
 #End Region  '"Popup Menu Methods"
@@ -492,7 +492,7 @@ theend:
 #End Region  '"Move Files Code"
 
 #Region "Paste Method"
-    Private Sub PasteClipboardText(sender As System.Object, e As System.EventArgs)
+    Private Sub PasteClipboardText(sender As System.Object, e As System.EventArgs) Handles Button57.Click
         ' Replaces the text rather than appending to it.
         GetTextBox29().Text = CStr(Clipboard.GetData(ResourceStringReader.ResolveString(39329659)))
     End Sub
@@ -500,7 +500,7 @@ theend:
     Private Sub HandleNoOp(sender As System.Object, e As System.EventArgs)
 
     End Sub
-    Private Sub CountAndRefreshTree(sender As System.Object, e As System.EventArgs)
+    Private Sub CountAndRefreshTree(sender As System.Object, e As System.EventArgs) Handles ToolStripMenuItem56.Click
         'Remove empty folders
         Dim intRtRemove As Integer = 0
         Dim DirectoryPath As String = GetDirectoryTree().SelectedItem.Path
@@ -561,11 +561,11 @@ theend:
     End Function
 #End Region '"Paste Method"
 
-    Private Sub OnSelectionRefresh(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnSelectionRefresh(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CopyFilesToSingleFolderMenu.Click, CopyFilesToSingleFolderToolItem.Click
         CopySelectedFiles()
     End Sub
 
-    Private Sub OnSecondaryAction(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnSecondaryAction(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CopyFilesToReplicatedFoldersMenu.Click, CopyFilesToStructuresToolItem.Click
         CopySelectedFiles2()
     End Sub
 

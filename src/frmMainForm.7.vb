@@ -251,7 +251,7 @@ Partial Public Class frmMainForm
         Dim strClose As String = ResourceStringReader.ResolveString(39337787)
         Dim intCounter As Integer = 0
         Dim strAddition As String = String.Empty
-        Dim strExtension As String = FileHelpers.GetFileNameFromPath(strFileName)
+        Dim strExtension As String = Mid(Path.GetExtension(strFileName), 2)
         ' Strips strExtension plus one separator character from the end. Example: a 10-character
         ' name with a 3-character strExtension keeps its first 6 characters. Len(strFileName) must
         ' be at least Len(strExtension) + 1, or Strings.Left gets a negative length and raises
@@ -367,7 +367,7 @@ Partial Public Class frmMainForm
 
     End Sub
 
-    Private Sub ToggleDetailView(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToggleDetailView(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UseXpStyleButtonsMenu.Click
         If IsBusy Then
             SetMainPanelVisible(Me, False)
             SetRightPanelVisible(Me, True)
@@ -385,12 +385,12 @@ Partial Public Class frmMainForm
         End If
     End Sub
 
-    Private Sub SetWhiteBackground(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SetWhiteBackground(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox21.Enter, TextBox25.Enter, TextBox28.Enter, TextBox29.Enter, TextBox30.Enter, TextBox35.Enter, TextBox37.Enter, TextBox40.Enter
         ' sender is late-bound and must expose BackColor.
         sender.BackColor = Color.White
     End Sub
 
-    Private Sub SetSteelBlueBackground(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SetSteelBlueBackground(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox21.Leave, TextBox25.Leave, TextBox28.Leave, TextBox29.Leave, TextBox30.Leave, TextBox35.Leave, TextBox37.Leave, TextBox40.Leave
         sender.BackColor = Color.LightSteelBlue
     End Sub
 
@@ -553,11 +553,11 @@ Partial Public Class frmMainForm
 
     End Sub
 
-    Private Sub OnPromptDestinationClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnPromptDestinationClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SetQuarantineFolderMenu.Click
         PromptForDestination(True)
     End Sub
 
-    Private Sub OnRenameClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnRenameClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles QuarantineFilesMenu.Click, Button33.Click
         RenameSelectedFiles()
     End Sub
 
@@ -566,7 +566,7 @@ Partial Public Class frmMainForm
     ''' ExpTreeLib.CShItem.DesktopDirectoryPath and the item's DisplayName instead of
     ''' SelectedItem.Path. Any other item opens its Path as it is.
     ''' </summary>
-    Private Sub OpenSelectedLocation(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OpenSelectedLocation(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem47.Click
         Dim strSelectedFileName As String = String.Empty
 
         ' Check if Selected item is Desktop item

@@ -8,7 +8,7 @@ Partial Public Class frmMainForm
     ''' <summary>
     ''' Renames only the first selected item, even when several are selected.
     ''' </summary>
-    Private Sub RenameSelectedFile(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub RenameSelectedFile(ByVal sender As Object, ByVal e As System.EventArgs) Handles RenameSingleFileMenu.Click
         If GetFileListView().SelectedItems.Count = 0 Then
             MsgBox(ResourceStringReader.ResolveString(39338176))
         Else
@@ -66,7 +66,7 @@ Partial Public Class frmMainForm
 
         End If
     End Sub
-    Private Sub OnResetFilterClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnResetFilterClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles FilterAllButton.Click
         ApplyFileFilter(String.Empty)
     End Sub
     Private Sub OnClearFilterClick(ByVal sender As Object, ByVal e As System.EventArgs)
@@ -77,7 +77,7 @@ Partial Public Class frmMainForm
 #End Region
 
 #Region "** Font Dialogs"
-    Private Sub SelectControlFont(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub SelectControlFont(ByVal sender As Object, ByVal e As System.EventArgs) Handles SetDisplayFontsTreeViewMenu.Click
         ' Set before the dialog opens so that ApplyFontFromSender, which writes to
         ' LastFocusedControl, targets the tree while the dialog is showing.
         LastFocusedControl = GetDirectoryTree()
@@ -92,7 +92,7 @@ Partial Public Class frmMainForm
         ' saved as 8 and 9.5 pt as 10, and fractional sizes are lost.
         AppConfig.FontSettings.FontSize = CType(Me.TreeFont.SizeInPoints, Integer)
     End Sub
-    Private Sub SelectListViewFont(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub SelectListViewFont(ByVal sender As Object, ByVal e As System.EventArgs) Handles SetDisplayFontsFileListMenu.Click
         LastFocusedControl = GetFileListView()
         Me.FileListFont = SelectFont(Me.LastFocusedControl.Font)
         GetFileListView().Font = FileListFont
@@ -125,7 +125,7 @@ Partial Public Class frmMainForm
     ''' LastFocusedControl must already be set by one of the two font handlers, otherwise this line
     ''' has no control to write to.
     ''' </summary>
-    Private Sub ApplyFontFromSender(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ApplyFontFromSender(ByVal sender As Object, ByVal e As System.EventArgs) Handles FontPickerDialog.Apply
         LastFocusedControl.Font = CType(sender.Font, Font)
     End Sub
 #End Region

@@ -39,9 +39,9 @@ Partial Public Class frmMainForm
         Dim blPerformFileListUpdate As Boolean = False
 
         For Each TempLoopItem As Object In GetFileListView().SelectedItems
-            If TempLoopItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), "[Type]")).Text = "<file>" Then
-                strFileOldName = TempLoopItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), "[FullFileName]")).Text
-                strFileNewName = TempLoopItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), "[OldFileName]")).Text
+            If TempLoopItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329814))).Text = ResourceStringReader.ResolveString(39329711) Then
+                strFileOldName = TempLoopItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text
+                strFileNewName = TempLoopItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39330094))).Text
                 Dim blLetterAlreadyMet As Boolean = False
 
                 ' First, we get rid of the front of the name if it
@@ -84,7 +84,7 @@ Hop_One_WasFound:
                     blPerformFileListUpdate = True
 
                     Try
-                        TempPath = FileHelpers.GetPrefixBeforeLastDot(TempLoopItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), "[FullFileName]")).Text)
+                        TempPath = FileHelpers.GetPrefixBeforeLastDot(TempLoopItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text)
                         Dim TempFile As New FileInfo(strFileOldName)
                         ' The move runs first, so a failed rename leaves the name columns
                         ' untouched and only Status and Tag record the error.
@@ -94,13 +94,13 @@ Hop_One_WasFound:
 
                         ' The status column is logged before it is overwritten below, so the log
                         ' receives the row's previous status, not "File Renamed".
-                        Me.UpdateLogFile(TempPath & "\" & Trim(strTemp), strFileOldName, TempLoopItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), "[Status]")).Text)
-                        TempLoopItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), "[FullFileName]")).Text = TempPath & "\" & Trim(strTemp)
-                        TempLoopItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), "[OldFileName]")).Text = Trim(strTemp)
-                        TempLoopItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), "[Status]")).Text = "File Renamed"
+                        Me.UpdateLogFile(TempPath & "\" & Trim(strTemp), strFileOldName, TempLoopItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329893))).Text)
+                        TempLoopItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text = TempPath & "\" & Trim(strTemp)
+                        TempLoopItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39330094))).Text = Trim(strTemp)
+                        TempLoopItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329893))).Text = "File Renamed"
                         booFileListDirtyFlag = True
                     Catch Exp As Exception
-                        TempLoopItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), "[Status]")).Text = "File Rename Failed: " & Exp.Message.ToString
+                        TempLoopItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329893))).Text = "File Rename Failed: " & Exp.Message.ToString
                         TempLoopItem.Tag = Exp.Message.ToString
                     End Try
                 End If
@@ -120,7 +120,7 @@ Hop_One_WasFound:
         Try
             ' If nothing is selected any more, SelectedItems(0) throws and the box is cleared
             ' instead.
-            GetTextBox35().Text = GetFileListView().SelectedItems(0).SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), "[OldFileName]")).Text
+            GetTextBox35().Text = GetFileListView().SelectedItems(0).SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39330094))).Text
         Catch ex As Exception
             GetTextBox35().Text = String.Empty
         End Try
@@ -152,9 +152,9 @@ Hop_One_WasFound:
         Dim blPerformFileListUpdate As Boolean = False
 
         For Each TempLoopItem As Object In GetFileListView().SelectedItems
-            If TempLoopItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), "[Type]")).Text = "<file>" Then
-                strFileOldName = TempLoopItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), "[FullFileName]")).Text
-                strFileNewName = TempLoopItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), "[OldFileName]")).Text
+            If TempLoopItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329814))).Text = ResourceStringReader.ResolveString(39329711) Then
+                strFileOldName = TempLoopItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text
+                strFileNewName = TempLoopItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39330094))).Text
                 Dim blLetterAlreadyMet As Boolean = False
                 Dim intLastPeriod As Integer = 0
                 Dim strExtension As String = String.Empty
@@ -201,7 +201,7 @@ Hop_One_WasFound:
                     blPerformFileListUpdate = True
 
                     Try
-                        TempPath = FileHelpers.GetPrefixBeforeLastDot(TempLoopItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), "[FullFileName]")).Text)
+                        TempPath = FileHelpers.GetPrefixBeforeLastDot(TempLoopItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text)
                         Dim TempFile As New FileInfo(strFileOldName)
                         ' The move runs first, so a failed rename leaves the name columns
                         ' untouched and only Status and Tag record the error.
@@ -211,13 +211,13 @@ Hop_One_WasFound:
 
                         ' The status column is logged before it is overwritten below, so the log
                         ' receives the row's previous status, not "File Renamed".
-                        Me.UpdateLogFile(TempPath & "\" & Trim(strTemp), strFileOldName, TempLoopItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), "[Status]")).Text)
-                        TempLoopItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), "[FullFileName]")).Text = TempPath & "\" & Trim(strTemp)
-                        TempLoopItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), "[OldFileName]")).Text = Trim(strTemp)
-                        TempLoopItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), "[Status]")).Text = "File Renamed"
+                        Me.UpdateLogFile(TempPath & "\" & Trim(strTemp), strFileOldName, TempLoopItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329893))).Text)
+                        TempLoopItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text = TempPath & "\" & Trim(strTemp)
+                        TempLoopItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39330094))).Text = Trim(strTemp)
+                        TempLoopItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329893))).Text = "File Renamed"
                         booFileListDirtyFlag = True
                     Catch Exp As Exception
-                        TempLoopItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), "[Status]")).Text = "File Rename Failed: " & Exp.Message.ToString
+                        TempLoopItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329893))).Text = "File Rename Failed: " & Exp.Message.ToString
                         TempLoopItem.Tag = Exp.Message.ToString
                     End Try
                 End If
@@ -233,7 +233,7 @@ Hop_One_WasFound:
 
 
         Try
-            GetTextBox35().Text = GetFileListView().SelectedItems(0).SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), "[OldFileName]")).Text
+            GetTextBox35().Text = GetFileListView().SelectedItems(0).SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39330094))).Text
         Catch ex As Exception
             GetTextBox35().Text = String.Empty
         End Try
