@@ -96,7 +96,7 @@ Partial Public Class frmMainForm
     ''' Appends a row for a file or folder and returns True. Folder rows carry the folder's path
     ''' in the name column; file rows count towards the listing's row cap.
     ''' </summary>
-    Private Function AddFileListItem(ByVal booGroupRow As Boolean, ByVal strFolder As String, ByVal strFullPath As String, ByVal booIsFolder As Boolean, ByVal booSelect As Boolean) As Boolean
+    Friend Function AddFileListItem(ByVal booGroupRow As Boolean, ByVal strFolder As String, ByVal strFullPath As String, ByVal booIsFolder As Boolean, ByVal booSelect As Boolean) As Boolean
         Dim row(GetFileListView().Columns.Count - 1) As String
         For i As Integer = 0 To row.Length - 1
             row(i) = String.Empty
@@ -209,10 +209,43 @@ Partial Public Class frmMainForm
         GetPreviewForm().Show()
     End Sub
 
-    Private Sub SetMainPanelVisible(ByVal frm As Form, ByVal booVisible As Boolean)
+    ''' <summary>
+    ''' With booVisible the form's buttons take AppConfig.HoverBackColor while the mouse is over
+    ''' them; without it they keep their colours.
+    ''' </summary>
+    Private Sub SetMainPanelVisible(ByVal frm As Control, ByVal booVisible As Boolean)
+        For Each ctl As Control In frm.Controls
+            SetMainPanelVisible(ctl, booVisible)
+            If TypeOf ctl Is Button Then
+                RemoveHandler ctl.MouseEnter, AddressOf OnButtonMouseEnter
+                RemoveHandler ctl.MouseLeave, AddressOf OnButtonMouseLeave
+                If booVisible Then
+                    AddHandler ctl.MouseEnter, AddressOf OnButtonMouseEnter
+                    AddHandler ctl.MouseLeave, AddressOf OnButtonMouseLeave
+                End If
+            End If
+        Next
     End Sub
 
-    Private Sub SetRightPanelVisible(ByVal frm As Form, ByVal booVisible As Boolean)
+    ''' <summary>
+    ''' Buttons draw the visual-style background only with booVisible, so the hover colour can
+    ''' show without it.
+    ''' </summary>
+    Private Sub SetRightPanelVisible(ByVal frm As Control, ByVal booVisible As Boolean)
+        For Each ctl As Control In frm.Controls
+            SetRightPanelVisible(ctl, booVisible)
+            If TypeOf ctl Is Button Then CType(ctl, Button).UseVisualStyleBackColor = booVisible
+        Next
+    End Sub
+
+    Private Sub OnButtonMouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+        sender.ForeColor = Color.Black
+        sender.BackColor = AppConfig.HoverBackColor
+    End Sub
+
+    Private Sub OnButtonMouseLeave(ByVal sender As Object, ByVal e As System.EventArgs)
+        sender.ForeColor = Color.FromKnownColor(KnownColor.ControlText)
+        sender.BackColor = Color.FromKnownColor(KnownColor.Control)
     End Sub
 
 #End Region

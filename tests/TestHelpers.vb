@@ -21,7 +21,12 @@ Friend Class DialogAnswerer
         If dialog Is Nothing Then Return
         Ticker.Stop()
         Seen.Add(dialog.GetType().Name & ":" & TextOf(dialog))
-        Answer(dialog)
+        Try
+            Answer(dialog)
+        Catch ex As Exception
+            Seen.Add("error: " & ex.Message)
+            dialog.Close()
+        End Try
         Ticker.Start()
     End Sub
 
@@ -30,9 +35,11 @@ Friend Class DialogAnswerer
     End Sub
 
     ''' <summary>
-    ''' The dialog's title and the texts of its labels and text boxes.
+    ''' The dialog's title and the texts of its labels and text boxes, or a message box's message.
     ''' </summary>
     Public Shared Function TextOf(ByVal dialog As Control) As String
+        Dim messageField = dialog.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        If messageField IsNot Nothing Then Return dialog.Text & "|" & CStr(messageField.GetValue(dialog))
         Return dialog.Text & "|" & String.Join("|", AllControls(dialog).Where(Function(c) TypeOf c Is Label OrElse TypeOf c Is TextBoxBase).Select(Function(c) c.Text))
     End Function
 
@@ -58,6 +65,72 @@ Friend Module TestFolders
         Dim path As String = IO.Path.Combine(IO.Path.GetTempPath(), "pfr" & Guid.NewGuid().ToString("N").Substring(0, 8))
         IO.Directory.CreateDirectory(path)
         Return path
+    End Function
+
+End Module
+
+''' <summary>
+''' The main window as the program makes it, with rows for files the test made.
+''' </summary>
+Friend Module MainWindow
+
+    ''' <summary>
+    ''' StartupModule.Main first (its locale message is answered), then the My.Forms instance,
+    ''' shown.
+    ''' </summary>
+    Public Function Show() As frmMainForm
+        Using New DialogAnswerer(Sub(d) DialogAnswerer.Click(d, "OK"))
+            StartupModule.Main()
+        End Using
+        Dim frm As frmMainForm = MyHelpers.GetFormsInstance().frmMain
+        frm.Show()
+        Application.DoEvents()
+        Return frm
+    End Function
+
+    ''' <summary>
+    ''' Makes the files in a new folder and lists them as the folder listing does, with the
+    ''' backslash paths the list's routines split; all rows are selected. Returns the folder.
+    ''' </summary>
+    Public Function AddFiles(ByVal frm As frmMainForm, ByVal ParamArray names() As String) As String
+        Dim dir As String = NewFolder()
+        frm.GetFileListView().Items.Clear()
+        For Each name As String In names
+            IO.File.WriteAllText(IO.Path.Combine(dir, name), name)
+            frm.AddFileListItem(False, dir, dir & "\" & name, False, True)
+        Next
+        Return dir
+    End Function
+
+    ''' <summary>
+    ''' The text of the row's cell in the column with the given tag id.
+    ''' </summary>
+    Public Function Cell(ByVal frm As frmMainForm, ByVal row As Integer, ByVal tagId As Integer) As String
+        Return frm.GetFileListView().Items(row).SubItems(FileHelpers.FindColumnIndexByTag(frm.GetFileListView(), tagId.ToString())).Text
+    End Function
+
+    ''' <summary>
+    ''' Runs the action while answer handles each dialog it opens; returns what was seen.
+    ''' </summary>
+    Public Function Answering(ByVal action As Action, ByVal answer As Action(Of Form)) As List(Of String)
+        Using d As New DialogAnswerer(answer)
+            action()
+            Application.DoEvents()
+            Return d.Seen
+        End Using
+    End Function
+
+    ''' <summary>
+    ''' An answer that acts on dialogs of type T and closes any other dialog.
+    ''' </summary>
+    Public Function Answer(Of T As Form)(ByVal act As Action(Of T)) As Action(Of Form)
+        Return Sub(d)
+                   If TypeOf d Is T Then act(CType(d, T)) Else d.Close()
+               End Sub
+    End Function
+
+    Public Function Files(ByVal dir As String) As String()
+        Return IO.Directory.GetFiles(dir).Select(Function(f) IO.Path.GetFileName(f)).OrderBy(Function(f) f).ToArray()
     End Function
 
 End Module
