@@ -10,6 +10,7 @@ Friend Class DialogAnswerer
     Private WithEvents Ticker As New Timer With {.Interval = 50}
     Private ReadOnly Answer As Action(Of Form)
     Public ReadOnly Seen As New List(Of String)
+    Private ReadOnly Answering As New HashSet(Of Form)
 
     Public Sub New(ByVal answer As Action(Of Form))
         Me.Answer = answer
@@ -18,16 +19,22 @@ Friend Class DialogAnswerer
 
     Private Sub Ticker_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Ticker.Tick
         Dim dialog As Form = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(f) f.Modal AndAlso f.Visible)
-        If dialog Is Nothing Then Return
-        Ticker.Stop()
+        ' A dialog being answered can open another; the ticker keeps running for that one.
+        If dialog Is Nothing OrElse Answering.Contains(dialog) Then Return
+        Answering.Add(dialog)
         Seen.Add(dialog.GetType().Name & ":" & TextOf(dialog))
-        Try
-            Answer(dialog)
-        Catch ex As Exception
-            Seen.Add("error: " & ex.Message)
-            dialog.Close()
-        End Try
-        Ticker.Start()
+        ' Answered from the message loop, not inside the tick, so that the ticker also runs in
+        ' the loop of a dialog the answer opens.
+        dialog.BeginInvoke(New Action(Sub()
+                                          Try
+                                              Answer(dialog)
+                                          Catch ex As Exception
+                                              Seen.Add("error: " & ex.Message)
+                                              dialog.Close()
+                                          Finally
+                                              Answering.Remove(dialog)
+                                          End Try
+                                      End Sub))
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
