@@ -52,7 +52,7 @@ Partial Public Class frmMainForm
         Application.DoEvents()
 
         GetFileListView().BeginUpdate()
-        For Each item In GetFileListView().Items
+        For Each item In New ArrayList(GetFileListView().Items)
             item.Remove()
         Next
 

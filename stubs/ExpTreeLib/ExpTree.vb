@@ -175,7 +175,7 @@ Namespace ExpTreeLib
                 Dim dirs() As DirectoryInfo = New DirectoryInfo(CType(e.Node.Tag, CShItem).Path).GetDirectories()
                 Array.Sort(dirs, Function(a, b) String.CompareOrdinal(a.Name, b.Name))
                 For Each dir As DirectoryInfo In dirs
-                    If m_ShowHidden OrElse (dir.Attributes And FileAttributes.Hidden) = 0 Then
+                    If m_ShowHidden OrElse ((dir.Attributes And FileAttributes.Hidden) = 0 AndAlso Not dir.Name.StartsWith(".")) Then
                         e.Node.Nodes.Add(MakeNode(New CShItem(dir.FullName)))
                     End If
                 Next
