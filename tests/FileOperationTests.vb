@@ -18,7 +18,7 @@ Public Class FileOperationTests
     Public Sub Dispose() Implements IDisposable.Dispose
         AppConfig.UiSettings.DestinationFolder = Nothing
         AppConfig.UiSettings.AskForDestination = True
-        frm.Close()
+        MainWindow.Close(frm)
     End Sub
 
     ''' <summary>

@@ -12,7 +12,7 @@ Public Class MainFormTests
             Assert.NotNull(frm.GetDirectoryTree().SelectedItem)
         Finally
             AppConfig.UiSettings.ShowTree = True
-            frm.Close()
+            MainWindow.Close(frm)
         End Try
     End Sub
 

@@ -10,7 +10,7 @@ Public Class RenameTests
     Private ReadOnly frm As frmMainForm = MainWindow.Show()
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        frm.Close()
+        MainWindow.Close(frm)
     End Sub
 
     Private Function Run(ByVal action As Action, Optional ByVal answer As Action(Of Form) = Nothing) As List(Of String)

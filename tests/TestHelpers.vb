@@ -96,6 +96,18 @@ Friend Module MainWindow
     End Function
 
     ''' <summary>
+    ''' Closes the window after the forms its common dialogs made, which Mono would otherwise
+    ''' finalize later against the closed window and crash the process.
+    ''' </summary>
+    Public Sub Close(ByVal frm As frmMainForm)
+        Dim formField = GetType(CommonDialog).GetField("form", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        For Each dialog As CommonDialog In {frm.FontPickerDialog, frm.FolderBrowserDialog, frm.OpenFileDialog}
+            CType(formField.GetValue(dialog), Form)?.Dispose()
+        Next
+        frm.Close()
+    End Sub
+
+    ''' <summary>
     ''' Makes the files in a new folder and lists them as the folder listing does, with the
     ''' backslash paths the list's routines split; all rows are selected. Returns the folder.
     ''' </summary>

@@ -21,7 +21,7 @@ Public Class TreeListTests
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        frm.Close()
+        MainWindow.Close(frm)
         AppConfig.FileFilter = "*"
         IO.Directory.Delete(root, True)
     End Sub
