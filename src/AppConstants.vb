@@ -11,7 +11,9 @@ Public NotInheritable Class AppConstants
     Public Shared SettingValues() As Integer = {0, 0, 0, 0, 0, 0, 0, 0, 10000}
     Public Shared REGISTRY_KEY_ROOT As String = "Software"
     Public Shared ber As String = String.Empty
-    Public Shared bfi() As String = {"", "", "", "", "", ""}
+    ' Index 2 names the registration server's host; no licence server can be reached from here, so
+    ' it points at a port of this machine where nothing answers.
+    Public Shared bfi() As String = {"", "", "localhost:9/", "", "", ""}
     Public Shared bfo As String = AppPath
     Public Shared bfm As String = AppPath
 

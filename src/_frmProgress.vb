@@ -87,7 +87,7 @@ Public Class _frmProgress
 
         Dim beeResult As MsgBoxResult = MsgBox("Do you really want to cancel?", MsgBoxStyle.YesNo, "Cancel")
 
-        If beeResult = MsgBoxResult.Yes Then
+        If beeResult = MsgBoxResult.No Then
         Else
             Me.booProgressCancel = True
         End If

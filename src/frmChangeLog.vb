@@ -91,10 +91,10 @@ Public Class frmChangeLog
             intFileNumber = FreeFile()
             FileOpen(intFileNumber, AppConstants.LocalDataPath + "\" + AppConfig.ProductDetails.AppDataFileName + ".hlp", OpenMode.Output, OpenAccess.Write)
             ' New release notes go first, then the older history under a heading.
-            Print(intFileNumber, txtRevisionText.Text)
+            PrintLine(intFileNumber, txtRevisionText.Text)
             If (Len(strChangeLog) > 0) Then
-                Print(intFileNumber, "Older Revision History Follows...")
-                Print(intFileNumber, strChangeLog)
+                PrintLine(intFileNumber, "Older Revision History Follows...")
+                PrintLine(intFileNumber, strChangeLog)
             End If
             FileClose(intFileNumber)
             Kill(AppConstants.LocalDataPath + "\" + AppConfig.ProductDetails.AppDataFileName + ResourceStringReader.ResolveString(39325781))

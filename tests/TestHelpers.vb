@@ -96,7 +96,7 @@ Friend Module MainWindow
     End Function
 
     ''' <summary>
-    ''' Closes the window after the forms its common dialogs made, which Mono would otherwise
+    ''' Closes the window after the dialogs it owns, which Mono would otherwise
     ''' finalize later against the closed window and crash the process.
     ''' </summary>
     Public Sub Close(ByVal frm As frmMainForm)
@@ -104,7 +104,18 @@ Friend Module MainWindow
         For Each dialog As CommonDialog In {frm.FontPickerDialog, frm.FolderBrowserDialog, frm.OpenFileDialog}
             CType(formField.GetValue(dialog), Form)?.Dispose()
         Next
+        DisposeOwnedForms(frm)
         frm.Close()
+    End Sub
+
+    ''' <summary>
+    ''' The dialogs the program showed and left for the collector, innermost first.
+    ''' </summary>
+    Private Sub DisposeOwnedForms(ByVal owner As Form)
+        For Each owned As Form In owner.OwnedForms
+            DisposeOwnedForms(owned)
+            owned.Dispose()
+        Next
     End Sub
 
     ''' <summary>

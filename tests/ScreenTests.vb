@@ -1,0 +1,176 @@
+''' <summary>
+''' The program's other screens, opened as a user reaches them and answered through their own
+''' buttons.
+''' </summary>
+Public Class ScreenTests
+    Implements IDisposable
+
+    Private ReadOnly frm As frmMainForm
+
+    Public Sub New()
+        ' The EULA file is read relative to the current folder, which is the program's own.
+        Environment.CurrentDirectory = AppDomain.CurrentDomain.BaseDirectory
+        frm = MainWindow.Show()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        MainWindow.Close(frm)
+    End Sub
+
+    ''' <summary>
+    ''' The About window can't be built here: its unlock-file dialog's filter is a hidden string,
+    ''' and the stand-in's id is no valid filter. The menu reaches it all the same.
+    ''' </summary>
+    <Fact>
+    Public Sub J32_AboutIsReachedAndStopsAtItsHiddenFilter()
+        Dim ex = Assert.Throws(Of ArgumentException)(Sub() frm.MenuItem5.PerformClick())
+        Assert.Contains("filter string", ex.Message)
+    End Sub
+
+    <Fact>
+    Public Sub J32_AboutsEulaButtonShowsTheEulaWithAPlainCloseButton()
+        Dim seen = Answering(Sub() AppDialogs.ShowEula(True), Answer(Of frmAppMsgEULA)(Sub(d)
+                                                                                           Assert.False(d.btnAppMessageClose.Visible)
+                                                                                           d.btnCloseEULA.PerformClick()
+                                                                                       End Sub))
+        Assert.Equal({"frmAppMsgEULA:" & AppConstants.PRODUCT_NAME & " - Application Message|"}, seen)
+    End Sub
+
+    <Fact>
+    Public Sub J32_AboutsUpdateLinkTellsThatNoServerAnswers()
+        Dim seen = Answering(Sub() UpdateChecker.CheckForUpdates(False, 1), Sub(d) d.Close())
+        Assert.Single(seen)
+        Assert.StartsWith("MessageBoxForm:" & AppConstants.ProductName & "|", seen(0))
+    End Sub
+
+    <Fact>
+    Public Sub J33_EulaAtStartAgreedClearsTheFlagAndWritesTheRegistry()
+        MainWindow.Close(frm)
+        AppConfig.UiSettings.ShowEulaAtStartup = True
+        Dim eula As frmMainForm = Nothing
+        Dim seen = Answering(Sub() eula = MainWindow.Show(), Answer(Of frmAppMsgEULA)(Sub(d) d.btnAppMessageClose.PerformClick()))
+        MainWindow.Close(eula)
+        Assert.Contains(seen, Function(s) s.StartsWith("frmAppMsgEULA:"))
+        Assert.False(AppConfig.UiSettings.ShowEulaAtStartup)
+        Using key = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Software39322866" & RegistryConstants.APP_SUBKEY & "\39326054")
+            Assert.Equal("False", CStr(key.GetValue("39326068")))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub J34_RegisterChecksTheFieldsAndTheLicenceServerRefuses()
+        Dim seen = Answering(Sub() frm.MenuItem07.PerformClick(), Sub(d)
+                                                                      If TypeOf d Is frmAppRegister Then
+                                                                          Dim reg As frmAppRegister = CType(d, frmAppRegister)
+                                                                          If reg.txtFirstName.Text = "" Then
+                                                                              reg.btnRegister.PerformClick()
+                                                                              reg.txtFirstName.Text = "Ann"
+                                                                              reg.txtLastName.Text = "Lee"
+                                                                              reg.txtEmailAddress.Text = "ann@example.org"
+                                                                              reg.txtKeyNumber.Text = "KEY"
+                                                                              reg.btnRegister.PerformClick()
+                                                                          End If
+                                                                          reg.Close()
+                                                                      Else
+                                                                          d.Close()
+                                                                      End If
+                                                                  End Sub)
+        Assert.Equal("MessageBoxForm:PowerFileRenamer|All fields must be filled in.", seen(1))
+        Assert.StartsWith("MessageBoxForm:PowerFileRenamer|The information you are providing is invalid.", seen(2))
+        Assert.False(AppConstants.bfq)
+    End Sub
+
+    <Fact>
+    Public Sub J35_RevisionHistory()
+        Dim seen = Answering(Sub() frm.MenuItem38.PerformClick(), Answer(Of frmChangeLog)(Sub(d) d.btnContinue.PerformClick()))
+        Assert.Single(seen)
+        Assert.StartsWith("frmChangeLog:" & AppConstants.ApplicationName & " Revision History|", seen(0))
+    End Sub
+
+    <Fact>
+    Public Sub J35_ReleaseNotesPutTheNewTextFirstInTheHistoryFile()
+        AppConstants.AppDirectory = NewFolder()
+        Dim history As String = AppConstants.LocalDataPath & "\" & AppConfig.ProductDetails.AppDataFileName & ".hlp"
+        IO.File.WriteAllText(history.Replace("\", "/"), "old notes" & vbCrLf)
+        ' The notes' routine then deletes the file named with the id it appends.
+        IO.File.WriteAllText(history.Replace("\", "/").Replace(".hlp", "39325781"), "")
+        Using notes As New frmChangeLog
+            notes.Show()
+            notes.txtRevisionText.Text = "new notes"
+            notes.btnContinue.PerformClick()
+        End Using
+        Dim lines = IO.File.ReadAllLines(history.Replace("\", "/"))
+        Assert.Equal({"new notes", "Older Revision History Follows...", "old notes"}, lines.Take(3))
+    End Sub
+
+    <Fact>
+    Public Sub J36_MaxUndoLevelsSaved()
+        Answering(Sub() frm.MenuItem09.PerformClick(), Answer(Of frmSetMaxUndoLevels)(Sub(d)
+                                                                                          d.NumUpDnMaxUndoLevels.Value = 7
+                                                                                          d.btnSave.PerformClick()
+                                                                                      End Sub))
+        Assert.Equal(7, AppConfig.UiSettings.MaxUndoLevels)
+    End Sub
+
+    <Fact>
+    Public Sub J37_AdAtStartAndDontShowAgain()
+        MainWindow.Close(frm)
+        AppConfig.UiSettings.ShowAd = True
+        Dim ad As frmMainForm = Nothing
+        Dim seen = Answering(Sub() ad = MainWindow.Show(), Answer(Of frmAd_MP3TE)(Sub(d)
+                                                                                      d.chkSupressAd.Checked = True
+                                                                                      d.btnSkipAd.PerformClick()
+                                                                                  End Sub))
+        MainWindow.Close(ad)
+        Assert.Contains(seen, Function(s) s.StartsWith("frmAd_MP3TE:"))
+        Assert.False(AppConfig.UiSettings.ShowAd)
+    End Sub
+
+    <Fact>
+    Public Sub J38_MessageViewerShowsTheRtfFile()
+        Dim rtf As String = IO.Path.Combine(NewFolder(), "help.rtf")
+        IO.File.WriteAllText(rtf, "{\rtf1\ansi hello}")
+        Using viewer As New frmAppMessage
+            viewer.strRtfHelpFile = rtf
+            viewer.strWindowCaption = "Help"
+            Answering(Sub() viewer.ShowDialog(), Answer(Of frmAppMessage)(Sub(d)
+                                                                               Assert.Equal("hello", d.rtbAppMessage.Text.Trim())
+                                                                               d.btnAppMessageClose.PerformClick()
+                                                                           End Sub))
+            Assert.False(viewer.Visible)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub J39_LicenceFlawsNoticeShowsItsTextAndContinues()
+        Using notice As New frmLFA
+            notice.strLfaText = "flaws"
+            Answering(Sub() notice.ShowDialog(), Answer(Of frmLFA)(Sub(d)
+                                                                        Assert.Equal("flaws", d.lblLFAText.Text)
+                                                                        d.btnContinue.PerformClick()
+                                                                    End Sub))
+            Assert.False(notice.Visible)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub J40_WaitWindowFromTheDevelopmentMenu()
+        Dim seen = Answering(Sub() frm.MenuItem122.PerformClick(), Answer(Of frmWaitWindow)(Sub(d)
+                                                                                                Assert.Equal("Please wait ...", d.Label1.Text)
+                                                                                                d.Close()
+                                                                                            End Sub))
+        Assert.Single(seen)
+    End Sub
+
+    <Fact>
+    Public Sub J41_OlderProgressDialogCancelsOnlyWhenConfirmed()
+        Using progress As New _frmProgress
+            progress.Show()
+            Answering(Sub() progress.BtnProgressCancel.PerformClick(), Sub(d) DialogAnswerer.Click(d, "No"))
+            Assert.False(progress.booProgressCancel)
+            Answering(Sub() progress.BtnProgressCancel.PerformClick(), Sub(d) DialogAnswerer.Click(d, "Yes"))
+            Assert.True(progress.booProgressCancel)
+        End Using
+    End Sub
+
+End Class
