@@ -83,7 +83,7 @@ Friend NotInheritable Class VerticalPaddingConverter
             ' ConvertFrom passes fields to the constructor by position, so this order must match
             ' the constructor's parameter order for text to round-trip.
             Return String.Format(FORMAT_STRING, bc.BottomLeft, _
-                  bc.BottomRight, bc.TopRight, bc.TopLeft)
+                  bc.BottomRight, bc.TopLeft, bc.TopRight)
         End If
         Return MyBase.ConvertTo(context, culture, value, destType)
     End Function
