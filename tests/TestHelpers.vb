@@ -11,6 +11,7 @@ Friend Class DialogAnswerer
     Private ReadOnly Answer As Action(Of Form)
     Public ReadOnly Seen As New List(Of String)
     Private ReadOnly Answering As New HashSet(Of Form)
+    Private ReadOnly Answered As New List(Of Form)
 
     Public Sub New(ByVal answer As Action(Of Form))
         Me.Answer = answer
@@ -22,6 +23,7 @@ Friend Class DialogAnswerer
         ' A dialog being answered can open another; the ticker keeps running for that one.
         If dialog Is Nothing OrElse Answering.Contains(dialog) Then Return
         Answering.Add(dialog)
+        Answered.Add(dialog)
         Seen.Add(dialog.GetType().Name & ":" & TextOf(dialog))
         ' Answered from the message loop, not inside the tick, so that the ticker also runs in
         ' the loop of a dialog the answer opens.
@@ -37,8 +39,16 @@ Friend Class DialogAnswerer
                                       End Sub))
     End Sub
 
+    ''' <summary>
+    ''' Also disposes the dialogs it answered, last first: Mono would finalize them later against
+    ''' owners already gone and crash the process.
+    ''' </summary>
     Public Sub Dispose() Implements IDisposable.Dispose
         Ticker.Dispose()
+        ' A common dialog's form serves each of its showings; MainWindow.Close disposes those.
+        For Each dialog As Form In Answered.AsEnumerable().Reverse().Where(Function(f) f.GetType().Name <> "DialogForm")
+            dialog.Dispose()
+        Next
     End Sub
 
     ''' <summary>
