@@ -16,4 +16,37 @@ Public Class MainFormTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub J1_TextBoxesTurnWhileTheyHaveTheFocus()
+        Dim frm As frmMainForm = MainWindow.Show()
+        Try
+            frm.Activate()
+            frm.TextBox35.Focus()
+            Application.DoEvents()
+            Assert.Equal(Color.White, frm.TextBox35.BackColor)
+            frm.TextBox29.Focus()
+            Application.DoEvents()
+            Assert.Equal(Color.LightSteelBlue, frm.TextBox35.BackColor)
+            Assert.Equal(Color.White, frm.TextBox29.BackColor)
+        Finally
+            MainWindow.Close(frm)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub J1_KeysAndResizeAndClosing()
+        Dim frm As frmMainForm = MainWindow.Show()
+        Dim onKeyDown = GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        AddFiles(frm, "a.txt")
+        onKeyDown.Invoke(frm, {New KeyEventArgs(Keys.F5)})
+        Assert.NotEqual(1, frm.GetFileListView().Items.Count)
+        frm.WindowState = FormWindowState.Maximized
+        GetType(Form).GetMethod("OnResize", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frm, {EventArgs.Empty})
+        ' With no window manager under Xvfb the window may stay normal; the flag follows it.
+        Assert.Equal(frm.WindowState = FormWindowState.Maximized, frm.booFormMaximized)
+        Dim viewer As frmPicViewer = frm.GetPreviewForm()
+        MainWindow.Close(frm)
+        Assert.True(viewer.IsDisposed)
+    End Sub
+
 End Class
