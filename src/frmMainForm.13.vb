@@ -32,11 +32,7 @@ Partial Public Class frmMainForm
 
     Private Sub frmMainForm_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
         If AppConfig.UiSettings.ShowEulaAtStartup Then AppDialogs.ShowEula(False)
-        If AppConfig.UiSettings.ShowAd Then
-            Using frmAd As New frmAd_MP3TE
-                frmAd.ShowDialog(Me)
-            End Using
-        End If
+        If AppConfig.UiSettings.ShowAd Then ShowScreen(New frmAd_MP3TE)
     End Sub
 
     Private Sub frmMainForm_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize
@@ -304,35 +300,30 @@ Partial Public Class frmMainForm
         RenameSelectedFiles(ResourceStringReader.ResolveString(39329711))
     End Sub
 
-    Private Sub OnAboutClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItem5.Click
-        Using frm As New frmAbout
-            frm.ShowDialog(Me)
+    Private Sub ShowScreen(ByVal screen As Form)
+        Using screen
+            screen.ShowDialog(Me)
         End Using
+    End Sub
+
+    Private Sub OnAboutClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItem5.Click
+        ShowScreen(New frmAbout)
     End Sub
 
     Private Sub OnRegisterClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItem07.Click
-        Using frm As New frmAppRegister
-            frm.ShowDialog(Me)
-        End Using
+        ShowScreen(New frmAppRegister)
     End Sub
 
     Private Sub OnRevisionHistoryClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItem38.Click
-        Using frm As New frmChangeLog
-            frm.booShowRevisionHistory = True
-            frm.ShowDialog(Me)
-        End Using
+        ShowScreen(New frmChangeLog With {.booShowRevisionHistory = True})
     End Sub
 
     Private Sub OnMaxUndoLevelsClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItem09.Click
-        Using frm As New frmSetMaxUndoLevels
-            frm.ShowDialog(Me)
-        End Using
+        ShowScreen(New frmSetMaxUndoLevels)
     End Sub
 
     Private Sub OnWaitWindowClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItem122.Click
-        Using frm As New frmWaitWindow
-            frm.ShowDialog(Me)
-        End Using
+        ShowScreen(New frmWaitWindow)
     End Sub
 
 #End Region
