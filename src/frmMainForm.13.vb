@@ -159,11 +159,10 @@ Partial Public Class frmMainForm
     End Sub
 
     ''' <summary>
-    ''' After a batch: the list is no longer dirty, the row count is shown again and the status
-    ''' bar tells how many files were changed.
+    ''' After a batch: the row count is shown again and the status bar tells how many files were
+    ''' changed. The dirty flag stays set, as its callers expect.
     ''' </summary>
     Private Sub SetListviewItemAfterFileAction(ByVal intCount As Integer)
-        booFileListDirtyFlag = False
         UpdateProgressInfo()
         GetStatusBar().Text = intCount.ToString()
     End Sub
