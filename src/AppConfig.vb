@@ -10,7 +10,7 @@ Public NotInheritable Class AppConfig
     Public Shared NormalMode As Boolean = True
     Public Shared HoverBackColor As Color = Color.LightSteelBlue
     Public Shared aev As String = String.Empty
-    Public Shared aez As Boolean
+    Public Shared aez As Boolean = True
     Public Shared TotalSelectedFiles As Integer
     Public Shared FileFilter As String = "*"
 
@@ -63,12 +63,17 @@ Public NotInheritable Class AppConfig
     End Class
 
     Public NotInheritable Class LicenseDetails
-        Public Shared LicensedTo, Company, LicenseKey, SerialNumber As String
+        Public Shared LicensedTo As String = ResourceStringReader.ResolveString(39327100)
+        Public Shared Company As String = ResourceStringReader.ResolveString(39326988)
+        Public Shared LicenseKey As String = ResourceStringReader.ResolveString(39327005)
+        Public Shared SerialNumber As String = ResourceStringReader.ResolveString(39327022)
     End Class
 
     Public NotInheritable Class UiSettings
         Public Shared HoverEffects As Boolean = True
-        Public Shared ShowAd, ShowEulaAtStartup, ShowHiddenFiles As Boolean
+        Public Shared ShowAd As Boolean = True
+        Public Shared ShowEulaAtStartup As Boolean = True
+        Public Shared ShowHiddenFiles As Boolean
         Public Shared ShowTree As Boolean = True
         Public Shared AskForDestination As Boolean = True
         Public Shared MaxUndoLevels As Integer

@@ -1,7 +1,7 @@
 Imports Microsoft.Win32
 
 ''' <summary>
-''' Writes the program's settings under a key of the current user's registry.
+''' Writes and reads the program's settings under a key of the current user's registry.
 ''' </summary>
 Public Class RegistryAccess
 
@@ -16,6 +16,16 @@ Public Class RegistryAccess
             regKey.SetValue(strKey, objValue)
         End Using
     End Sub
+
+    ''' <summary>
+    ''' The stored value, or objDefault where nothing was written.
+    ''' </summary>
+    Public Function ReadSetting(ByVal strSection As String, ByVal strKey As String, ByVal objDefault As Object) As Object
+        Using regKey As RegistryKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey(m_strKeyPath & "\" & strSection)
+            If regKey Is Nothing Then Return objDefault
+            Return regKey.GetValue(strKey, objDefault)
+        End Using
+    End Function
 
 End Class
 

@@ -143,8 +143,12 @@ Module StartupModule
     End Sub
 
 
+    ''' <summary>
+    ''' The EULA shows at start until the agreement that frmAppMsgEULA writes is read back.
+    ''' </summary>
     Private Sub InitialDeclarations()
-
+        Dim regSettings As New RegistryAccess(AppConstants.REGISTRY_KEY_ROOT & ResourceStringReader.ResolveString(39322866) & RegistryConstants.APP_SUBKEY)
+        AppConfig.UiSettings.ShowEulaAtStartup = CBool(regSettings.ReadSetting(ResourceStringReader.ResolveString(39326054), ResourceStringReader.ResolveString(39326068), True))
     End Sub
 #End Region
 

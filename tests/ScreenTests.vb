@@ -43,18 +43,26 @@ Public Class ScreenTests
         Assert.StartsWith("MessageBoxForm:" & AppConstants.ProductName & "|", seen(0))
     End Sub
 
+    ''' <summary>
+    ''' With no agreement recorded the EULA shows at start; once agreed, the next start reads the
+    ''' agreement back and shows none. Each start is left the opposite flag in memory, so only
+    ''' what the start reads decides.
+    ''' </summary>
     <Fact>
-    Public Sub J33_EulaAtStartAgreedClearsTheFlagAndWritesTheRegistry()
+    Public Sub J33_EulaAtAFreshStartUntilAgreed()
         MainWindow.Close(frm)
+        Microsoft.Win32.Registry.CurrentUser.DeleteSubKeyTree("Software39322866" & RegistryConstants.APP_SUBKEY, False)
+        Dim eulas As Integer = 0
+        Dim agree = Answer(Of frmAppMsgEULA)(Sub(d)
+                                                 eulas += 1
+                                                 d.btnAppMessageClose.PerformClick()
+                                             End Sub)
+        AppConfig.UiSettings.ShowEulaAtStartup = False
+        MainWindow.Close(MainWindow.Show(agree))
+        Assert.Equal(1, eulas)
         AppConfig.UiSettings.ShowEulaAtStartup = True
-        Dim eula As frmMainForm = Nothing
-        Dim seen = Answering(Sub() eula = MainWindow.Show(), Answer(Of frmAppMsgEULA)(Sub(d) d.btnAppMessageClose.PerformClick()))
-        MainWindow.Close(eula)
-        Assert.Contains(seen, Function(s) s.StartsWith("frmAppMsgEULA:"))
-        Assert.False(AppConfig.UiSettings.ShowEulaAtStartup)
-        Using key = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Software39322866" & RegistryConstants.APP_SUBKEY & "\39326054")
-            Assert.Equal("False", CStr(key.GetValue("39326068")))
-        End Using
+        MainWindow.Close(MainWindow.Show(agree))
+        Assert.Equal(1, eulas)
     End Sub
 
     <Fact>
@@ -115,14 +123,13 @@ Public Class ScreenTests
     <Fact>
     Public Sub J37_AdAtStartAndDontShowAgain()
         MainWindow.Close(frm)
-        AppConfig.UiSettings.ShowAd = True
-        Dim ad As frmMainForm = Nothing
-        Dim seen = Answering(Sub() ad = MainWindow.Show(), Answer(Of frmAd_MP3TE)(Sub(d)
-                                                                                      d.chkSupressAd.Checked = True
-                                                                                      d.btnSkipAd.PerformClick()
-                                                                                  End Sub))
-        MainWindow.Close(ad)
-        Assert.Contains(seen, Function(s) s.StartsWith("frmAd_MP3TE:"))
+        Dim ads As Integer = 0
+        MainWindow.Close(MainWindow.Show(Answer(Of frmAd_MP3TE)(Sub(d)
+                                                                    ads += 1
+                                                                    d.chkSupressAd.Checked = True
+                                                                    d.btnSkipAd.PerformClick()
+                                                                End Sub)))
+        Assert.Equal(1, ads)
         Assert.False(AppConfig.UiSettings.ShowAd)
     End Sub
 

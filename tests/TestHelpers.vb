@@ -92,16 +92,18 @@ End Module
 Friend Module MainWindow
 
     ''' <summary>
-    ''' StartupModule.Main first (its locale message is answered), then the My.Forms instance,
-    ''' shown.
+    ''' StartupModule.Main first, then the My.Forms instance, shown. The start's dialogs (the
+    ''' locale message, the EULA, the ad) are handed to answer; by default each is closed, as a
+    ''' user who neither agrees nor opts out would.
     ''' </summary>
-    Public Function Show() As frmMainForm
-        Using New DialogAnswerer(Sub(d) DialogAnswerer.Click(d, "OK"))
+    Public Function Show(Optional ByVal answer As Action(Of Form) = Nothing) As frmMainForm
+        Dim frm As frmMainForm
+        Using New DialogAnswerer(If(answer, Sub(d) d.Close()))
             StartupModule.Main()
+            frm = MyHelpers.GetFormsInstance().frmMain
+            frm.Show()
+            Application.DoEvents()
         End Using
-        Dim frm As frmMainForm = MyHelpers.GetFormsInstance().frmMain
-        frm.Show()
-        Application.DoEvents()
         Return frm
     End Function
 
