@@ -51,6 +51,7 @@ Public Class FileOperationTests
     Public Sub J13_CopyFromTheCopyButtonsMenu()
         AddFiles(frm, "a.txt")
         frm.Button32.PerformClick()
+        Assert.True(frm.CopyFilesContextMenu.Visible)
         Run(Sub() frm.CopyFilesToSingleFolderToolItem.PerformClick())
         frm.CopyFilesContextMenu.Close()
         Assert.Equal({"a.txt"}, Files(dest))

@@ -41,9 +41,12 @@ Public Class MainFormTests
         onKeyDown.Invoke(frm, {New KeyEventArgs(Keys.F5)})
         Assert.NotEqual(1, frm.GetFileListView().Items.Count)
         frm.WindowState = FormWindowState.Maximized
+        ' With no window manager under Xvfb the window may stay normal; the flag, set the other
+        ' way first, follows it.
+        Dim maximized As Boolean = (frm.WindowState = FormWindowState.Maximized)
+        frm.booFormMaximized = Not maximized
         GetType(Form).GetMethod("OnResize", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frm, {EventArgs.Empty})
-        ' With no window manager under Xvfb the window may stay normal; the flag follows it.
-        Assert.Equal(frm.WindowState = FormWindowState.Maximized, frm.booFormMaximized)
+        Assert.Equal(maximized, frm.booFormMaximized)
         Dim viewer As frmPicViewer = frm.GetPreviewForm()
         MainWindow.Close(frm)
         Assert.True(viewer.IsDisposed)

@@ -116,10 +116,15 @@ Public Class RenameTests
 
     <Fact>
     Public Sub J24_InsertTheParentFoldersNameAndSeparator()
-        Dim dir As String = AddFiles(frm, "a.txt")
+        ' The routine takes the folder's name after its last backslash, so the row's folder is
+        ' written with backslashes too.
+        Dim dir As String = AddFiles(frm)
+        IO.File.WriteAllText(IO.Path.Combine(dir, "a.txt"), "a")
+        Dim backslashDir As String = dir.Replace("/", "\")
+        frm.AddFileListItem(False, backslashDir, backslashDir & "\a.txt", False, True)
         frm.TextBox40.Text = "_"
         Run(Sub() frm.Button48.PerformClick())
-        Assert.True(IO.File.Exists(dir & Sep & "_a.txt"))
+        Assert.True(IO.File.Exists(dir & Sep & IO.Path.GetFileName(dir) & "_a.txt"))
     End Sub
 
     <Fact>

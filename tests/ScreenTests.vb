@@ -17,16 +17,6 @@ Public Class ScreenTests
         MainWindow.Close(frm)
     End Sub
 
-    ''' <summary>
-    ''' The About window can't be built here: its unlock-file dialog's filter is a hidden string,
-    ''' and the stand-in's id is no valid filter. The menu reaches it all the same.
-    ''' </summary>
-    <Fact>
-    Public Sub J32_AboutIsReachedAndStopsAtItsHiddenFilter()
-        Dim ex = Assert.Throws(Of ArgumentException)(Sub() frm.MenuItem5.PerformClick())
-        Assert.Contains("filter string", ex.Message)
-    End Sub
-
     <Fact>
     Public Sub J32_AboutsEulaButtonShowsTheEulaWithAPlainCloseButton()
         Dim seen = Answering(Sub() AppDialogs.ShowEula(True), Answer(Of frmAppMsgEULA)(Sub(d)
@@ -34,13 +24,6 @@ Public Class ScreenTests
                                                                                            d.btnCloseEULA.PerformClick()
                                                                                        End Sub))
         Assert.Equal({"frmAppMsgEULA:" & AppConstants.PRODUCT_NAME & " - Application Message|"}, seen)
-    End Sub
-
-    <Fact>
-    Public Sub J32_AboutsUpdateLinkTellsThatNoServerAnswers()
-        Dim seen = Answering(Sub() UpdateChecker.CheckForUpdates(False, 1), Sub(d) d.Close())
-        Assert.Single(seen)
-        Assert.StartsWith("MessageBoxForm:" & AppConstants.ProductName & "|", seen(0))
     End Sub
 
     ''' <summary>

@@ -103,14 +103,29 @@ Public Class TreeListTests
     End Sub
 
     ''' <summary>
-    ''' The folder is opened with a Windows program; here it can't start and the code returns
-    ''' without a message.
+    ''' The folder is opened with a Windows program (hh.exe); a script of that name first on the
+    ''' PATH writes down what it was started with.
     ''' </summary>
     <Fact>
-    Public Sub J5_OpenTheSelectedFolderFailsQuietlyWithoutTheProgram()
+    Public Sub J5_OpenTheSelectedFolderStartsItsViewerOnIt()
         SelectFolder("one")
-        Dim seen = Answering(Sub() frm.ToolStripMenuItem47.PerformClick(), Sub(d) d.Close())
-        Assert.Empty(seen)
+        Dim bin As String = NewFolder()
+        Dim script As String = IO.Path.Combine(bin, "hh.exe")
+        IO.File.WriteAllText(script, "#!/bin/sh" & vbLf & "echo ""$@"" > """ & script & ".args""" & vbLf)
+        Process.Start("chmod", "+x " & script).WaitForExit()
+        Dim path As String = Environment.GetEnvironmentVariable("PATH")
+        Environment.SetEnvironmentVariable("PATH", bin & ":" & path)
+        Try
+            Dim seen = Answering(Sub() frm.ToolStripMenuItem47.PerformClick(), Sub(d) d.Close())
+            Assert.Empty(seen)
+        Finally
+            Environment.SetEnvironmentVariable("PATH", path)
+        End Try
+        Dim deadline As Date = Now.AddSeconds(10)
+        Do Until IO.File.Exists(script & ".args") OrElse Now > deadline
+            Threading.Thread.Sleep(50)
+        Loop
+        Assert.Contains(IO.Path.Combine(root, "one"), IO.File.ReadAllText(script & ".args"))
     End Sub
 
     <Fact>
