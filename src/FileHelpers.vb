@@ -62,8 +62,8 @@ Friend Module FileHelpers
 
     Public Function IsImageExtension(ByVal fnext As String) As Boolean
 
-        ' Input without a backslash yields an empty name, so a bare ".jpg" returns False.
-        Dim fnlcas As String = LCase(GetFileNameFromPath(fnext))
+        ' A path or a bare extension such as ".jpg" gives its extension.
+        Dim fnlcas As String = LCase(Path.GetExtension(fnext))
 
 
         If fnlcas = ".emf" Or fnlcas = ".bmp" Or fnlcas = ".exif" Or fnlcas = ".jpg" Or fnlcas = ".gif" Or fnlcas = ".tif" Or fnlcas = ".png" Or fnlcas = ".wmf" Or fnlcas = ".odd" Or fnlcas = ".bm" Or fnlcas = ".gf" Or fnlcas = ".pcx" Or fnlcas = ".tg" Or fnlcas = ".jif" Or fnlcas = ".jp" Or fnlcas = ".pp" Or fnlcas = ".tf" Then
@@ -90,7 +90,7 @@ Friend Module FileHelpers
                     Case 0
                         str = "Windows 95"
                     Case 10
-                        If System.Environment.OSVersion.Version.Revision.ToString() = "2222A" Then
+                        If System.Environment.OSVersion.Version.Build = 2222 Then
                             str = "Windows 98 Second Edition"
                         Else
                             str = "Windows 98"
@@ -253,7 +253,7 @@ Friend Module FileHelpers
                 NomeXML = Right(NomeXML, 4)
             End If
 
-        ElseIf Left(NomeXML, 2) = "{L}" Then
+        ElseIf Left(NomeXML, 3) = "{L}" Then
             NomeXML = Right(NomeXML, 7)
         End If
 
@@ -280,7 +280,7 @@ Friend Module FileHelpers
         Dim il As Integer = 0
         Do While (brepeat = True)
 
-            Dim myListItem As New ListViewItem
+            Dim myListItem As ListViewItem = Nothing
             If ListViewSearch.Items.Count > 0 Then
 
                 ' FindItemWithText matches by prefix, ignoring case; its second argument decides
@@ -792,7 +792,7 @@ Friend Module FileHelpers
 
                 Return str3
             ElseIf tot = 2 Then
-                Dim dt As Date = CDate("01/01/0001 01:" & str)
+                Dim dt As Date = CDate("01/01/0001 01:" & Replace(str, sDelim, ":"))
                 str3 = dt.Second
                 str2 = dt.Minute
                 Dim trep As Integer = ((str2 * 60) + str3)
@@ -800,7 +800,7 @@ Friend Module FileHelpers
 
                 Return trep
             ElseIf tot = 3 Then
-                Dim dt As Date = CDate(str)
+                Dim dt As Date = CDate("01/01/0001 " & Replace(str, sDelim, ":"))
                 str3 = dt.Second
                 str2 = dt.Minute
                 str1 = dt.Hour

@@ -138,7 +138,8 @@ Public NotInheritable Class FileSearcher
             InnerArray.AddRange(sourceDirectory.GetFiles(Me.mFileSpec))
 
             For i As Integer = 0 To InnerArray.Count - 1
-                Dim g As String = LCase(FileHelpers.GetFileNameFromPath(InnerArray(i).ToString()))
+                Dim g As String = LCase(InnerArray(i).Name)
+                Me.mFileNames.Add(g)
                 ' Each entry is the folder's full name, a separator string and the file entry's
                 ' ToString text.
                 Me.mFoundFiles.Add(str & ResourceStringReader.ResolveString(39322866) & InnerArray(i).ToString())

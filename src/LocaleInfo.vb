@@ -65,7 +65,7 @@ Module LocaleInfo
 
         'These values & explanations may be obtained from
         'Publishing Date and Time Formats in MSDN
-        sTemp = GetLocaleString(sLCID, 34)
+        sTemp = GetLocaleString(sLCID, 4099)
         ' Only these three exact patterns give a message. Any other format shows nothing.
         If sTemp = "hh:mm:ss" Then
             MsgBox(ResourceStringReader.ResolveString(39346279), , Nothing)
@@ -78,7 +78,7 @@ Module LocaleInfo
         'These values & explanations may be obtained from
         'Publishing Date and Time Formats in MSDN
         MsgBox(CStr(ResourceStringReader.ResolveString(39346431)) & GetLocaleString(sLCID, 32))
-        rtn = GetLocaleString(sLCID, 33)
+        rtn = GetLocaleString(sLCID, 4099)
         ' As above, an unmatched format shows no message.
         If rtn = "hh:mm:ss" Then
             MsgBox(ResourceStringReader.ResolveString(39346335), , Nothing)

@@ -71,8 +71,7 @@ Public NotInheritable Class RegistrySettings
     End Sub
 
     ''' <summary>
-    ''' A missing key does nothing, but a missing value under an existing key makes DeleteValue
-    ''' throw.
+    ''' A missing key or a missing value does nothing.
     ''' </summary>
     Public Sub Delete()
         ' Open the key passed as argument.
@@ -81,7 +80,7 @@ Public NotInheritable Class RegistrySettings
         ' Is the key null?
         If Not regKey Is Nothing Then
             ' No, delete the value.
-            regKey.DeleteValue(_value)
+            regKey.DeleteValue(_value, False)
             ' Close the Registry.
             regKey.Close()
         End If

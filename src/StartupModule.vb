@@ -91,7 +91,7 @@ Module StartupModule
         End If
 
         If Not AppConstants.SkipInstanceCheck Then
-            CheckSingleInstance()
+            If CheckSingleInstance() Then End
         End If
 
         ' Any failure here is shown with the exception text and startup continues; CurrentBeta is

@@ -16,6 +16,7 @@ Public Class HelperTests
         searcher.Initialize(Nothing, "*.txt", "k*")
         Dim found = searcher.FoundFiles().Cast(Of String)().Select(Function(f) IO.Path.GetFileName(f)).ToArray()
         Assert.Equal({"a.txt", "c.txt"}, found)
+        Assert.Equal({"a.txt", "c.txt"}, searcher.FileNames().Cast(Of String)())
         Assert.Throws(Of ArgumentException)(Sub() Call New FileSearcher().Initialize(Nothing, Nothing, Nothing))
     End Sub
 
@@ -99,19 +100,25 @@ Public Class HelperTests
         Assert.Equal(4, FileHelpers.CountPathSegments(path))
         Assert.Equal("C:\music\", FileHelpers.TruncateAfterNthSeparator(path, 2))
         Assert.Equal("rock\01 song.mp3", FileHelpers.GetSuffixAfterNthFromEnd(path, 2))
+        Assert.True(FileHelpers.IsImageExtension("C:\music\cover.JPG"))
+        Assert.True(FileHelpers.IsImageExtension(".png"))
+        Assert.False(FileHelpers.IsImageExtension(path))
     End Sub
 
     <Fact>
-    Public Sub J44_FormatSecondsAsTimeShowsHoursOnlyWhenSet()
+    Public Sub J44_FormatSecondsAsTimeShowsHoursOnlyWhenSetAndParsesBack()
         Assert.Equal("01/02/05", FileHelpers.FormatSecondsAsTime(3725, "/"))
         Assert.Equal("01/05", FileHelpers.FormatSecondsAsTime(65, ""))
+        Assert.Equal(3725, FileHelpers.ParseTimeToSeconds("01/02/05"))
+        Assert.Equal(65, FileHelpers.ParseTimeToSeconds("01/05"))
         Assert.Equal("00:05", FileHelpers.FormatSecondsAsTime(5, ":"))
         Assert.Equal("00", FileHelpers.FormatSecondsAsTime(-1, ":"))
     End Sub
 
     <Fact>
-    Public Sub J44_FindColumnIndexByTagWarnsOfAMissingColumn()
+    Public Sub J44_FindColumnIndexByTagWarnsOfAMissingColumnAndAnEmptyListFindsNoItems()
         Using list As New ListView
+            Assert.Equal(0, FileHelpers.FindAllListItems(list, "a", False, False).Count)
             list.Columns.Add(New ColumnHeader With {.Tag = "39329848"})
             Assert.Equal(0, FileHelpers.FindColumnIndexByTag(list, "39329848"))
             Dim seen = Answering(Sub() Assert.Equal(-1, FileHelpers.FindColumnIndexByTag(list, "x")), Sub(d) d.Close())
