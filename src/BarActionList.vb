@@ -463,6 +463,7 @@ Friend NotInheritable Class BarActionList
         End If
         ' Runs whether or not the dialog was accepted.
         _ProgBar.Refresh()
+        ChangeCorners.Dispose()
     End Sub
 
     ' Private sub to set the component's properties

@@ -35,6 +35,7 @@ Friend NotInheritable Class DashedOutlineDesigner
                         ' The rotation is about the origin and changes the path itself, before the
                         ' shape transform is applied.
                         shape.Path.Transform(rotation)
+                        rotation.Dispose()
                     End If
                     g.Transform = Me.targetControl.GetShapeTransform(shape)
                     g.DrawPath(outlinePen, shape.Path)

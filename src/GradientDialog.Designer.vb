@@ -141,7 +141,7 @@ Partial Class GradientDialog
         Me.FocalXLabel.Name = "lblFx"
         Me.FocalXLabel.Size = New System.Drawing.Size(37, 17)
         Me.FocalXLabel.TabIndex = 5
-        Me.FocalXLabel.Text = "Fy"
+        Me.FocalXLabel.Text = "Fx"
         Me.FocalXLabel.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'CenterXLabel

@@ -125,7 +125,7 @@ Partial Class dlgFileOverwriteConfirm
         Me.tlPnlSingleFileButtons.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle)
         Me.tlPnlSingleFileButtons.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 23.0!))
         Me.tlPnlSingleFileButtons.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 23.0!))
-        Me.tlPnlSingleFileButtons.Controls.Add(Me.btnNo, 0, 0)
+        Me.tlPnlSingleFileButtons.Controls.Add(Me.btnNo, 1, 0)
         Me.tlPnlSingleFileButtons.Controls.Add(Me.btnYes, 0, 0)
         Me.tlPnlSingleFileButtons.Location = New System.Drawing.Point(14, 103)
         Me.tlPnlSingleFileButtons.Name = "tlPnlSingleFileButtons"

@@ -315,7 +315,8 @@ Partial Public Class frmAbout
 						' intLevel counts the current nesting depth and is restored after each
 						' call returns.
 						intLevel = intLevel + 1
-						findFilename = FileFind(Foundlocations, lookDir & ResourceStringReader.ResolveString(39322866) & CallByName(Foundlocations, ResourceStringReader.ResolveString(39326819), CallType.Get), lookFile, booExact)
+						Dim subFilename As String = FileFind(Foundlocations, lookDir & ResourceStringReader.ResolveString(39322866) & CallByName(Foundlocations, ResourceStringReader.ResolveString(39326819), CallType.Get), lookFile, booExact)
+						If Len(subFilename) > 0 Then findFilename = subFilename
 						intLevel = intLevel - 1
 						' Checked after every subfolder so a stop request ends the walk at each
 						' level on the way back up.

@@ -152,6 +152,8 @@ Public Class frmAppMessage
             If PrintDialogAppMessage.ShowDialog = Windows.Forms.DialogResult.Cancel Then
                 Exit Sub
             End If
+            ' The dialog's new settings hold the user's choice; the document prints with them.
+            PrintDocumentAppMessage.PrinterSettings = PrintDialogAppMessage.PrinterSettings
 
             PageSetupDialogAppMessage.PageSettings = PrintDocumentAppMessage.DefaultPageSettings
 
@@ -179,5 +181,7 @@ Public Class frmAppMessage
         ' Only the plain text is printed, without RTF formatting. Because HasMorePages is never
         ' set, one page is printed.
         e.Graphics.DrawString(rtbAppMessage.Text, objFont, Brushes.Black, rctPrtArea)
+        objPrtFont.Dispose()
+        objFont.Dispose()
     End Sub
 End Class

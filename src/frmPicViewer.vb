@@ -9,6 +9,8 @@ Public Class frmPicViewer
         End Get
         Set(ByVal value As String)
             _fullFileName = value
+            ' A hidden viewer shown again runs neither Load nor Shown, so the name is shown here.
+            Me.tsslStatus.Text = FileHelpers.GetSuffixAfterLastDot(value)
         End Set
     End Property
 
@@ -43,10 +45,13 @@ Public Class frmPicViewer
     End Sub
 
     Private Sub frmPicViewer_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        AppConfig.WindowSettings.ImageSizeLeft = Me.Left
-        AppConfig.WindowSettings.ImageSizeTop = Me.Top
-        AppConfig.WindowSettings.ImageSizeWidth = Me.Width
-        AppConfig.WindowSettings.ImageSizeHeight = Me.Height
+        ' A minimized window's position lies off the screen, so it is not kept.
+        If Me.WindowState <> FormWindowState.Minimized Then
+            AppConfig.WindowSettings.ImageSizeLeft = Me.Left
+            AppConfig.WindowSettings.ImageSizeTop = Me.Top
+            AppConfig.WindowSettings.ImageSizeWidth = Me.Width
+            AppConfig.WindowSettings.ImageSizeHeight = Me.Height
+        End If
         Me.Hide()
         PictureBox1.Image = Nothing
 
@@ -54,9 +59,10 @@ Public Class frmPicViewer
         MyHelpers.GetFormsInstance().frmMain.GetImageThumbnailMenu().Checked = False
         MyHelpers.GetFormsInstance().frmMain.m_booShowPicPreview = False
 
-        ' Cancelling the close keeps this instance alive so it can be shown again; the window is
-        ' only hidden, and the image is released before that.
-        e.Cancel = True
+        ' Cancelling the user's close keeps this instance alive so it can be shown again; the
+        ' window is only hidden, and the image is released before that. Any other close, such as
+        ' the program ending or Windows shutting down, goes ahead.
+        e.Cancel = (e.CloseReason = CloseReason.UserClosing)
     End Sub
 
     Private Sub radImageAutoSize_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles radImageAutoSize.CheckedChanged

@@ -67,8 +67,8 @@ Public Class frmRenameExt
     End Sub
 
     Private Sub btnGo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnGo.Click
-        ' Text of only spaces passes this check, and Trim then leaves NewFileExt empty.
-        If txtNewFilename.Text.Length = 0 Then
+        ' Text of only spaces counts as empty.
+        If Trim(txtNewFilename.Text).Length = 0 Then
             MsgBox("Must select an action type")
         Else
             pNewFileExt = Trim(txtNewFilename.Text)

@@ -145,7 +145,7 @@ Public Class frmRenameFile
     End Sub
 
     Private Sub btnGo_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles btnGo.Click
-        If txtNewFilename.Text.Length = 0 Then
+        If Trim(txtNewFilename.Text).Length = 0 Then
             MsgBox("Invalid Length. Please go back and enter a valid name.", MsgBoxStyle.OkOnly)
         Else
             strNewFilename = Trim(txtNewFilename.Text)

@@ -65,7 +65,7 @@ Public Class frmRenameSingleFile
     End Sub
 
     Private Sub btnGo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnGo.Click
-        If txtNewFilename.Text.Length = 0 Then
+        If Trim(txtNewFilename.Text).Length = 0 Then
             MsgBox("Please type in a new name for the file!")
         Else
             ' Leading and trailing spaces are dropped from the stored name.

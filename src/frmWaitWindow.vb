@@ -26,6 +26,7 @@ Public Class frmWaitWindow
 	Private Sub btnSignalCancel_Click(ByVal sender As _
 	 Object, ByVal e As _
 	 EventArgs) Handles btnSignalCancel.Click
+		Me.m_booSignalCancel = True
 		Me.Close
 	End Sub
 	Private Sub frmWaitWindow_Load(ByVal sender As _

@@ -150,6 +150,10 @@ Public Class ScreenTests
                                                                                                 d.Close()
                                                                                             End Sub))
         Assert.Single(seen)
+        Using waiting As New frmWaitWindow With {.m_booShowCancel = True}
+            Answering(Sub() waiting.ShowDialog(), Sub(d) CType(d, frmWaitWindow).btnSignalCancel.PerformClick())
+            Assert.True(waiting.m_booSignalCancel)
+        End Using
     End Sub
 
     <Fact>

@@ -191,6 +191,11 @@ Public Class TreeListTests
         frm.GetPreviewForm().Close()
         Assert.False(frm.GetPreviewForm().Visible)
         Assert.False(frm.ImageThumbnailMenu.Checked)
+        ' Only the user's close is turned into hiding: the program's end closes the viewer.
+        frm.ViewImagePreviewerItem.PerformClick()
+        Dim ending As New System.ComponentModel.CancelEventArgs
+        Application.Exit(ending)
+        Assert.False(ending.Cancel)
     End Sub
 
     <Fact>
