@@ -100,9 +100,6 @@ Partial Public Class frmMainForm
 
                 End Select
 
-                'update file list regardless of whether file is renamed or not
-                lvItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329893))).Text = ResourceStringReader.ResolveString(39339361)
-
                 'flag dirt to update title text
                 booFileListDirtyFlag = True
 
@@ -233,22 +230,25 @@ Partial Public Class frmMainForm
                 Dim strHolder As String = String.Empty
 
                 ' Scans the name from its last character back to the separator. When the separator
-                ' is found, strHolder is replaced by the text after it, and intCount is left on
-                ' the separator's position. For a 10-character name with the separator at position
-                ' 6, strHolder gets the last 4 characters and intCount is 6.
+                ' is found, strHolder is replaced by the separator and the text after it, and
+                ' intCount is left on the separator's position. For a 10-character name with the
+                ' separator at position 6, strHolder gets the separator and the last 4 characters
+                ' and intCount is 6.
                 intCount = Len(strCurrentFileName)
 
                 ' Characters collected before the separator is reached are thrown away when it is
-                ' found. If it is never found, the loop ends with intCount at 0.
+                ' found. If it is never found, the name has no extension: strHolder is emptied and
+                ' intCount set just past the name's end.
                 While intCount >= 1
                     strHolder = strHolder & Mid(strCurrentFileName, intCount, 1)
                     If Mid(strCurrentFileName, intCount, 1) = ResourceStringReader.ResolveString(39322432) Then
-                        strHolder = Microsoft.VisualBasic.Right(strCurrentFileName, (Len(strCurrentFileName) - intCount))
+                        strHolder = ResourceStringReader.ResolveString(39322432) & Microsoft.VisualBasic.Right(strCurrentFileName, (Len(strCurrentFileName) - intCount))
                         Exit While
                     End If
                     intCount = intCount - 1
 
                 End While
+                If intCount = 0 Then strHolder = String.Empty : intCount = Len(strCurrentFileName) + 1
 
                 'Find the suffix or prefix
                 If booAdd Then
@@ -256,17 +256,17 @@ Partial Public Class frmMainForm
                     If Len(strStartChar) > 0 Then
                         ' The new text replaces the original name. Only the part after the
                         ' separator is kept.
-                        strNewName = strStartChar & strChartoAdd & strPadding & ResourceStringReader.ResolveString(39322432) & strHolder
+                        strNewName = strStartChar & strChartoAdd & strPadding & strHolder
                     Else
                         ' Left with intCount - 1 keeps the name up to, but not including, the
                         ' separator. In the example above that is the first 5 characters.
-                        strNewName = Microsoft.VisualBasic.Left(strCurrentFileName, intCount - 1) & strChartoAdd & strPadding & ResourceStringReader.ResolveString(39322432) & strHolder
+                        strNewName = Microsoft.VisualBasic.Left(strCurrentFileName, intCount - 1) & strChartoAdd & strPadding & strHolder
                     End If
 
                 Else
 
                     If Len(strStartChar) > 0 Then
-                        strNewName = strPadding & strChartoAdd & strStartChar & ResourceStringReader.ResolveString(39322432) & strHolder
+                        strNewName = strPadding & strChartoAdd & strStartChar & strHolder
                     Else
                         ' The whole current name follows the padding, so the extension stays as it
                         ' was without being split off.

@@ -243,6 +243,7 @@ Partial Public Class frmMainForm
         Else
             GetImageThumbnailMenu().Checked = False
             IsListLoaded = False
+            If GetPictureBox50().Image IsNot Nothing Then GetPictureBox50().Image.Dispose()
             GetPictureBox50().Image = Nothing
         End If
         ' Focus goes back to the list so keyboard navigation continues after the menu click.

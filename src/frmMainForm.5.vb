@@ -129,6 +129,7 @@ Partial Public Class frmMainForm
                                     fiSource.CopyTo(strFullFileName & "\" & MakeUniqueFileName(strFullFileName, strFileName))
                                     blnFileSourceDeleted = True
                                 End If
+                                dlgOverwriteConfirm.Dispose()
                             ElseIf blnOverwriteAll Then
                                 blnFileCopySkipped = True
                             ElseIf blnSkipAll Then
@@ -254,6 +255,7 @@ iCont3:
             fpwMoveProgress.Show()
             fpwMoveProgress.BringToFront()
             Application.DoEvents()
+            GetFileListView().BeginUpdate()
             For Each objItem In GetFileListView().SelectedItems
 
                 If objItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329814))).Text = ResourceStringReader.ResolveString(39329711) Then
@@ -299,6 +301,7 @@ iCont3:
                                     fiSource.MoveTo(strFullFileName & "\" & MakeUniqueFileName(strFullFileName, strFileName))
                                     blnFileSourceDeleted = True
                                 End If
+                                dlgOverwriteConfirm.Dispose()
                             ElseIf blnOverwriteAll Then
                                 blnFileMoveSkipped = True
                             ElseIf blnSkipAll Then
@@ -346,15 +349,14 @@ iCont3:
             Dim objCurItem As ListViewItem
 
             ' Folder rows are those whose type matches ResolveString(39323611). GetFiles() looks
-            ' only at the top level, so a folder holding only subfolders is also removed. A path
-            ' that no longer exists makes GetFiles throw outside any Try, and the exception leaves
-            ' this method.
+            ' only at the top level, so a folder holding only subfolders is also removed, and so is
+            ' a folder that no longer exists.
             For Each objCurItem In GetFileListView().Items
                 strItemType = objCurItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329814))).Text
                 If strItemType = ResourceStringReader.ResolveString(39323611) Then
                     Dim strFullPath As String = objCurItem.SubItems(GetColumnHeader1().Index).Text
                     Dim dirScan As New System.IO.DirectoryInfo(strFullPath)
-                    If dirScan.GetFiles().Length = 0 Then
+                    If Not dirScan.Exists OrElse dirScan.GetFiles().Length = 0 Then
                         objCurItem.Remove()
                     End If
                 End If

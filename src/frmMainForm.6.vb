@@ -295,6 +295,10 @@ theend:
     End Sub
 
     Private Sub OpenSelectedFileItem(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItem49.Click
+        If GetFileListView().SelectedItems.Count = 0 Then
+            MsgBox(ResourceStringReader.ResolveString(39339106))
+            Return
+        End If
         'Make sure that we have a file listview item.
         If GetFileListView().SelectedItems(0).SubItems(GetTypeColumnHeader().Index).Text <> ResourceStringReader.ResolveString(39329711) Then Return
 
@@ -380,6 +384,7 @@ theend:
             frmProg.Show()
             frmProg.BringToFront()
             Application.DoEvents()
+            GetFileListView().BeginUpdate()
 
             For Each lviItem As ListViewItem In GetFileListView().SelectedItems
                 If lviItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329814))).Text = ResourceStringReader.ResolveString(39329711) Then
@@ -433,6 +438,7 @@ theend:
                                     fiSource.MoveTo(strDestDir & ResourceStringReader.ResolveString(39322866) & MakeUniqueFileName(strDestDir, strFileName))
                                     blnRenamed = True
                                 End If
+                                dlgConfirm.Dispose()
                             ElseIf blnSkipAll Then
                                 blnSkipped = True
                             ElseIf blnReplaceAll Then
@@ -468,14 +474,15 @@ theend:
                 Application.DoEvents()
             Next
 
-            ' A folder row is dropped when its directory has no files directly inside it. GetFiles
-            ' does not look into subfolders, so a folder holding only subfolders is dropped too.
+            ' A folder row is dropped when its directory has no files directly inside it or is
+            ' gone. GetFiles does not look into subfolders, so a folder holding only subfolders is
+            ' dropped too.
             For Each lviDir As ListViewItem In GetFileListView().Items
                 Dim strType As String = lviDir.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329814))).Text
                 If strType = ResourceStringReader.ResolveString(39323611) Then
                     Dim strDirPath As String = lviDir.SubItems(GetColumnHeader1().Index).Text
                     Dim diDir As New DirectoryInfo(strDirPath)
-                    If diDir.GetFiles().Length = 0 Then
+                    If Not diDir.Exists OrElse diDir.GetFiles().Length = 0 Then
                         lviDir.Remove()
                     End If
                 End If
@@ -544,7 +551,9 @@ theend:
                     SubDir.Delete()
                     PendingCount = PendingCount + 1
                 Catch Excp As Exception
-                    ' A failed delete propagates to the caller and ends the whole walk.
+                    ' A failed delete propagates to the caller and ends the whole walk; the
+                    ' counters start again from zero for the next run.
+                    RecentCount = 0 : PendingCount = 0
                     Throw Excp
 
                 End Try

@@ -102,14 +102,14 @@ Partial Public Class frmMainForm
                         strCopiedFilePath = GetFolderBrowserDialog().SelectedPath
                         strCopiedFileName = strCopiedFilePath & ResourceStringReader.ResolveString(39322866) & strOrgFileName
 
-                        ' Recreates the source folder structure under the chosen folder and
-                        ' returns the folder the file goes into. Every existence check and copy
-                        ' below uses this folder, not the bare selected path.
-                        Dim strDestFolder As String = FileHelpers.CreateDirectoryPath(GetFolderBrowserDialog().SelectedPath, strOrgFilePath, False)
-
                         frmProgress1.UpdateStatus(ResourceStringReader.ResolveString(39333898) & strOrgFileName & ResourceStringReader.ResolveString(39333913))
 
                         Try
+                            ' Recreates the source folder structure under the chosen folder and
+                            ' returns the folder the file goes into. Every existence check and copy
+                            ' below uses this folder, not the bare selected path. A folder that
+                            ' can't be made is reported for this file only.
+                            Dim strDestFolder As String = FileHelpers.CreateDirectoryPath(GetFolderBrowserDialog().SelectedPath, strOrgFilePath, False)
                             Dim bDefaultOper As Boolean = False
                             Dim bSkipOper As Boolean = False
                             Dim bOverwriteOper As Boolean = False
@@ -165,6 +165,7 @@ Partial Public Class frmMainForm
                                             oCurrFileInfo.CopyTo(strDestFolder & ResourceStringReader.ResolveString(39322866) & MakeUniqueFileName(strDestFolder, strOrgFileName))
                                             bAppendOper = True
                                     End Select
+                                    dfoc.Dispose()
                                 Else
                                     If booSetSKip Then
                                         bSkipOper = True
@@ -350,7 +351,7 @@ Partial Public Class frmMainForm
                 ' GetFiles looks only at the top level, so a directory holding only subfolders
                 ' also counts as empty here. Only the list entry is removed; the directory stays
                 ' on disk.
-                If (oCurrDirInfo.GetFiles.Length = 0) Then
+                If (Not oCurrDirInfo.Exists OrElse oCurrDirInfo.GetFiles.Length = 0) Then
                     ' If no files exist any more, then remove the directory entry
                     TempLstFiles_ListViewItemDel.Remove()
                 End If
@@ -502,6 +503,7 @@ Partial Public Class frmMainForm
         GetFileListView().BeginUpdate()
 
         Dim intProgress As Integer
+        Dim intMoved As Integer
 
         ' Declared As Object, so SubItems and Remove are late-bound calls.
         Dim objItem As Object
@@ -516,7 +518,7 @@ Partial Public Class frmMainForm
 
                 Try
                     ' Release the preview image of the file
-                    If GetPreviewForm().FullFileName = strOrgFileName Then
+                    If GetPreviewForm().FullFileName = CStr(objItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text) Then
                         GetPreviewForm().GetPictureBox50().Image = Nothing
                     End If
 
@@ -528,6 +530,7 @@ Partial Public Class frmMainForm
                     oCurrFileInfo.MoveTo(strTargetFolder & ResourceStringReader.ResolveString(39322866) & strOrgFileName)
                     ' The list entry goes only after the move succeeds.
                     objItem.Remove()
+                    intMoved += 1
                 Catch ex As Exception
                     MsgBox(ResourceStringReader.ResolveString(39338002) & strOrgFileName & ResourceStringReader.ResolveString(39325761) & ex.Message)
                 End Try
@@ -535,8 +538,8 @@ Partial Public Class frmMainForm
                 ' Update progress
                 intProgress = intProgress + 1
                 ' intProgress counts every file item attempted, failed moves included. It never
-                ' exceeds the selected count set as Maximum, so Value stays in range. It also
-                ' feeds the final status count.
+                ' exceeds the selected count set as Maximum, so Value stays in range. The final
+                ' status counts only the files moved.
                 GetMainProgressBar().Value = intProgress
             End If
             Application.DoEvents()
@@ -548,7 +551,7 @@ Partial Public Class frmMainForm
         Me.Cursor = Cursors.Arrow
         GetMainProgressBar().Value = 0
         GetMainProgressBar().Visible = False
-        GetStatusBar().Text = ResourceStringReader.ResolveString(39338031) & Trim(Str(intProgress)) & ResourceStringReader.ResolveString(39334056)
+        GetStatusBar().Text = ResourceStringReader.ResolveString(39338031) & Trim(Str(intMoved)) & ResourceStringReader.ResolveString(39334056)
         Application.DoEvents()
 
     End Sub

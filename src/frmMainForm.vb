@@ -287,13 +287,13 @@ Partial Public Class frmMainForm
 
 #Region "Native Methods"
 
-    Private Declare Ansi Sub keybd_event Lib "user32.dll" (ByVal bVk As Byte, ByVal bScan As Byte, ByVal dwFlags As Long, ByVal dwExtraInfo As Long)
+    Private Declare Ansi Sub keybd_event Lib "user32.dll" (ByVal bVk As Byte, ByVal bScan As Byte, ByVal dwFlags As Integer, ByVal dwExtraInfo As IntPtr)
 
     ''' <summary>
     ''' A negative result means the key is down at the moment of the call, since the high bit of
     ''' the result is set then.
     ''' </summary>
-    Public Declare Ansi Function GetAsyncKeyState Lib "user32" (ByVal vKey As Long) As Integer
+    Public Declare Ansi Function GetAsyncKeyState Lib "user32" (ByVal vKey As Integer) As Short
 
 #End Region
 

@@ -120,6 +120,23 @@ Public Class FileOperationTests
         Assert.True(IO.File.Exists(dest & "39322866a.txt"))
     End Sub
 
+    ''' <summary>
+    ''' A file in the chosen folder where a folder is to be made fails that copy alone.
+    ''' </summary>
+    <Fact>
+    Public Sub J14_AFolderThatCantBeMadeFailsOnlyItsFile()
+        Dim dir As String = AddFiles(frm, "a.txt")
+        IO.Directory.CreateDirectory(IO.Path.Combine(dir, "sub"))
+        IO.File.WriteAllText(IO.Path.Combine(dir, "sub", "b.txt"), "b")
+        frm.AddFileListItem(False, dir, dir & "\sub\b.txt", False, True)
+        IO.File.WriteAllText(IO.Path.Combine(dest, "sub"), "")
+        Dim seen = Run(Sub() frm.CopyFilesToReplicatedFoldersMenu.PerformClick())
+        Assert.Contains(seen, Function(s) s.Contains("b.txt"))
+        Assert.True(IO.File.Exists(dest & "39322866a.txt"))
+        Assert.Empty(Application.OpenForms.OfType(Of frmProgress)())
+        Assert.Equal(Cursors.Arrow, frm.Cursor)
+    End Sub
+
     <Fact>
     Public Sub J15_MoveIntoOneFolder()
         Dim dir As String = AddFiles(frm, "a.txt", "b.txt")
@@ -185,6 +202,20 @@ Public Class FileOperationTests
         Run(Sub() frm.Button33.PerformClick())
         Assert.Empty(Files(dir))
         Assert.Equal(0, frm.GetFileListView().Items.Count)
+    End Sub
+
+    <Fact>
+    Public Sub J19_QuarantineReleasesTheViewersImageOfTheFile()
+        AppConfig.UiSettings.DestinationFolder = dest
+        Dim dir As String = AddFiles(frm, "a.png")
+        Using bmp As New Bitmap(4, 4)
+            bmp.Save(IO.Path.Combine(dir, "a.png"), Imaging.ImageFormat.Png)
+        End Using
+        frm.GetFileListView().Items(0).Focused = True
+        frm.ViewImagePreviewerItem.PerformClick()
+        Assert.NotNull(frm.GetPreviewForm().GetPictureBox50().Image)
+        Run(Sub() frm.Button33.PerformClick())
+        Assert.Null(frm.GetPreviewForm().GetPictureBox50().Image)
     End Sub
 
 End Class

@@ -82,13 +82,19 @@ Public Class RenameTests
 
     <Fact>
     Public Sub J23_NumberWithTheMaskDialog()
-        Dim dir As String = AddFiles(frm, "a.txt", "b.txt")
+        ' The number pattern is hidden too, so files of one folder would all get one name: the
+        ' second file is in a folder of its own.
+        Dim dir As String = AddFiles(frm, "a.txt")
+        Dim other As String = NewFolder()
+        IO.File.WriteAllText(IO.Path.Combine(other, "b.txt"), "b")
+        frm.AddFileListItem(False, other, other & "\b.txt", False, True)
         Dim seen = Run(Sub() frm.MenuItem25.PerformClick(), Answer(Of frmRenameFile)(Sub(d)
                                                                                           d.txtNewFilename.Text = "name"
                                                                                           d.btnGo.PerformClick()
                                                                                       End Sub))
         Assert.Single(seen)
         Assert.Empty(Files(dir))
+        Assert.Empty(Files(other))
         Assert.StartsWith("name", Cell(frm, 0, 39330094).Replace("3933812039337867", ""))
     End Sub
 
@@ -112,6 +118,10 @@ Public Class RenameTests
         frm.TextBox40.Text = "-"
         Run(Sub() frm.Button20.PerformClick())
         Assert.True(IO.File.Exists(dir & Sep & "39338120" & "393232793932327939323279" & "39337867" & "-a.txt"))
+        ' The append button puts them after the whole of a name with no extension to split off.
+        dir = AddFiles(frm, "b.txt")
+        Run(Sub() frm.Button41.PerformClick())
+        Assert.True(IO.File.Exists(dir & Sep & "b.txt-" & "39338120" & "393232793932327939323279" & "39337867"))
     End Sub
 
     <Fact>
@@ -131,6 +141,8 @@ Public Class RenameTests
     Public Sub J24_ParentFolderNeedsASelection()
         AddFiles(frm)
         Dim seen = Run(Sub() frm.Button48.PerformClick())
+        Assert.Equal({"MessageBoxForm:PowerFileRenamer|39339106"}, seen)
+        seen = Run(Sub() frm.MenuItem49.PerformClick())
         Assert.Equal({"MessageBoxForm:PowerFileRenamer|39339106"}, seen)
     End Sub
 
