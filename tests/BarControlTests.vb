@@ -13,7 +13,7 @@ Public Class BarControlTests
     End Function
 
     <Fact>
-    Public Sub J42_ProgressWindowFillsTheBarAndShowsThePercent()
+    Public Sub ProgressWindowFillsTheBarAndShowsThePercent()
         Using progress As New frmProgress
             progress.Maximum = 4
             progress.Show()
@@ -29,7 +29,7 @@ Public Class BarControlTests
     End Sub
 
     <Fact>
-    Public Sub J42_CancelIsRecordedAndConfirmed()
+    Public Sub CancelIsRecordedAndConfirmed()
         Using progress As New frmProgress
             progress.Show()
             progress.btnCancel.PerformClick()
@@ -45,7 +45,7 @@ Public Class BarControlTests
     <InlineData("GradientLinear")>
     <InlineData("GradientPath")>
     <InlineData("Texture")>
-    Public Sub J42_EachFillKindPaintsTheFilledPart(ByVal fill As String)
+    Public Sub EachFillKindPaintsTheFilledPart(ByVal fill As String)
         Using bar As New BarControl With {.Width = 100, .Height = 20, .Value = 50, .FillStyle = CType([Enum].Parse(GetType(BarControl.FillKind), fill), BarControl.FillKind), .EndColor = Color.Red, .HatchBackColor = Color.Red, .StartColor = Color.White, .ShowBorder = False}
             bar.BackgroundImage = New Bitmap(4, 4)
             Using g = Graphics.FromImage(bar.BackgroundImage)
@@ -59,7 +59,7 @@ Public Class BarControlTests
     End Sub
 
     <Fact>
-    Public Sub J42_LabelFormats()
+    Public Sub LabelFormats()
         Using bar As New BarControl With {.Value = 30, .FormatText = "Copying"}
             bar.LabelFormat = BarControl.LabelFormatKind.FormatStrTextPerc
             Assert.Equal("Copying 30%", bar.GetLabelText())
@@ -71,7 +71,7 @@ Public Class BarControlTests
     End Sub
 
     <Fact>
-    Public Sub J43_DesignerActionListAndCornerEditorWithoutAHost()
+    Public Sub DesignerActionListAndCornerEditorWithoutAHost()
         Using bar As New BarControl With {.Width = 400, .Height = 40, .Spacing = 2}
             bar.Corners = New ProgBar.CornersProperty(4, 4, 4, 4)
             ' Mono's designer can't be disposed without a host, so it is left to the collector.
@@ -93,7 +93,7 @@ Public Class BarControlTests
     End Sub
 
     <Fact>
-    Public Sub J43_GradientDialogSetsCentreAndFocusAndCancelRestores()
+    Public Sub GradientDialogSetsCentreAndFocusAndCancelRestores()
         Using dlg As New GradientDialog
             Answering(Sub() dlg.ShowDialog(), Sub(d)
                                                   dlg.FocalXTrackBar.Value = 250
@@ -106,7 +106,7 @@ Public Class BarControlTests
     End Sub
 
     <Fact>
-    Public Sub J43_CornersTextTakesTheCornersInConstructorOrder()
+    Public Sub CornersTextTakesTheCornersInConstructorOrder()
         Dim converter As New VerticalPaddingConverter
         Dim corners = CType(converter.ConvertFrom(Nothing, Nothing, "1" & "39323628" & "2" & "39323628" & "3" & "39323628" & "4"), ProgBar.CornersProperty)
         Assert.Equal({1S, 2S, 3S, 4S}, {corners.BottomLeft, corners.BottomRight, corners.TopLeft, corners.TopRight})

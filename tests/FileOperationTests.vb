@@ -38,7 +38,7 @@ Public Class FileOperationTests
     End Function
 
     <Fact>
-    Public Sub J13_CopyIntoOneFolder()
+    Public Sub CopyIntoOneFolder()
         Dim dir As String = AddFiles(frm, "a.txt", "b.txt")
         Run(Sub() frm.CopyFilesToSingleFolderMenu.PerformClick())
         Assert.Equal({"a.txt", "b.txt"}, Files(dest))
@@ -48,7 +48,7 @@ Public Class FileOperationTests
     End Sub
 
     <Fact>
-    Public Sub J13_CopyFromTheCopyButtonsMenu()
+    Public Sub CopyFromTheCopyButtonsMenu()
         AddFiles(frm, "a.txt")
         frm.Button32.PerformClick()
         Assert.True(frm.CopyFilesContextMenu.Visible)
@@ -58,7 +58,7 @@ Public Class FileOperationTests
     End Sub
 
     <Fact>
-    Public Sub J13_NothingSelected()
+    Public Sub CopyWithNothingSelectedSaysSo()
         AddFiles(frm)
         Dim seen = Run(Sub() frm.CopyFilesToSingleFolderMenu.PerformClick())
         Assert.Equal({"MessageBoxForm:PowerFileRenamer|No files selected"}, seen)
@@ -69,7 +69,7 @@ Public Class FileOperationTests
     <InlineData("Do not", "old", "Copied 0 files")>
     <InlineData("Yes to All", "new", "Copied 1 files")>
     <InlineData("No to All", "old", "Copied 0 files")>
-    Public Sub J13_EachOverwriteAnswer(ByVal button As String, ByVal expected As String, ByVal status As String)
+    Public Sub CopyFollowsEachOverwriteAnswer(ByVal button As String, ByVal expected As String, ByVal status As String)
         Dim dir As String = AddFiles(frm, "a.txt")
         IO.File.WriteAllText(IO.Path.Combine(dir, "a.txt"), "new")
         IO.File.WriteAllText(IO.Path.Combine(dest, "a.txt"), "old")
@@ -85,7 +85,7 @@ Public Class FileOperationTests
     ''' message, leaving the target as it was.
     ''' </summary>
     <Fact>
-    Public Sub J13_MakeCopyLooksUpTheNameUnderTheSeparatorsId()
+    Public Sub MakeCopyLooksUpTheNameUnderTheSeparatorsId()
         Dim dir As String = AddFiles(frm, "a.txt")
         IO.File.WriteAllText(IO.Path.Combine(dest, "a.txt"), "old")
         Dim seen = Run(Sub() frm.CopyFilesToSingleFolderMenu.PerformClick(), "Make Copy")
@@ -102,7 +102,7 @@ Public Class FileOperationTests
     End Sub
 
     <Fact>
-    Public Sub J13_CancelInTheProgressDialogStopsAfterTheFile()
+    Public Sub CancelInTheProgressDialogStopsAfterTheFile()
         Dim dir As String = AddFiles(frm, "a.txt", "b.txt")
         IO.File.WriteAllText(IO.Path.Combine(dest, "a.txt"), "old")
         Dim seen = Run(Sub() frm.CopyFilesToSingleFolderMenu.PerformClick(), "Do not", Sub(d)
@@ -113,7 +113,7 @@ Public Class FileOperationTests
     End Sub
 
     <Fact>
-    Public Sub J14_CopyRecreatingTheFolders()
+    Public Sub CopyRecreatingTheFolders()
         Dim dir As String = AddFiles(frm, "a.txt")
         Run(Sub() frm.CopyFilesToReplicatedFoldersMenu.PerformClick())
         Assert.Equal({"a.txt"}, Files(dir))
@@ -124,7 +124,7 @@ Public Class FileOperationTests
     ''' A file in the chosen folder where a folder is to be made fails that copy alone.
     ''' </summary>
     <Fact>
-    Public Sub J14_AFolderThatCantBeMadeFailsOnlyItsFile()
+    Public Sub AFolderThatCantBeMadeFailsOnlyItsFile()
         Dim dir As String = AddFiles(frm, "a.txt")
         IO.Directory.CreateDirectory(IO.Path.Combine(dir, "sub"))
         IO.File.WriteAllText(IO.Path.Combine(dir, "sub", "b.txt"), "b")
@@ -138,7 +138,7 @@ Public Class FileOperationTests
     End Sub
 
     <Fact>
-    Public Sub J15_MoveIntoOneFolder()
+    Public Sub MoveIntoOneFolder()
         Dim dir As String = AddFiles(frm, "a.txt", "b.txt")
         Run(Sub() frm.MenuItem54.PerformClick())
         Assert.Equal({"a.txt", "b.txt"}, Files(dest))
@@ -147,7 +147,7 @@ Public Class FileOperationTests
     End Sub
 
     <Fact>
-    Public Sub J15_MoveReplacingRemovesTheRowOnce()
+    Public Sub MoveReplacingRemovesTheRowOnce()
         Dim dir As String = AddFiles(frm, "a.txt", "b.txt")
         IO.File.WriteAllText(IO.Path.Combine(dest, "a.txt"), "old")
         Run(Sub() frm.MenuItem54.PerformClick(), "Replace")
@@ -157,7 +157,7 @@ Public Class FileOperationTests
     End Sub
 
     <Fact>
-    Public Sub J16_MoveRecreatingTheFolders()
+    Public Sub MoveRecreatingTheFolders()
         Dim dir As String = AddFiles(frm, "a.txt")
         Run(Sub() frm.MenuItem55.PerformClick())
         Assert.Empty(Files(dir))
@@ -165,7 +165,7 @@ Public Class FileOperationTests
     End Sub
 
     <Fact>
-    Public Sub J17_DeleteSelectedFilesAfterConfirming()
+    Public Sub DeleteSelectedFilesAfterConfirming()
         Dim dir As String = AddFiles(frm, "a.txt", "b.txt")
         Dim seen = Run(Sub() frm.MenuItem22.PerformClick())
         Assert.Single(seen)
@@ -174,7 +174,7 @@ Public Class FileOperationTests
     End Sub
 
     <Fact>
-    Public Sub J18_SetTheQuarantineFolderWhenNoneIsSet()
+    Public Sub SetTheQuarantineFolderWhenNoneIsSet()
         Dim seen = Run(Sub() frm.SetQuarantineFolderMenu.PerformClick(), first:=Sub(d)
                                                                                     If TypeOf d Is dlgYesNoConfirm Then CType(d, dlgYesNoConfirm).OK_Button.PerformClick()
                                                                                 End Sub)
@@ -183,7 +183,7 @@ Public Class FileOperationTests
     End Sub
 
     <Fact>
-    Public Sub J18_DontAskAgainWithoutAFolderGivesAdvice()
+    Public Sub DontAskAgainWithoutAFolderGivesAdvice()
         Dim seen = Run(Sub() frm.SetQuarantineFolderMenu.PerformClick(), first:=Sub(d)
                                                                                     If TypeOf d Is dlgYesNoConfirm Then
                                                                                         CType(d, dlgYesNoConfirm).chkDontAskAgain.Checked = True
@@ -196,7 +196,7 @@ Public Class FileOperationTests
     End Sub
 
     <Fact>
-    Public Sub J19_MoveTheSelectionToTheQuarantineFolder()
+    Public Sub MoveTheSelectionToTheQuarantineFolder()
         AppConfig.UiSettings.DestinationFolder = dest
         Dim dir As String = AddFiles(frm, "a.txt")
         Run(Sub() frm.Button33.PerformClick())
@@ -205,7 +205,7 @@ Public Class FileOperationTests
     End Sub
 
     <Fact>
-    Public Sub J19_QuarantineReleasesTheViewersImageOfTheFile()
+    Public Sub QuarantineReleasesTheViewersImageOfTheFile()
         AppConfig.UiSettings.DestinationFolder = dest
         Dim dir As String = AddFiles(frm, "a.png")
         Using bmp As New Bitmap(4, 4)

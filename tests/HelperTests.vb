@@ -4,7 +4,7 @@
 Public Class HelperTests
 
     <Fact>
-    Public Sub J44_FileSearcherEntersOnlyMatchingFolders()
+    Public Sub FileSearcherEntersOnlyMatchingFolders()
         Dim dir As String = NewFolder()
         IO.Directory.CreateDirectory(IO.Path.Combine(dir, "keep"))
         IO.Directory.CreateDirectory(IO.Path.Combine(dir, "skip"))
@@ -21,7 +21,7 @@ Public Class HelperTests
     End Sub
 
     <Fact>
-    Public Sub J44_FileCollectorMatchesExtensionsInSubfolders()
+    Public Sub FileCollectorMatchesExtensionsInSubfolders()
         Dim dir As String = NewFolder()
         IO.Directory.CreateDirectory(IO.Path.Combine(dir, "sub"))
         IO.File.WriteAllText(IO.Path.Combine(dir, "a.MP3"), "")
@@ -34,7 +34,7 @@ Public Class HelperTests
     End Sub
 
     <Fact>
-    Public Sub J44_PatternFilterCompilesItsPatternAndRejectsABadOne()
+    Public Sub PatternFilterCompilesItsPatternAndRejectsABadOne()
         Dim filters As New PatternCollection({New PatternFilter("^\d+ ", True, False)})
         filters.Add(New PatternFilter())
         Assert.Matches(filters.GetAt(0).GetRegex(), "01 song")
@@ -43,7 +43,7 @@ Public Class HelperTests
     End Sub
 
     <Fact>
-    Public Sub J44_StateNotifierTellsOnlyChanges()
+    Public Sub StateNotifierTellsOnlyChanges()
         Dim calls As New List(Of Boolean)
         Dim called As Boolean = False
         Dim notifier As New StateNotifier(Sub() called = True)
@@ -57,12 +57,12 @@ Public Class HelperTests
     End Sub
 
     <Fact>
-    Public Sub J44_OverlayFormatsItsFractionAsAPercent()
+    Public Sub OverlayFormatsItsFractionAsAPercent()
         Assert.Equal((12.34).ToString(), New Overlay(0.1234F, Color.Red, True).FormatOpacityPercent())
     End Sub
 
     <Fact>
-    Public Sub J44_ListViewItemSorterComparesTheColumnAndReverses()
+    Public Sub ListViewItemSorterComparesTheColumnAndReverses()
         Dim x As New ListViewItem({"1", "b"})
         Dim y As New ListViewItem({"2", "a"})
         Assert.True(New ListViewItemSorter(1, SortOrder.Ascending).Compare(x, y) > 0)
@@ -71,7 +71,7 @@ Public Class HelperTests
     End Sub
 
     <Fact>
-    Public Sub J44_StringEncryptionRoundTripsAndAWrongKeyGivesNothing()
+    Public Sub StringEncryptionRoundTripsAndAWrongKeyGivesNothing()
         Dim secret As String = StringEncryption.Encrypt("Ann|Lee", "key")
         Assert.NotEqual("Ann|Lee", secret)
         Assert.Equal("Ann|Lee", StringEncryption.Decrypt(secret, "key"))
@@ -79,7 +79,7 @@ Public Class HelperTests
     End Sub
 
     <Fact>
-    Public Sub J44_RegistrySettingsWriteReadAndDelete()
+    Public Sub RegistrySettingsWriteReadAndDelete()
         Dim settings As New RegistrySettings
         settings.SetRegistryPath("SOFTWARE\PowerFileRenamerTest")
         settings.SetValueName("Value")
@@ -92,7 +92,7 @@ Public Class HelperTests
     End Sub
 
     <Fact>
-    Public Sub J44_FileHelpersSplitBackslashPaths()
+    Public Sub FileHelpersSplitBackslashPaths()
         Dim path As String = "C:\music\rock\01 song.mp3"
         Assert.Equal("C:\music\rock", FileHelpers.GetPrefixBeforeLastDot(path))
         Assert.Equal("01 song.mp3", FileHelpers.GetSuffixAfterLastDot(path))
@@ -106,7 +106,7 @@ Public Class HelperTests
     End Sub
 
     <Fact>
-    Public Sub J44_FormatSecondsAsTimeShowsHoursOnlyWhenSetAndParsesBack()
+    Public Sub FormatSecondsAsTimeShowsHoursOnlyWhenSetAndParsesBack()
         Assert.Equal("01/02/05", FileHelpers.FormatSecondsAsTime(3725, "/"))
         Assert.Equal("01/05", FileHelpers.FormatSecondsAsTime(65, ""))
         Assert.Equal(3725, FileHelpers.ParseTimeToSeconds("01/02/05"))
@@ -116,7 +116,7 @@ Public Class HelperTests
     End Sub
 
     <Fact>
-    Public Sub J44_FindColumnIndexByTagWarnsOfAMissingColumnAndAnEmptyListFindsNoItems()
+    Public Sub FindColumnIndexByTagWarnsOfAMissingColumnAndAnEmptyListFindsNoItems()
         Using list As New ListView
             Assert.Equal(0, FileHelpers.FindAllListItems(list, "a", False, False).Count)
             list.Columns.Add(New ColumnHeader With {.Tag = "39329848"})
@@ -127,7 +127,7 @@ Public Class HelperTests
     End Sub
 
     <Fact>
-    Public Sub J44_ResourceTextUsesTheHiddenBaseName()
+    Public Sub ResourceTextUsesTheHiddenBaseName()
         Assert.Equal("39350400", ResourceText.GetResourceManager().BaseName)
         ResourceText.SetResourceCulture(Globalization.CultureInfo.InvariantCulture)
         Assert.Same(Globalization.CultureInfo.InvariantCulture, ResourceText.GetResourceCulture())
@@ -137,7 +137,7 @@ Public Class HelperTests
     ''' The Windows-only calls fail here and the callers' own error paths take them.
     ''' </summary>
     <Fact>
-    Public Sub J44_LocaleInfoFailsAndStartupFallsBack()
+    Public Sub LocaleInfoFailsAndStartupFallsBack()
         Assert.ThrowsAny(Of Exception)(Function() LocaleInfo.GetSystemRegion())
         Dim seen = Answering(Sub() StartupModule.Main(), Sub(d) d.Close())
         Assert.Single(seen)

@@ -3,7 +3,7 @@ Imports PowerFileRenamer.My
 Public Class MainFormTests
 
     <Fact>
-    Public Sub J1_MainWindowLoadRestoresTheTreeSetting()
+    Public Sub MainWindowLoadRestoresTheTreeSetting()
         AppConfig.UiSettings.ShowTree = False
         Dim frm As frmMainForm = MainWindow.Show()
         Try
@@ -17,7 +17,7 @@ Public Class MainFormTests
     End Sub
 
     <Fact>
-    Public Sub J1_TextBoxesTurnWhileTheyHaveTheFocus()
+    Public Sub TextBoxesTurnWhileTheyHaveTheFocus()
         Dim frm As frmMainForm = MainWindow.Show()
         Try
             frm.Activate()
@@ -34,7 +34,7 @@ Public Class MainFormTests
     End Sub
 
     <Fact>
-    Public Sub J1_KeysAndResizeAndClosing()
+    Public Sub KeysAndResizeAndClosing()
         Dim frm As frmMainForm = MainWindow.Show()
         Dim onKeyDown = GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
         AddFiles(frm, "a.txt")

@@ -1,5 +1,5 @@
 ''' <summary>
-''' The renaming jobs, run from the main window's controls on files the test makes. Most routines
+''' Renaming, run from the main window's controls on files the test makes. Most routines
 ''' join a folder and a new name with the separator's id (the strings stand-in), so a renamed file
 ''' lands beside its folder as folder & "39322866" & name.
 ''' </summary>
@@ -18,7 +18,7 @@ Public Class RenameTests
     End Function
 
     <Fact>
-    Public Sub J20_RenameOneFileInItsDialog()
+    Public Sub RenameOneFileInItsDialog()
         ' The dialog's routine reads the file at folder & separator id & name, so it is made there.
         Dim dir As String = AddFiles(frm, "old.txt")
         IO.File.Move(IO.Path.Combine(dir, "old.txt"), dir & Sep & "old.txt")
@@ -32,7 +32,7 @@ Public Class RenameTests
     End Sub
 
     <Fact>
-    Public Sub J20_AnEmptyNameIsRefusedByTheDialog()
+    Public Sub AnEmptyNameIsRefusedByTheDialog()
         Dim dir As String = AddFiles(frm, "old.txt")
         Dim seen = Run(Sub() frm.RenameSingleFileMenu.PerformClick(), Sub(d)
                                                                          If TypeOf d Is frmRenameSingleFile AndAlso CType(d, frmRenameSingleFile).txtNewFilename.Text <> "" Then
@@ -47,7 +47,7 @@ Public Class RenameTests
     End Sub
 
     <Fact>
-    Public Sub J21_RenameTheFirstSelectedToTheTypedName()
+    Public Sub RenameTheFirstSelectedToTheTypedName()
         Dim dir As String = AddFiles(frm, "old.txt", "other.txt")
         frm.TextBox35.Text = "new.txt"
         Run(Sub() frm.Button6.PerformClick())
@@ -58,7 +58,7 @@ Public Class RenameTests
     End Sub
 
     <Fact>
-    Public Sub J21_ANameThatExistsLeavesTheFileAndShowsTheError()
+    Public Sub ANameThatExistsLeavesTheFileAndShowsTheError()
         Dim dir As String = AddFiles(frm, "old.txt")
         IO.File.WriteAllText(dir & Sep & "taken.txt", "")
         frm.TextBox35.Text = "taken.txt"
@@ -69,7 +69,7 @@ Public Class RenameTests
     End Sub
 
     <Fact>
-    Public Sub J22_ChangeTheExtensions()
+    Public Sub ChangeTheExtensions()
         Dim dir As String = AddFiles(frm, "a.txt", "b.txt")
         Run(Sub() frm.RenameExtensionsMenu.PerformClick(), Answer(Of frmRenameExt)(Sub(d)
                                                                                        d.txtNewFilename.Text = "doc"
@@ -81,7 +81,7 @@ Public Class RenameTests
     End Sub
 
     <Fact>
-    Public Sub J23_NumberWithTheMaskDialog()
+    Public Sub NumberWithTheMaskDialog()
         ' The number pattern is hidden too, so files of one folder would all get one name: the
         ' second file is in a folder of its own.
         Dim dir As String = AddFiles(frm, "a.txt")
@@ -99,7 +99,7 @@ Public Class RenameTests
     End Sub
 
     <Fact>
-    Public Sub J23_MaskDialogNeedsTwoSelectedFiles()
+    Public Sub MaskDialogNeedsTwoSelectedFiles()
         Dim dir As String = AddFiles(frm, "a.txt")
         Dim seen = Run(Sub() frm.Button52.PerformClick())
         Assert.Equal({"MessageBoxForm:PowerFileRenamer|39341892"}, seen)
@@ -111,7 +111,7 @@ Public Class RenameTests
     ''' the separator comes between number and name, and the prefix button puts both first.
     ''' </summary>
     <Fact>
-    Public Sub J23_NumberFromTheWindowsMaskStepAndSeparator()
+    Public Sub NumberFromTheWindowsMaskStepAndSeparator()
         Dim dir As String = AddFiles(frm, "a.txt")
         frm.TextBox28.Text = "0x00"
         frm.TextBox37.Text = "1"
@@ -125,7 +125,7 @@ Public Class RenameTests
     End Sub
 
     <Fact>
-    Public Sub J24_InsertTheParentFoldersNameAndSeparator()
+    Public Sub InsertTheParentFoldersNameAndSeparator()
         ' The routine takes the folder's name after its last backslash, so the row's folder is
         ' written with backslashes too.
         Dim dir As String = AddFiles(frm)
@@ -138,7 +138,7 @@ Public Class RenameTests
     End Sub
 
     <Fact>
-    Public Sub J24_ParentFolderNeedsASelection()
+    Public Sub ParentFolderNeedsASelection()
         AddFiles(frm)
         Dim seen = Run(Sub() frm.Button48.PerformClick())
         Assert.Equal({"MessageBoxForm:PowerFileRenamer|39339106"}, seen)
@@ -147,7 +147,7 @@ Public Class RenameTests
     End Sub
 
     <Fact>
-    Public Sub J25_InsertTextAtThePosition()
+    Public Sub InsertTextAtThePosition()
         Dim dir As String = AddFiles(frm, "abcd.txt")
         frm.TextBox29.Text = "X"
         frm.TextBox25.Text = "2"
@@ -157,7 +157,7 @@ Public Class RenameTests
     End Sub
 
     <Fact>
-    Public Sub J25_BeforeTheMarkerWithNoMarkerRecordsTheErrorOnTheRow()
+    Public Sub BeforeTheMarkerWithNoMarkerRecordsTheErrorOnTheRow()
         Dim dir As String = AddFiles(frm, "abcd.txt")
         frm.TextBox29.Text = "X"
         Run(Sub() frm.Button26.PerformClick())
@@ -166,7 +166,7 @@ Public Class RenameTests
     End Sub
 
     <Fact>
-    Public Sub J26_DateAndClipboardIntoTheInsertBox()
+    Public Sub DateAndClipboardIntoTheInsertBox()
         frm.TextBox29.Text = "a"
         frm.Button51.PerformClick()
         Assert.Equal("a" & Date.Now.ToShortDateString(), frm.TextBox29.Text)
@@ -175,7 +175,7 @@ Public Class RenameTests
     End Sub
 
     <Fact>
-    Public Sub J27_TrimLeadingDigits()
+    Public Sub TrimLeadingDigits()
         Dim dir As String = AddFiles(frm, "01 song.mp3")
         Run(Sub() frm.Button17.PerformClick())
         Assert.Equal({"song.mp3"}, Files(dir))
@@ -183,7 +183,7 @@ Public Class RenameTests
     End Sub
 
     <Fact>
-    Public Sub J28_TrimTrailingDigits()
+    Public Sub TrimTrailingDigits()
         Dim dir As String = AddFiles(frm, "song 22.mp3")
         Run(Sub() frm.Button42.PerformClick())
         Assert.Equal({"song.mp3"}, Files(dir))
@@ -194,7 +194,7 @@ Public Class RenameTests
     ''' name without them only moves.
     ''' </summary>
     <Fact>
-    Public Sub J29_TrimSpecialCharactersWithTheOptionsDialog()
+    Public Sub TrimSpecialCharactersWithTheOptionsDialog()
         Dim dir As String = AddFiles(frm, "a_b.txt")
         Try
             Dim seen = Run(Sub() frm.Button16.PerformClick(), Answer(Of frmTrimmingOptions)(Sub(d)
@@ -210,7 +210,7 @@ Public Class RenameTests
     End Sub
 
     <Fact>
-    Public Sub J30_ReplaceAString()
+    Public Sub ReplaceAString()
         Dim dir As String = AddFiles(frm, "my file.txt")
         Run(Sub() frm.Button5.PerformClick(), Answer(Of frmCustomStringReplace)(Sub(d)
                                                                                    d.ValueToReplaceTextBox.Text = "my"
@@ -221,7 +221,7 @@ Public Class RenameTests
     End Sub
 
     <Fact>
-    Public Sub J31_ProperCaseKeepsTheExtensionLower()
+    Public Sub ProperCaseKeepsTheExtensionLower()
         Dim dir As String = AddFiles(frm, "my file.TXT")
         Run(Sub() frm.Button02.PerformClick())
         Assert.True(IO.File.Exists(dir & Sep & "My File.txt"))

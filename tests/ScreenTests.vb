@@ -18,7 +18,7 @@ Public Class ScreenTests
     End Sub
 
     <Fact>
-    Public Sub J32_AboutsEulaButtonShowsTheEulaWithAPlainCloseButton()
+    Public Sub AboutsEulaButtonShowsTheEulaWithAPlainCloseButton()
         Dim seen = Answering(Sub() AppDialogs.ShowEula(True), Answer(Of frmAppMsgEULA)(Sub(d)
                                                                                            Assert.False(d.btnAppMessageClose.Visible)
                                                                                            d.btnCloseEULA.PerformClick()
@@ -32,7 +32,7 @@ Public Class ScreenTests
     ''' what the start reads decides.
     ''' </summary>
     <Fact>
-    Public Sub J33_EulaAtAFreshStartUntilAgreed()
+    Public Sub EulaAtAFreshStartUntilAgreed()
         MainWindow.Close(frm)
         Microsoft.Win32.Registry.CurrentUser.DeleteSubKeyTree("Software39322866" & RegistryConstants.APP_SUBKEY, False)
         Dim eulas As Integer = 0
@@ -49,7 +49,7 @@ Public Class ScreenTests
     End Sub
 
     <Fact>
-    Public Sub J34_RegisterChecksTheFieldsAndTheLicenceServerRefuses()
+    Public Sub RegisterChecksTheFieldsAndTheLicenceServerRefuses()
         Dim seen = Answering(Sub() frm.MenuItem07.PerformClick(), Sub(d)
                                                                       If TypeOf d Is frmAppRegister Then
                                                                           Dim reg As frmAppRegister = CType(d, frmAppRegister)
@@ -72,14 +72,14 @@ Public Class ScreenTests
     End Sub
 
     <Fact>
-    Public Sub J35_RevisionHistory()
+    Public Sub RevisionHistory()
         Dim seen = Answering(Sub() frm.MenuItem38.PerformClick(), Answer(Of frmChangeLog)(Sub(d) d.btnContinue.PerformClick()))
         Assert.Single(seen)
         Assert.StartsWith("frmChangeLog:" & AppConstants.ApplicationName & " Revision History|", seen(0))
     End Sub
 
     <Fact>
-    Public Sub J35_ReleaseNotesPutTheNewTextFirstInTheHistoryFile()
+    Public Sub ReleaseNotesPutTheNewTextFirstInTheHistoryFile()
         AppConstants.AppDirectory = NewFolder()
         Dim history As String = AppConstants.LocalDataPath & "\" & AppConfig.ProductDetails.AppDataFileName & ".hlp"
         IO.File.WriteAllText(history.Replace("\", "/"), "old notes" & vbCrLf)
@@ -95,7 +95,7 @@ Public Class ScreenTests
     End Sub
 
     <Fact>
-    Public Sub J36_MaxUndoLevelsSaved()
+    Public Sub MaxUndoLevelsSaved()
         Answering(Sub() frm.MenuItem09.PerformClick(), Answer(Of frmSetMaxUndoLevels)(Sub(d)
                                                                                           d.NumUpDnMaxUndoLevels.Value = 7
                                                                                           d.btnSave.PerformClick()
@@ -104,7 +104,7 @@ Public Class ScreenTests
     End Sub
 
     <Fact>
-    Public Sub J37_AdAtStartAndDontShowAgain()
+    Public Sub AdAtStartAndDontShowAgain()
         MainWindow.Close(frm)
         Dim ads As Integer = 0
         MainWindow.Close(MainWindow.Show(Answer(Of frmAd_MP3TE)(Sub(d)
@@ -117,7 +117,7 @@ Public Class ScreenTests
     End Sub
 
     <Fact>
-    Public Sub J38_MessageViewerShowsTheRtfFile()
+    Public Sub MessageViewerShowsTheRtfFile()
         Dim rtf As String = IO.Path.Combine(NewFolder(), "help.rtf")
         IO.File.WriteAllText(rtf, "{\rtf1\ansi hello}")
         Using viewer As New frmAppMessage
@@ -132,7 +132,7 @@ Public Class ScreenTests
     End Sub
 
     <Fact>
-    Public Sub J39_LicenceFlawsNoticeShowsItsTextAndContinues()
+    Public Sub LicenceFlawsNoticeShowsItsTextAndContinues()
         Using notice As New frmLFA
             notice.strLfaText = "flaws"
             Answering(Sub() notice.ShowDialog(), Answer(Of frmLFA)(Sub(d)
@@ -144,7 +144,7 @@ Public Class ScreenTests
     End Sub
 
     <Fact>
-    Public Sub J40_WaitWindowFromTheDevelopmentMenu()
+    Public Sub WaitWindowFromTheDevelopmentMenu()
         Dim seen = Answering(Sub() frm.MenuItem122.PerformClick(), Answer(Of frmWaitWindow)(Sub(d)
                                                                                                 Assert.Equal("Please wait ...", d.Label1.Text)
                                                                                                 d.Close()
@@ -157,7 +157,7 @@ Public Class ScreenTests
     End Sub
 
     <Fact>
-    Public Sub J41_OlderProgressDialogCancelsOnlyWhenConfirmed()
+    Public Sub OlderProgressDialogCancelsOnlyWhenConfirmed()
         Using progress As New _frmProgress
             progress.Show()
             Answering(Sub() progress.BtnProgressCancel.PerformClick(), Sub(d) DialogAnswerer.Click(d, "No"))

@@ -100,7 +100,7 @@ Friend Module MainWindow
         Dim frm As frmMainForm
         Using New DialogAnswerer(If(answer, Sub(d) d.Close()))
             StartupModule.Main()
-            frm = MyHelpers.GetFormsInstance().frmMain
+            frm = Global.PowerFileRenamer.My.MyProject.Forms.frmMainForm
             frm.Show()
             Application.DoEvents()
         End Using
@@ -118,6 +118,8 @@ Friend Module MainWindow
         Next
         DisposeOwnedForms(frm)
         frm.Close()
+        ' Drops the instance My.Forms holds, which may be a new one a closing screen asked for.
+        Global.PowerFileRenamer.My.MyProject.Forms.frmMainForm = Nothing
     End Sub
 
     ''' <summary>

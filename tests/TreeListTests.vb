@@ -45,7 +45,7 @@ Public Class TreeListTests
     End Function
 
     <Fact>
-    Public Sub J2_SelectingAFolderListsItsFiles()
+    Public Sub SelectingAFolderListsItsFiles()
         SelectFolder("one")
         Assert.Equal(IO.Path.Combine(root, "one"), AppConfig.UiSettings.CurrentPath)
         Assert.Equal(2, frm.GetFileListView().Items.Count)
@@ -56,7 +56,7 @@ Public Class TreeListTests
     End Sub
 
     <Fact>
-    Public Sub J2_TheButtonListsTheSelectedFolderAgain()
+    Public Sub TheButtonListsTheSelectedFolderAgain()
         SelectFolder("one")
         IO.File.WriteAllText(IO.Path.Combine(root, "one", "c.txt"), "c")
         frm.Button2.PerformClick()
@@ -64,14 +64,14 @@ Public Class TreeListTests
     End Sub
 
     <Fact>
-    Public Sub J2_AFolderWithNoFilesGivesAnEmptyListAndStatus()
+    Public Sub AFolderWithNoFilesGivesAnEmptyListAndStatus()
         SelectFolder("two")
         Assert.Equal(0, frm.GetFileListView().Items.Count)
         Assert.Equal("", frm.GetStatusBar().Text)
     End Sub
 
     <Fact>
-    Public Sub J2_TheListingStopsAtHalfTheRowCap()
+    Public Sub TheListingStopsAtHalfTheRowCap()
         AppConstants.SettingValues(8) = 2
         Try
             SelectFolder("one")
@@ -83,7 +83,7 @@ Public Class TreeListTests
     End Sub
 
     <Fact>
-    Public Sub J3_BackGoesToTheFolderSelectedBefore()
+    Public Sub BackGoesToTheFolderSelectedBefore()
         SelectFolder("one")
         SelectFolder("two")
         Assert.True(frm.Button1.Enabled)
@@ -94,7 +94,7 @@ Public Class TreeListTests
     End Sub
 
     <Fact>
-    Public Sub J4_DeleteTheEmptyFoldersUnderTheSelection()
+    Public Sub DeleteTheEmptyFoldersUnderTheSelection()
         SelectFolder("two")
         frm.ToolStripMenuItem56.PerformClick()
         Assert.False(IO.Directory.Exists(IO.Path.Combine(root, "two", "empty")))
@@ -107,7 +107,7 @@ Public Class TreeListTests
     ''' PATH writes down what it was started with.
     ''' </summary>
     <Fact>
-    Public Sub J5_OpenTheSelectedFolderStartsItsViewerOnIt()
+    Public Sub OpenTheSelectedFolderStartsItsViewerOnIt()
         SelectFolder("one")
         Dim bin As String = NewFolder()
         Dim script As String = IO.Path.Combine(bin, "hh.exe")
@@ -129,7 +129,7 @@ Public Class TreeListTests
     End Sub
 
     <Fact>
-    Public Sub J6_HideAndShowTheTree()
+    Public Sub HideAndShowTheTree()
         frm.FileExplorerMenu.PerformClick()
         Assert.True(frm.GetSplitContainer().Panel1Collapsed)
         Assert.False(AppConfig.UiSettings.ShowTree)
@@ -139,7 +139,7 @@ Public Class TreeListTests
     End Sub
 
     <Fact>
-    Public Sub J7_ShowHiddenFolders()
+    Public Sub ShowHiddenFolders()
         SelectFolder("one")
         Assert.DoesNotContain(".hidden", TreeNames())
         frm.ShowHiddenFilesMenu.PerformClick()
@@ -154,7 +154,7 @@ Public Class TreeListTests
     End Sub
 
     <Fact>
-    Public Sub J8_TreeAndListFontsFromTheFontDialog()
+    Public Sub TreeAndListFontsFromTheFontDialog()
         Dim chosen As New Font(FontFamily.GenericSerif, 14)
         Answering(Sub() frm.SetDisplayFontsTreeViewMenu.PerformClick(), Sub(d)
                                                                              frm.FontPickerDialog.Font = chosen
@@ -167,7 +167,7 @@ Public Class TreeListTests
     End Sub
 
     <Fact>
-    Public Sub J9_HoverEffectsToggle()
+    Public Sub HoverEffectsToggle()
         Dim hover As Boolean = AppConfig.UiSettings.HoverEffects
         frm.UseXpStyleButtonsMenu.PerformClick()
         Assert.Equal(Not hover, AppConfig.UiSettings.HoverEffects)
@@ -178,7 +178,7 @@ Public Class TreeListTests
     End Sub
 
     <Fact>
-    Public Sub J10_ThumbnailAndPictureViewerOfTheFocusedImage()
+    Public Sub ThumbnailAndPictureViewerOfTheFocusedImage()
         AddFiles(frm, "x.png")
         Dim dir As String = IO.Path.GetDirectoryName(Cell(frm, 0, 39329848).Replace("\", "/"))
         IO.File.Copy(IO.Path.Combine(root, "pic.png"), IO.Path.Combine(dir, "x.png"), True)
@@ -199,7 +199,7 @@ Public Class TreeListTests
     End Sub
 
     <Fact>
-    Public Sub J11_ResetTheFilterListsAllFilesAgain()
+    Public Sub ResetTheFilterListsAllFilesAgain()
         AppConfig.FileFilter = "a*"
         SelectFolder("one")
         Assert.Equal(1, frm.GetFileListView().Items.Count)
@@ -209,7 +209,7 @@ Public Class TreeListTests
     End Sub
 
     <Fact>
-    Public Sub J12_SortByAClickedColumnBothWays()
+    Public Sub SortByAClickedColumnBothWays()
         AddFiles(frm, "b.txt", "a.txt", "c.txt")
         Dim nameColumn As Integer = FileHelpers.FindColumnIndexByTag(frm.GetFileListView(), "39330094")
         Dim firstName = Function() frm.GetFileListView().Items(0).SubItems(nameColumn).Text
