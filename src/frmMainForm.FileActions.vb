@@ -120,7 +120,7 @@ Partial Public Class frmMainForm
                             Dim oCurrFileInfo As New FileInfo(TempLstFiles_ListViewItemSel.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text)
 
                             ' Check if the file already exists
-                            If MyHelpers.GetDbInstance().FileSystem.FileExists(strDestFolder & ResourceStringReader.ResolveString(39322866) & strOrgFileName) Then
+                            If My.Computer.FileSystem.FileExists(strDestFolder & ResourceStringReader.ResolveString(39322866) & strOrgFileName) Then
 
                                 ' Check if user has provided a specific action
                                 If (Not booSetSKip AndAlso Not booSetOverwrite AndAlso Not booSetAppend) Then
@@ -146,7 +146,7 @@ Partial Public Class frmMainForm
                                             ' IOException when the target exists, so the existing
                                             ' file is deleted first. If the copy then fails, the
                                             ' deleted file is not put back.
-                                            MyHelpers.GetDbInstance().FileSystem.DeleteFile(strDestFolder & ResourceStringReader.ResolveString(39322866) & strOrgFileName) ' Delete the destination file
+                                            My.Computer.FileSystem.DeleteFile(strDestFolder & ResourceStringReader.ResolveString(39322866) & strOrgFileName) ' Delete the destination file
                                             oCurrFileInfo.CopyTo(strDestFolder & ResourceStringReader.ResolveString(39322866) & strOrgFileName)
                                             bOverwriteOper = True
                                         Case 8 ' Set Skip and Skip Operation
@@ -154,7 +154,7 @@ Partial Public Class frmMainForm
                                             bSkipOper = True
                                         Case 6 ' Set Overwrite and Overwrite Operation
                                             booSetOverwrite = True
-                                            MyHelpers.GetDbInstance().FileSystem.DeleteFile(strDestFolder & ResourceStringReader.ResolveString(39322866) & strOrgFileName) ' Delete the destination file
+                                            My.Computer.FileSystem.DeleteFile(strDestFolder & ResourceStringReader.ResolveString(39322866) & strOrgFileName) ' Delete the destination file
                                             oCurrFileInfo.CopyTo(strDestFolder & ResourceStringReader.ResolveString(39322866) & strOrgFileName)
                                             bOverwriteOper = True
                                         Case 10 ' Set Append and Append Operation
@@ -170,7 +170,7 @@ Partial Public Class frmMainForm
                                     If booSetSKip Then
                                         bSkipOper = True
                                     ElseIf booSetOverwrite Then
-                                        MyHelpers.GetDbInstance().FileSystem.DeleteFile(strDestFolder & ResourceStringReader.ResolveString(39322866) & strOrgFileName) ' Delete the destination file
+                                        My.Computer.FileSystem.DeleteFile(strDestFolder & ResourceStringReader.ResolveString(39322866) & strOrgFileName) ' Delete the destination file
                                         oCurrFileInfo.CopyTo(strDestFolder & ResourceStringReader.ResolveString(39322866) & strOrgFileName)
                                         bOverwriteOper = True
                                     ElseIf booSetAppend Then

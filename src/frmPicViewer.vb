@@ -56,8 +56,8 @@ Public Class frmPicViewer
         PictureBox1.Image = Nothing
 
         ' Clears the main window's preview option so it matches the hidden viewer.
-        MyHelpers.GetFormsInstance().frmMain.GetImageThumbnailMenu().Checked = False
-        MyHelpers.GetFormsInstance().frmMain.m_booShowPicPreview = False
+        My.Forms.frmMainForm.GetImageThumbnailMenu().Checked = False
+        My.Forms.frmMainForm.m_booShowPicPreview = False
 
         ' Cancelling the user's close keeps this instance alive so it can be shown again; the
         ' window is only hidden, and the image is released before that. Any other close, such as
