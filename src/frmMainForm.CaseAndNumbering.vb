@@ -79,7 +79,7 @@ Partial Public Class frmMainForm
                             intSuccessfulFileRenames += 1
 
                             'rename item
-                            ChangeLvItem(strCurrentDirectoryPath & ResourceStringReader.ResolveString(39322866) & Trim(strNewName), strCurrentFilePath, CStr(lvItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329893))).Text))
+                            UpdateLogFile(strCurrentDirectoryPath & ResourceStringReader.ResolveString(39322866) & Trim(strNewName), strCurrentFilePath, CStr(lvItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329893))).Text))
 
                             'update information columns
                             lvItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39330094))).Text = strNewName
@@ -117,7 +117,7 @@ Partial Public Class frmMainForm
         'this is quicker than updating each time a file is added
         If booFileListDirtyFlag Then
             'update group text and status message
-            SetGroupNumberOfItems(intSuccessfulFileRenames)
+            SetListviewItemAfterFileAction(intSuccessfulFileRenames)
         End If
 
         Try
@@ -288,7 +288,7 @@ Partial Public Class frmMainForm
                     intSuccessfulFileRenames += 1
 
                     'rename item
-                    ChangeLvItem(strCurrentDirectoryPath & ResourceStringReader.ResolveString(39322866) & Trim(strNewName), strCurrentFilePath, CStr(lvItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329893))).Text))
+                    UpdateLogFile(strCurrentDirectoryPath & ResourceStringReader.ResolveString(39322866) & Trim(strNewName), strCurrentFilePath, CStr(lvItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329893))).Text))
 
                     'update information columns
                     lvItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39330094))).Text = strNewName
@@ -315,7 +315,7 @@ Partial Public Class frmMainForm
         If booFileListDirtyFlag Then
 
             ' Receives only this call's successful renames, not the number of rows processed.
-            SetGroupNumberOfItems(intSuccessfulFileRenames)
+            SetListviewItemAfterFileAction(intSuccessfulFileRenames)
 
         End If
 

@@ -180,9 +180,6 @@ Partial Public Class frmMainForm
     Friend Function GetTypeColumnHeader() As ColumnHeader
         Return ColumnHeader4
     End Function
-    Friend Function GetTypeColumn() As ColumnHeader
-        Return ColumnHeader4
-    End Function
     Friend Function GetColumnHeader1() As ColumnHeader
         Return ColumnHeader1
     End Function

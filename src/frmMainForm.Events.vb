@@ -138,24 +138,8 @@ Partial Public Class frmMainForm
     ''' Writes one renamed file (old path, new path, its status before) to the log file that the
     ''' folder listing starts afresh.
     ''' </summary>
-    Public Sub OnListItemFilenameChanged(ByVal strNewFullPath As String, ByVal strOldFullPath As String, ByVal strOldStatus As String)
-        File.AppendAllText(AppConstants.AppPath & ResourceStringReader.ResolveString(39334809), strOldFullPath & vbTab & strNewFullPath & vbTab & strOldStatus & vbCrLf)
-    End Sub
-
     Public Sub UpdateLogFile(ByVal strNewFullPath As String, ByVal strOldFullPath As String, ByVal strOldStatus As String)
-        OnListItemFilenameChanged(strNewFullPath, strOldFullPath, strOldStatus)
-    End Sub
-
-    Private Sub ChangeLvItem(ByVal strNewFullPath As String, ByVal strOldFullPath As String, ByVal strOldStatus As String)
-        OnListItemFilenameChanged(strNewFullPath, strOldFullPath, strOldStatus)
-    End Sub
-
-    Private Sub ccz(ByVal strNewFullPath As String, ByVal strOldFullPath As String, ByVal strOldStatus As String)
-        OnListItemFilenameChanged(strNewFullPath, strOldFullPath, strOldStatus)
-    End Sub
-
-    Private Sub WriteToErrorLog(ByVal strNewFullPath As String, ByVal strOldFullPath As String, ByVal strOldStatus As String)
-        OnListItemFilenameChanged(strNewFullPath, strOldFullPath, strOldStatus)
+        File.AppendAllText(AppConstants.AppPath & ResourceStringReader.ResolveString(39334809), strOldFullPath & vbTab & strNewFullPath & vbTab & strOldStatus & vbCrLf)
     End Sub
 
     ''' <summary>
@@ -165,22 +149,6 @@ Partial Public Class frmMainForm
     Private Sub SetListviewItemAfterFileAction(ByVal intCount As Integer)
         UpdateProgressInfo()
         GetStatusBar().Text = intCount.ToString()
-    End Sub
-
-    Private Sub RefreshFileInformation(ByVal intCount As Integer)
-        SetListviewItemAfterFileAction(intCount)
-    End Sub
-
-    Private Sub SetGroupNumberOfItems(ByVal intCount As Integer)
-        SetListviewItemAfterFileAction(intCount)
-    End Sub
-
-    Private Sub cdb(ByVal intCount As Integer)
-        SetListviewItemAfterFileAction(intCount)
-    End Sub
-
-    Private Sub SetNumFiles(ByVal intCount As Integer)
-        SetListviewItemAfterFileAction(intCount)
     End Sub
 
 #End Region

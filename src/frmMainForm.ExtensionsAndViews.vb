@@ -84,10 +84,10 @@ Partial Public Class frmMainForm
                         'try to move file to new name 
                         myInfo.MoveTo(NewFilePath + ResourceStringReader.ResolveString(39322866) + NewFileName)
                         ' The counter only rises after MoveTo succeeds, so failed files are left
-                        ' out of the count passed to SetNumFiles.
+                        ' out of the count passed to SetListviewItemAfterFileAction.
                         ittCount = ittCount + 1
                         'write the change to the error log as success
-                        WriteToErrorLog(NewFilePath + ResourceStringReader.ResolveString(39322866) + Trim(NewFileName), tmp1, Item.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329893))).Text)
+                        UpdateLogFile(NewFilePath + ResourceStringReader.ResolveString(39322866) + Trim(NewFileName), tmp1, Item.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329893))).Text)
                         'update the file list with the new name
                         Item.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39330094))).Text = NewFileName
                         'update the file list with the new extension
@@ -115,7 +115,7 @@ Partial Public Class frmMainForm
             ' This method never clears the dirty flag, so a true value left by an earlier action
             ' also triggers the count update.
             If booFileListDirtyFlag Then
-                SetNumFiles(ittCount)
+                SetListviewItemAfterFileAction(ittCount)
             End If
 
             ' The Try covers an empty selection after the loop, in which case the text box is

@@ -68,7 +68,7 @@ Partial Public Class frmMainForm
                 Dim TempLstFiles_ListViewItem As ListViewItem
                 For Each TempLstFiles_ListViewItem In GetFileListView().Items
                     ' Update statistics
-                    If (TempLstFiles_ListViewItem.SubItems(GetTypeColumn().Index).Text = ResourceStringReader.ResolveString(39329711)) Then
+                    If (TempLstFiles_ListViewItem.SubItems(GetTypeColumnHeader().Index).Text = ResourceStringReader.ResolveString(39329711)) Then
                         intTotFilesSelected = intTotFilesSelected + 1
                     End If
                 Next
@@ -295,7 +295,7 @@ Partial Public Class frmMainForm
         ' Get number of files selected
         For Each TempLstFiles_ListViewItem In GetFileListView().SelectedItems
             ' Update statistics
-            If (TempLstFiles_ListViewItem.SubItems(GetTypeColumn().Index).Text = ResourceStringReader.ResolveString(39329711)) Then
+            If (TempLstFiles_ListViewItem.SubItems(GetTypeColumnHeader().Index).Text = ResourceStringReader.ResolveString(39329711)) Then
                 intTempCntr = intTempCntr + 1
             End If
         Next

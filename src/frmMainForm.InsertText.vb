@@ -126,10 +126,10 @@ Partial Public Class frmMainForm
 
                     ' Update subitem info if filename change was successful
 
-                    ccz(strNewFileName, CStr(tempLVI.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text), CStr(tempLVI.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329893))).Text))
+                    UpdateLogFile(strNewFileName, CStr(tempLVI.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text), CStr(tempLVI.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329893))).Text))
 
-                    ' ccz above reads the old path from the path column, so these updates must
-                    ' stay after it.
+                    ' UpdateLogFile above reads the old path from the path column, so these updates
+                    ' must stay after it.
                     tempLVI.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39330094))).Text = strFileName
                     tempLVI.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text = strNewFileName
                     tempLVI.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329893))).Text = ResourceStringReader.ResolveString(39339361)
@@ -153,7 +153,7 @@ Partial Public Class frmMainForm
         Next
 
         If booFileListDirtyFlag Then
-            cdb(intModifiedFilesCount)
+            SetListviewItemAfterFileAction(intModifiedFilesCount)
         End If
 
         GetFileListView().EndUpdate()
@@ -194,10 +194,10 @@ Partial Public Class frmMainForm
                 intModifiedFilesCount += 1
 
                 ' Update subitem info if filename change was successful
-                ccz(strNewFullPath & ResourceStringReader.ResolveString(39322866) & Trim(strRenameSelection_Text), strOldFullPath, CStr(tempLVI.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329893))).Text))
+                UpdateLogFile(strNewFullPath & ResourceStringReader.ResolveString(39322866) & Trim(strRenameSelection_Text), strOldFullPath, CStr(tempLVI.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329893))).Text))
 
-                ' The path column is overwritten below, so ccz has to run first while it still
-                ' holds the old path.
+                ' The path column is overwritten below, so UpdateLogFile has to run first while it
+                ' still holds the old path.
                 tempLVI.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39330094))).Text = strRenameSelection_Text
                 tempLVI.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39330256))).Text = Mid(IO.Path.GetExtension(strRenameSelection_Text), 2)
                 tempLVI.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text = strNewFullPath & ResourceStringReader.ResolveString(39322866) & strRenameSelection_Text
@@ -208,7 +208,8 @@ Partial Public Class frmMainForm
                 MsgBox(ResourceStringReader.ResolveString(39338159) & strFileName & ResourceStringReader.ResolveString(39325761) & ex.Message)
             End Try
 
-            ' Set even when the move failed, so cdb can then run with a count of 0.
+            ' Set even when the move failed, so SetListviewItemAfterFileAction can then run with a
+            ' count of 0.
             booFileListDirtyFlag = True
 
         End If
@@ -216,7 +217,7 @@ Partial Public Class frmMainForm
         Application.DoEvents()
 
         If booFileListDirtyFlag Then
-            cdb(intModifiedFilesCount)
+            SetListviewItemAfterFileAction(intModifiedFilesCount)
         End If
 
         GetStatusBar().Text = String.Empty

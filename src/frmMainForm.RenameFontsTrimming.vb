@@ -17,7 +17,7 @@ Partial Public Class frmMainForm
             Dim intCounter As Integer
             strOldFileName = String.Empty
             strFilePath = String.Empty
-            ' Keeps the full cell text as the old name. OnListItemFilenameChanged gets it after
+            ' Keeps the full cell text as the old name. UpdateLogFile gets it after
             ' the move, once the cell already holds the new value.
             strOldFileName = GetFileListView().SelectedItems.Item(0).SubItems.Item(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text
             strFilePath = FileHelpers.GetPrefixBeforeLastDot(GetFileListView().SelectedItems.Item(0).SubItems.Item(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text)
@@ -32,7 +32,7 @@ Partial Public Class frmMainForm
                 Dim strNewFileName As String = frmSingleRename.NewFileName
                 If Len(strNewFileName) > 0 Then
                     ' Holds the item late-bound so its SubItems can be written after
-                    ' OnListItemFilenameChanged runs.
+                    ' UpdateLogFile runs.
                     Dim lsiListItem As Object = GetFileListView().SelectedItems(0)
                     Try
                         ' The file is moved within its own folder, so only its name changes.
@@ -42,7 +42,7 @@ Partial Public Class frmMainForm
                         objFileItem.MoveTo(strFilePath & ResourceStringReader.ResolveString(39322866) & strNewFileName)
                         intCounter += 1
 
-                        Me.OnListItemFilenameChanged(strFilePath & ResourceStringReader.ResolveString(39322866) & Trim(strNewFileName), strOldFileName, CType(lsiListItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329893))).Text, String))
+                        Me.UpdateLogFile(strFilePath & ResourceStringReader.ResolveString(39322866) & Trim(strNewFileName), strOldFileName, CType(lsiListItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329893))).Text, String))
 
                         lsiListItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text = strFilePath & ResourceStringReader.ResolveString(39322866) & Trim(strNewFileName)
                         lsiListItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39330094))).Text = Trim(strNewFileName)
@@ -171,7 +171,7 @@ Partial Public Class frmMainForm
                                 objFileItem.MoveTo(strExistingFileName & ResourceStringReader.ResolveString(39322866) & Trim(strNewFilename))
                                 intCounter += 1
 
-                                OnListItemFilenameChanged(strExistingFileName & ResourceStringReader.ResolveString(39322866) & Trim(strNewFilename), strOriginalFilename, CType(li.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329893))).Text, String))
+                                UpdateLogFile(strExistingFileName & ResourceStringReader.ResolveString(39322866) & Trim(strNewFilename), strOriginalFilename, CType(li.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329893))).Text, String))
 
                                 li.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text = strExistingFileName & ResourceStringReader.ResolveString(39322866) & Trim(strNewFilename)
                                 li.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39330094))).Text = Trim(strNewFilename)
@@ -263,7 +263,7 @@ Partial Public Class frmMainForm
                                     objFileItem.MoveTo(strNewTargetPath & ResourceStringReader.ResolveString(39322866) & Trim(strNewFilename))
                                     intCounter += 1
 
-                                    OnListItemFilenameChanged(strNewTargetPath & ResourceStringReader.ResolveString(39322866) & Trim(strNewFilename), strSourceFilePath, CType(li.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329893))).Text, String))
+                                    UpdateLogFile(strNewTargetPath & ResourceStringReader.ResolveString(39322866) & Trim(strNewFilename), strSourceFilePath, CType(li.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329893))).Text, String))
 
                                     li.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text = strNewTargetPath & ResourceStringReader.ResolveString(39322866) & Trim(strNewFilename)
                                     li.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39330094))).Text = Trim(strNewFilename)

@@ -112,7 +112,7 @@ Hop_One_WasFound:
         ' blPerformFileListUpdate is set on any attempt, even a failed one, so iCount can be 0.
         If booFileListDirtyFlag Then
             If blPerformFileListUpdate Then
-                RefreshFileInformation(iCount)
+                SetListviewItemAfterFileAction(iCount)
             End If
         End If
 
@@ -227,7 +227,7 @@ Hop_One_WasFound:
 
         If booFileListDirtyFlag Then
             If blPerformFileListUpdate Then
-                RefreshFileInformation(iCount)
+                SetListviewItemAfterFileAction(iCount)
             End If
         End If
 
