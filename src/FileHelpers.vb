@@ -415,6 +415,9 @@ Friend Module FileHelpers
         Return pathbase
     End Function
 
+    ''' <summary>
+    ''' Splits at the last backslash: "C:\a\b.txt" gives "C:\a".
+    ''' </summary>
     Public Function GetParentFolder(ByVal longpath As String) As String
         Dim str As String = String.Empty
         For i As Integer = Len(longpath) To 1 Step -1
@@ -458,54 +461,6 @@ Friend Module FileHelpers
         Next
 
         Return strretPathNoBase
-    End Function
-
-    ''' <summary>
-    ''' Splits at the last backslash, not a dot; no backslash gives an empty string.
-    ''' </summary>
-    Public Function GetSuffixAfterLastDot(ByVal path As String) As String
-        Dim str As String = String.Empty
-        Dim num As Integer = 0
-        num = Len(path)
-        For i As Integer = num To 1 Step -1
-            If Mid(path, i, 1) = "\" Then
-                str = Microsoft.VisualBasic.Right(path, num - i)
-
-                Exit For
-            End If
-        Next
-
-        Return str
-    End Function
-
-    ''' <summary>
-    ''' Splits at the last backslash, not a dot: "C:\a\b.txt" gives "C:\a".
-    ''' </summary>
-    Public Function GetPrefixBeforeLastDot(ByVal path As String) As String
-        Dim str As String = String.Empty
-        Dim num As Integer = Len(path)
-        For i As Integer = num To 1 Step -1
-            If Mid(path, i, 1) = "\" Then
-                str = Microsoft.VisualBasic.Left(path, i - 1)
-
-                Exit For
-            End If
-        Next
-
-        Return str
-    End Function
-
-    Public Function GetSuffixAfterLastSeparator(ByVal vp As String) As String
-        Dim str As String = String.Empty
-        Dim num As Integer = Len(vp)
-        For i As Integer = num To 1 Step -1
-            If Mid(vp, i, 1) = "\" Then
-                str = Microsoft.VisualBasic.Right(vp, num - i)
-
-                Exit For
-            End If
-        Next
-        Return str
     End Function
 
     Public Function GetSuffixAfterNthFromEnd(ByVal path As String, ByVal NumDirTot As Integer) As String
@@ -563,6 +518,9 @@ Friend Module FileHelpers
         Return ssplit.Length
     End Function
 
+    ''' <summary>
+    ''' Splits at the last backslash; no backslash gives an empty string.
+    ''' </summary>
     Public Function GetFileNameFromPath(ByVal path As String) As String
 
         For i As Integer = Len(path) To 1 Step -1

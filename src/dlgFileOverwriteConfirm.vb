@@ -106,7 +106,7 @@ Public Class dlgFileOverwriteConfirm
         FlatButtonsCorners(Me, CBool(IIf(AppConfig.UiSettings.HoverEffects, False, True)))
 
         ' Overwrites the designer's placeholder text each time the form loads.
-        Me.txtTargetFileName.Text = "The destination folder already contains the file, """ & FileHelpers.GetSuffixAfterLastDot(Me.msFullFileName) & """."
+        Me.txtTargetFileName.Text = "The destination folder already contains the file, """ & FileHelpers.GetFileNameFromPath(Me.msFullFileName) & """."
 
         Me.lblFileToCopyDetails.Text = msCopyFileDate & "  " & msCopyFileSize
         Me.lblFileToReplaceDetails.Text = msReplaceFileDate & "  " & msReplaceFileSize

@@ -56,7 +56,7 @@ Partial Public Class frmMainForm
 
                     Case ResourceStringReader.ResolveString(39329711)
                         Dim strCurrentFilePath As String = CStr(lvItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text)
-                        Dim strCurrentDirectoryPath As String = FileHelpers.GetPrefixBeforeLastDot(CStr(lvItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text))
+                        Dim strCurrentDirectoryPath As String = FileHelpers.GetParentFolder(CStr(lvItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text))
                         Dim strCurrentFileName As String = CStr(lvItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39330094))).Text)
 
                         'Convert the file name to ProperCase
@@ -211,7 +211,7 @@ Partial Public Class frmMainForm
             If lvItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329814))).Text = ResourceStringReader.ResolveString(39329711) Then
 
                 Dim strCurrentFilePath As String = CStr(lvItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text)
-                Dim strCurrentDirectoryPath As String = FileHelpers.GetPrefixBeforeLastDot(CStr(lvItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text))
+                Dim strCurrentDirectoryPath As String = FileHelpers.GetParentFolder(CStr(lvItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text))
                 Dim strCurrentFileName As String = CStr(lvItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39330094))).Text)
 
                 ' Only file rows advance the counter. With a step of 5 the files get 5, 10, 15 and

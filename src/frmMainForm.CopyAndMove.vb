@@ -77,8 +77,8 @@ Partial Public Class frmMainForm
                 ' Rows whose type does not match are passed over without touching progress or the
                 ' cancel check.
                 If objItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329814))).Text = ResourceStringReader.ResolveString(39329711) Then
-                    strPath = FileHelpers.GetPrefixBeforeLastDot(objItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text)
-                    strFileName = FileHelpers.GetSuffixAfterLastDot(objItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text)
+                    strPath = FileHelpers.GetParentFolder(objItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text)
+                    strFileName = FileHelpers.GetFileNameFromPath(objItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text)
                     strFullFileName = GetFolderBrowserDialog().SelectedPath
                     fpwCopyProgress.UpdateStatus("Copying " & strFileName & ResourceStringReader.ResolveString(39333913))
                     Try
@@ -259,8 +259,8 @@ iCont3:
             For Each objItem In GetFileListView().SelectedItems
 
                 If objItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329814))).Text = ResourceStringReader.ResolveString(39329711) Then
-                    strPath = FileHelpers.GetPrefixBeforeLastDot(objItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text)
-                    strFileName = FileHelpers.GetSuffixAfterLastDot(objItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text)
+                    strPath = FileHelpers.GetParentFolder(objItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text)
+                    strFileName = FileHelpers.GetFileNameFromPath(objItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text)
                     strFullFileName = GetFolderBrowserDialog().SelectedPath
                     fpwMoveProgress.UpdateStatus("Moving " & strFileName & ResourceStringReader.ResolveString(39333913))
                     Try

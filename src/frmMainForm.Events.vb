@@ -101,7 +101,7 @@ Partial Public Class frmMainForm
             row(GetColumnHeader1().Index) = strFullPath
             row(GetTypeColumnHeader().Index) = ResourceStringReader.ResolveString(39323611)
         Else
-            row(GetColumnHeader1().Index) = FileHelpers.GetSuffixAfterLastDot(strFullPath)
+            row(GetColumnHeader1().Index) = FileHelpers.GetFileNameFromPath(strFullPath)
             row(GetTypeColumnHeader().Index) = ResourceStringReader.ResolveString(39329711)
             row(FileExtensionColumn.Index) = Mid(Path.GetExtension(strFullPath), 2)
             AppConfig.TotalSelectedFiles += 1

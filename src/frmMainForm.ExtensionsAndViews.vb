@@ -22,7 +22,7 @@ Partial Public Class frmMainForm
         Dim DirPath As String
 
         'get the first selected item directory name
-        DirPath = FileHelpers.GetPrefixBeforeLastDot(GetFileListView().SelectedItems(0).SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text)
+        DirPath = FileHelpers.GetParentFolder(GetFileListView().SelectedItems(0).SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text)
 
         'create our string to hold the new mask
         Dim strNewExt As String
@@ -67,7 +67,7 @@ Partial Public Class frmMainForm
                 If Item.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329814))).Text = ResourceStringReader.ResolveString(39329711) Then
 
                     Dim tmp1 As String = Item.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text
-                    Dim NewFilePath As String = FileHelpers.GetPrefixBeforeLastDot(Item.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text)
+                    Dim NewFilePath As String = FileHelpers.GetParentFolder(Item.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text)
                     Dim NewNameFileNoPath As String = Item.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39330094))).Text
                     Dim NewFileName As String = String.Empty
                     Dim FilenameNew As String = Mid(Path.GetExtension(NewNameFileNoPath), 2)
@@ -149,13 +149,13 @@ Partial Public Class frmMainForm
         End If
 
         Dim DirPath As String
-        DirPath = FileHelpers.GetPrefixBeforeLastDot(GetFileListView().SelectedItems(0).SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text)
+        DirPath = FileHelpers.GetParentFolder(GetFileListView().SelectedItems(0).SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text)
         'declare the rename mask form and populate it with the selected filename
         Dim myRename As New frmRenameFile
         If Len(strOldFilename) > 0 Then
             myRename.strOldFilename = strOldFilename
         Else
-            myRename.strOldFilename = FileHelpers.GetSuffixAfterLastDot(GetFileListView().SelectedItems(0).SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text)
+            myRename.strOldFilename = FileHelpers.GetFileNameFromPath(GetFileListView().SelectedItems(0).SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text)
         End If
         'load the dialog and show it to the user
         'populate the path

@@ -95,8 +95,8 @@ Partial Public Class frmMainForm
                     If (TempLstFiles_ListViewItemSel.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329814))).Text = ResourceStringReader.ResolveString(39329711)) Then
 
                         ' Get original file name and path
-                        strOrgFilePath = FileHelpers.GetPrefixBeforeLastDot(TempLstFiles_ListViewItemSel.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text)
-                        strOrgFileName = FileHelpers.GetSuffixAfterLastDot(TempLstFiles_ListViewItemSel.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text)
+                        strOrgFilePath = FileHelpers.GetParentFolder(TempLstFiles_ListViewItemSel.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text)
+                        strOrgFileName = FileHelpers.GetFileNameFromPath(TempLstFiles_ListViewItemSel.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text)
 
                         ' Get Path of destination folder
                         strCopiedFilePath = GetFolderBrowserDialog().SelectedPath
@@ -319,7 +319,7 @@ Partial Public Class frmMainForm
             ' Only delete Files
             If (TempLstFiles_ListViewItemSel.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329814))).Text = ResourceStringReader.ResolveString(39329711)) Then
                 ' Get original file name
-                strOrgFileName = FileHelpers.GetSuffixAfterLastDot(TempLstFiles_ListViewItemSel.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text)
+                strOrgFileName = FileHelpers.GetFileNameFromPath(TempLstFiles_ListViewItemSel.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text)
 
                 Try
                     ' Delete the file and remove it from the ListView
@@ -511,8 +511,8 @@ Partial Public Class frmMainForm
             ' Only handle Files
             If objItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329814))).Text = ResourceStringReader.ResolveString(39329711) Then
                 ' Get original file name and path
-                strOrgFilePath = FileHelpers.GetPrefixBeforeLastDot(CStr(objItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text))
-                strOrgFileName = FileHelpers.GetSuffixAfterLastDot(CStr(objItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text))
+                strOrgFilePath = FileHelpers.GetParentFolder(CStr(objItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text))
+                strOrgFileName = FileHelpers.GetFileNameFromPath(CStr(objItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text))
 
                 GetStatusBar().Text = ResourceStringReader.ResolveString(39338099) & strOrgFileName & ResourceStringReader.ResolveString(39333913)
 
@@ -577,7 +577,7 @@ Partial Public Class frmMainForm
             ' Desktop folder is selected
             strSelectedFileName = ExpTreeLib.CShItem.DesktopDirectoryPath
             Dim intFPos As Integer = FileHelpers.CountPathSegments(strSelectedFileName)
-            strSelectedFileName = FileHelpers.GetSuffixAfterNthFromEnd(FileHelpers.GetPrefixBeforeLastDot(strSelectedFileName), intFPos - 1)
+            strSelectedFileName = FileHelpers.GetSuffixAfterNthFromEnd(FileHelpers.GetParentFolder(strSelectedFileName), intFPos - 1)
             strSelectedFileName = strSelectedFileName & ResourceStringReader.ResolveString(39322866) & GetDirectoryTree().SelectedItem.DisplayName
         Else
             strSelectedFileName = GetDirectoryTree().SelectedItem.Path

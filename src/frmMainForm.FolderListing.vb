@@ -32,7 +32,7 @@ Partial Public Class frmMainForm
             ' selected display name rather than taken from SelectedItem.Path.
             FilNam = CShItem.DesktopDirectoryPath
             intPos = FileHelpers.CountPathSegments(FilNam)
-            FilNam = FileHelpers.GetSuffixAfterNthFromEnd(FileHelpers.GetPrefixBeforeLastDot(FilNam), intPos - 1)
+            FilNam = FileHelpers.GetSuffixAfterNthFromEnd(FileHelpers.GetParentFolder(FilNam), intPos - 1)
             FilNam = FilNam & ResourceStringReader.ResolveString(39322866) & GetDirectoryTree().SelectedItem.DisplayName
             AppConfig.UiSettings.CurrentPath = FilNam
         ElseIf GetDirectoryTree().SelectedItem.TypeName = ResourceStringReader.ResolveString(39339486) Then
@@ -90,7 +90,7 @@ Partial Public Class frmMainForm
             ' after the loop so the next refresh is not stopped.
             If IsNavigating Then Exit For
             strFilePath = CStr(objDir.FoundFiles()(intIdx))
-            Display_name = FileHelpers.GetPrefixBeforeLastDot(strFilePath)
+            Display_name = FileHelpers.GetParentFolder(strFilePath)
 
             'Check to see if the display name has changed.
             If Display_name <> LastDisplayName Then
@@ -98,7 +98,7 @@ Partial Public Class frmMainForm
                 'update the status line
                 GetStatusBar().Text = ResourceStringReader.ResolveString(39334465) & Display_name
 
-                Disk_name = FileHelpers.GetPrefixBeforeLastDot(strFilePath)
+                Disk_name = FileHelpers.GetParentFolder(strFilePath)
 
                 If DragDropHint = ResourceStringReader.ResolveString(39333540) Then
                     AddFileListItem(True, Disk_name, strFilePath, False, False)
@@ -288,7 +288,7 @@ theend:
         Dim DirectoryName As String = String.Empty
         FullName = GetFileListView().SelectedItems(0).SubItems(GetColumnHeader2().Index).Text
         'Pase the directory name from the file path
-        DirectoryName = FileHelpers.GetSuffixAfterLastSeparator(FileHelpers.GetPrefixBeforeLastDot(FullName))
+        DirectoryName = FileHelpers.GetFileNameFromPath(FileHelpers.GetParentFolder(FullName))
 
         RenameSelectedFiles(DirectoryName & GetTextBox40().Text, 0, False)
 
@@ -306,7 +306,7 @@ theend:
         Dim DirectoryName As String = String.Empty
         FullName = GetFileListView().SelectedItems(0).SubItems(GetColumnHeader2().Index).Text
         'Pase the directory name from the file path
-        DirectoryName = FileHelpers.GetSuffixAfterLastSeparator(FileHelpers.GetPrefixBeforeLastDot(FullName))
+        DirectoryName = FileHelpers.GetFileNameFromPath(FileHelpers.GetParentFolder(FullName))
 
         RenameSelectedFiles(DirectoryName & GetTextBox40().Text, 0, False)
     End Sub
@@ -388,8 +388,8 @@ theend:
 
             For Each lviItem As ListViewItem In GetFileListView().SelectedItems
                 If lviItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329814))).Text = ResourceStringReader.ResolveString(39329711) Then
-                    strSourceDir = FileHelpers.GetPrefixBeforeLastDot(lviItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text)
-                    strFileName = FileHelpers.GetSuffixAfterLastDot(lviItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text)
+                    strSourceDir = FileHelpers.GetParentFolder(lviItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text)
+                    strFileName = FileHelpers.GetFileNameFromPath(lviItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text)
                     frmProg.UpdateStatus(ResourceStringReader.ResolveString(39337824) & strFileName & ResourceStringReader.ResolveString(39333913))
                     Try
                         Dim blnMoved As Boolean = False

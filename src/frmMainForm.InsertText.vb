@@ -35,8 +35,8 @@ Partial Public Class frmMainForm
             ' left untouched.
             If tempLVI.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329814))).Text = ResourceStringReader.ResolveString(39329711) Then
 
-                strNewFullPath = FileHelpers.GetPrefixBeforeLastDot(CStr(tempLVI.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text))
-                strFileName = FileHelpers.GetSuffixAfterLastDot(CStr(tempLVI.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text))
+                strNewFullPath = FileHelpers.GetParentFolder(CStr(tempLVI.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text))
+                strFileName = FileHelpers.GetFileNameFromPath(CStr(tempLVI.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text))
                 strOldFullPath = FileHelpers.GetFileNameFromPath(CStr(tempLVI.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text))
 
                 GetStatusBar().Text = ResourceStringReader.ResolveString(39338130) & strFileName & ResourceStringReader.ResolveString(39333913)
@@ -183,7 +183,7 @@ Partial Public Class frmMainForm
         If tempLVI.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329814))).Text = ResourceStringReader.ResolveString(39329711) Then
 
             Dim strOldFullPath As String = CStr(tempLVI.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text)
-            Dim strNewFullPath As String = FileHelpers.GetPrefixBeforeLastDot(CStr(tempLVI.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text))
+            Dim strNewFullPath As String = FileHelpers.GetParentFolder(CStr(tempLVI.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text))
             Dim strFileName As String = CStr(tempLVI.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39330094))).Text)
 
             Dim strRenameSelection_Text As String = GetTextBox35().Text

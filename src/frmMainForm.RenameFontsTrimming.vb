@@ -20,9 +20,9 @@ Partial Public Class frmMainForm
             ' Keeps the full cell text as the old name. UpdateLogFile gets it after
             ' the move, once the cell already holds the new value.
             strOldFileName = GetFileListView().SelectedItems.Item(0).SubItems.Item(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text
-            strFilePath = FileHelpers.GetPrefixBeforeLastDot(GetFileListView().SelectedItems.Item(0).SubItems.Item(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text)
+            strFilePath = FileHelpers.GetParentFolder(GetFileListView().SelectedItems.Item(0).SubItems.Item(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text)
             Dim frmSingleRename As New frmRenameSingleFile
-            frmSingleRename.strOldFilename = FileHelpers.GetSuffixAfterLastDot(GetFileListView().SelectedItems.Item(0).SubItems.Item(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text)
+            frmSingleRename.strOldFilename = FileHelpers.GetFileNameFromPath(GetFileListView().SelectedItems.Item(0).SubItems.Item(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text)
             frmSingleRename.strFilePath = strFilePath
             frmSingleRename.ShowDialog()
             ' Lets the closed dialog finish repainting before the file is moved.
@@ -164,7 +164,7 @@ Partial Public Class frmMainForm
                         If li.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329814))).Text = ResourceStringReader.ResolveString(39329711) Then
                             strSourceFilename = CType(li.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39330094))).Text, String)
                             strOriginalFilename = CType(li.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text, String)
-                            strExistingFileName = FileHelpers.GetPrefixBeforeLastDot(strOriginalFilename)
+                            strExistingFileName = FileHelpers.GetParentFolder(strOriginalFilename)
                             strNewFilename = Trim(strSourceFilename.Replace(frmSringTrimming.strValueToReplace, frmSringTrimming.strReplaceValue))
                             Try
                                 Dim objFileItem As New FileInfo(strOriginalFilename)
@@ -258,7 +258,7 @@ Partial Public Class frmMainForm
                                     End If
                                 Next
                                 Try
-                                    Dim strNewTargetPath As String = FileHelpers.GetPrefixBeforeLastDot(CType(li.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text, String))
+                                    Dim strNewTargetPath As String = FileHelpers.GetParentFolder(CType(li.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text, String))
                                     Dim objFileItem As New FileInfo(strSourceFilePath)
                                     objFileItem.MoveTo(strNewTargetPath & ResourceStringReader.ResolveString(39322866) & Trim(strNewFilename))
                                     intCounter += 1

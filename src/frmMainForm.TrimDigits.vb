@@ -84,7 +84,7 @@ Hop_One_WasFound:
                     blPerformFileListUpdate = True
 
                     Try
-                        TempPath = FileHelpers.GetPrefixBeforeLastDot(TempLoopItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text)
+                        TempPath = FileHelpers.GetParentFolder(TempLoopItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text)
                         Dim TempFile As New FileInfo(strFileOldName)
                         ' The move runs first, so a failed rename leaves the name columns
                         ' untouched and only Status and Tag record the error.
@@ -201,7 +201,7 @@ Hop_One_WasFound:
                     blPerformFileListUpdate = True
 
                     Try
-                        TempPath = FileHelpers.GetPrefixBeforeLastDot(TempLoopItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text)
+                        TempPath = FileHelpers.GetParentFolder(TempLoopItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text)
                         Dim TempFile As New FileInfo(strFileOldName)
                         ' The move runs first, so a failed rename leaves the name columns
                         ' untouched and only Status and Tag record the error.

@@ -10,7 +10,7 @@ Public Class frmPicViewer
         Set(ByVal value As String)
             _fullFileName = value
             ' A hidden viewer shown again runs neither Load nor Shown, so the name is shown here.
-            Me.tsslStatus.Text = FileHelpers.GetSuffixAfterLastDot(value)
+            Me.tsslStatus.Text = FileHelpers.GetFileNameFromPath(value)
         End Set
     End Property
 
@@ -41,7 +41,7 @@ Public Class frmPicViewer
     Private Sub frmPicViewer_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         Me.PictureBox1.SizeMode = PictureBoxSizeMode.Zoom
         ' Replaces the full name shown during Load.
-        Me.tsslStatus.Text = FileHelpers.GetSuffixAfterLastDot(_fullFileName)
+        Me.tsslStatus.Text = FileHelpers.GetFileNameFromPath(_fullFileName)
     End Sub
 
     Private Sub frmPicViewer_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing

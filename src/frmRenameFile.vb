@@ -193,7 +193,7 @@ Public Class frmRenameFile
     End Sub
 
     Private Sub btnUseParentFolderName_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnUseParentFolderName.Click
-        txtNewFilename.Text = FileHelpers.GetSuffixAfterLastSeparator(strFilePath)
+        txtNewFilename.Text = FileHelpers.GetFileNameFromPath(strFilePath)
     End Sub
 
     Private Sub SetButtonStyle(ByVal ctlControl As Control, ByVal booFlag As Boolean)

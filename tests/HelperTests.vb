@@ -94,8 +94,8 @@ Public Class HelperTests
     <Fact>
     Public Sub FileHelpersSplitBackslashPaths()
         Dim path As String = "C:\music\rock\01 song.mp3"
-        Assert.Equal("C:\music\rock", FileHelpers.GetPrefixBeforeLastDot(path))
-        Assert.Equal("01 song.mp3", FileHelpers.GetSuffixAfterLastDot(path))
+        Assert.Equal("C:\music\rock", FileHelpers.GetParentFolder(path))
+        Assert.Equal("01 song.mp3", FileHelpers.GetFileNameFromPath(path))
         Assert.Equal("", FileHelpers.GetFileNameFromPath("song.mp3"))
         Assert.Equal(4, FileHelpers.CountPathSegments(path))
         Assert.Equal("C:\music\", FileHelpers.TruncateAfterNthSeparator(path, 2))
