@@ -11,7 +11,7 @@ Partial Public Class frmMainForm
     ''' Returns the number of file rows processed, counting failed renames too. It returns 0 when
     ''' nothing is selected. Rows whose type column does not match are skipped and not counted.
     ''' </summary>
-    Private Function RenameSelectedFiles( _
+    Private Function ChangeCaseOfSelectedFiles( _
         ByVal strCaseType As String _
         ) As Integer
 

@@ -23,10 +23,10 @@ Partial Public Class frmMainForm
         If Len(AppConfig.FontSettings.ListFont) > 0 Then
             GetFileListView().Font = New Font(AppConfig.FontSettings.ListFont, AppConfig.FontSettings.ListFontSize, CType(AppConfig.FontSettings.ListFontStyle, FontStyle))
         End If
-        IsBusy = AppConfig.UiSettings.HoverEffects
-        UseXpStyleButtonsMenu.Checked = IsBusy
-        SetMainPanelVisible(Me, IsBusy)
-        SetRightPanelVisible(Me, Not IsBusy)
+        IsHoverEffectsOn = AppConfig.UiSettings.HoverEffects
+        UseXpStyleButtonsMenu.Checked = IsHoverEffectsOn
+        SetButtonHoverEffects(Me, IsHoverEffectsOn)
+        SetButtonVisualStyles(Me, Not IsHoverEffectsOn)
         BuildNavigationStack(GetDirectoryTree().SelectedItem)
     End Sub
 
@@ -65,7 +65,7 @@ Partial Public Class frmMainForm
     ''' A folder picked in the tree goes on the back stack (not while going back) and is listed.
     ''' </summary>
     Private Sub DirectoryTree_FolderSelected(ByVal item As ExpTreeLib.CShItem) Handles DirectoryTree.FolderSelected
-        If Not IsScanning Then PushNavigationEntry(item, True)
+        If Not IsGoingBack Then PushNavigationEntry(item, True)
         RefreshFileList(DirectoryTree, EventArgs.Empty)
     End Sub
 
@@ -173,16 +173,16 @@ Partial Public Class frmMainForm
     End Sub
 
     ''' <summary>
-    ''' With booVisible the form's buttons take AppConfig.HoverBackColor while the mouse is over
+    ''' With booHover the form's buttons take AppConfig.HoverBackColor while the mouse is over
     ''' them; without it they keep their colours.
     ''' </summary>
-    Private Sub SetMainPanelVisible(ByVal frm As Control, ByVal booVisible As Boolean)
+    Private Sub SetButtonHoverEffects(ByVal frm As Control, ByVal booHover As Boolean)
         For Each ctl As Control In frm.Controls
-            SetMainPanelVisible(ctl, booVisible)
+            SetButtonHoverEffects(ctl, booHover)
             If TypeOf ctl Is Button Then
                 RemoveHandler ctl.MouseEnter, AddressOf OnButtonMouseEnter
                 RemoveHandler ctl.MouseLeave, AddressOf OnButtonMouseLeave
-                If booVisible Then
+                If booHover Then
                     AddHandler ctl.MouseEnter, AddressOf OnButtonMouseEnter
                     AddHandler ctl.MouseLeave, AddressOf OnButtonMouseLeave
                 End If
@@ -191,13 +191,13 @@ Partial Public Class frmMainForm
     End Sub
 
     ''' <summary>
-    ''' Buttons draw the visual-style background only with booVisible, so the hover colour can
-    ''' show without it.
+    ''' Buttons draw the visual-style background only with booUseVisualStyle, so the hover colour
+    ''' can show without it.
     ''' </summary>
-    Private Sub SetRightPanelVisible(ByVal frm As Control, ByVal booVisible As Boolean)
+    Private Sub SetButtonVisualStyles(ByVal frm As Control, ByVal booUseVisualStyle As Boolean)
         For Each ctl As Control In frm.Controls
-            SetRightPanelVisible(ctl, booVisible)
-            If TypeOf ctl Is Button Then CType(ctl, Button).UseVisualStyleBackColor = booVisible
+            SetButtonVisualStyles(ctl, booUseVisualStyle)
+            If TypeOf ctl Is Button Then CType(ctl, Button).UseVisualStyleBackColor = booUseVisualStyle
         Next
     End Sub
 
@@ -240,11 +240,11 @@ Partial Public Class frmMainForm
     End Sub
 
     Private Sub OnInsertTextClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button23.Click
-        RenameSelectedFiles(GetTextBox29().Text, CInt(Val(TextBox25.Text)), False)
+        InsertTextInSelectedFiles(GetTextBox29().Text, CInt(Val(TextBox25.Text)), False)
     End Sub
 
     Private Sub OnInsertBeforeExtensionClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button26.Click
-        RenameSelectedFiles(GetTextBox29().Text, 0, True)
+        InsertTextInSelectedFiles(GetTextBox29().Text, 0, True)
     End Sub
 
     Private Sub OnReplaceStringClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button5.Click, MenuItem28.Click
@@ -256,15 +256,15 @@ Partial Public Class frmMainForm
     End Sub
 
     Private Sub OnTrimLeadingDigitsClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button17.Click, MenuItem29.Click
-        RenameSelectedFilesByDigits()
+        TrimLeadingDigitsOfSelectedFiles()
     End Sub
 
     Private Sub OnTrimTrailingDigitsClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button42.Click, MenuItem46.Click
-        RenameSelectedFilesByExtension()
+        TrimTrailingDigitsOfSelectedFiles()
     End Sub
 
     Private Sub OnProperCaseClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button02.Click, MenuItem03.Click
-        RenameSelectedFiles(ResourceStringReader.ResolveString(39329711))
+        ChangeCaseOfSelectedFiles(ResourceStringReader.ResolveString(39329711))
     End Sub
 
     Private Sub ShowScreen(ByVal screen As Form)

@@ -209,7 +209,7 @@ Partial Public Class frmMainForm
         CopySelectedFiles()
     End Sub
     Private Sub Timer1_Tick(ByVal sender As Object, ByVal e As System.EventArgs)
-        CopySelectedFiles2()
+        CopySelectedFilesToReplicatedFolders()
     End Sub
     Private Sub Timer2_Tick(ByVal sender As Object, ByVal e As System.EventArgs)
         GetTextBox21().Text = ResourceStringReader.ResolveString(39322738)
@@ -220,7 +220,7 @@ Partial Public Class frmMainForm
         If GetImageThumbnailMenu().Checked = False Then
             GetImageThumbnailMenu().Checked = True
             Dim DirPath As String = String.Empty
-            IsListLoaded = True
+            IsThumbnailShown = True
             Try
                 If GetFileListView().FocusedItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329814))).Text = ResourceStringReader.ResolveString(39329711) Then
 
@@ -242,7 +242,7 @@ Partial Public Class frmMainForm
             End Try
         Else
             GetImageThumbnailMenu().Checked = False
-            IsListLoaded = False
+            IsThumbnailShown = False
             If GetPictureBox50().Image IsNot Nothing Then GetPictureBox50().Image.Dispose()
             GetPictureBox50().Image = Nothing
         End If

@@ -8,7 +8,7 @@ Partial Public Class frmMainForm
     ''' Copies each selected file into the chosen folder under a recreated folder structure, asking
     ''' at each conflict unless an apply-to-all answer is already set.
     ''' </summary>
-    Private Sub CopySelectedFiles2()
+    Private Sub CopySelectedFilesToReplicatedFolders()
         ' Copy the selected files to a chosen folder
 
         ' Check whether any files are selected
@@ -368,19 +368,19 @@ Partial Public Class frmMainForm
 
     End Sub
 
-    Private Sub ToggleDetailView(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UseXpStyleButtonsMenu.Click
-        If IsBusy Then
-            SetMainPanelVisible(Me, False)
-            SetRightPanelVisible(Me, True)
-            IsBusy = False
+    Private Sub ToggleHoverEffects(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UseXpStyleButtonsMenu.Click
+        If IsHoverEffectsOn Then
+            SetButtonHoverEffects(Me, False)
+            SetButtonVisualStyles(Me, True)
+            IsHoverEffectsOn = False
             AppConfig.UiSettings.HoverEffects = False
             ' sender is late-bound, so it must expose a Checked property; anything else raises
             ' MissingMemberException at run time.
             sender.Checked = False
         Else
-            SetMainPanelVisible(Me, True)
-            SetRightPanelVisible(Me, False)
-            IsBusy = True
+            SetButtonHoverEffects(Me, True)
+            SetButtonVisualStyles(Me, False)
+            IsHoverEffectsOn = True
             AppConfig.UiSettings.HoverEffects = True
             sender.Checked = True
         End If
@@ -469,7 +469,7 @@ Partial Public Class frmMainForm
         Return booReturn
     End Function
 
-    Private Sub RenameSelectedFiles()
+    Private Sub QuarantineSelectedFiles()
         ' Move the selected files into the destination folder
 
         ' Check whether any files are selected
@@ -560,8 +560,8 @@ Partial Public Class frmMainForm
         PromptForDestination(True)
     End Sub
 
-    Private Sub OnRenameClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles QuarantineFilesMenu.Click, Button33.Click
-        RenameSelectedFiles()
+    Private Sub OnQuarantineClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles QuarantineFilesMenu.Click, Button33.Click
+        QuarantineSelectedFiles()
     End Sub
 
     ''' <summary>

@@ -265,10 +265,10 @@ theend:
         End If
         ti = CType(NavigationStack.Pop(), CShItem)
 
-        ' IsScanning is True only while ExpandANode runs.
-        IsScanning = True
+        ' IsGoingBack is True only while ExpandANode runs.
+        IsGoingBack = True
         GetDirectoryTree().ExpandANode(ti)
-        IsScanning = False
+        IsGoingBack = False
 
         If NavigationStack.Count = 0 Then
             GetButton1().Enabled = False
@@ -277,7 +277,7 @@ theend:
 #End Region '"Command Button Methods"
 
 #Region "Popup Menu Methods"
-    Private Sub OpenSelectedFolder(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button48.Click
+    Private Sub InsertParentFolderName(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button48.Click, MenuItem49.Click
         If GetFileListView().SelectedItems.Count = 0 Then
             MsgBox(ResourceStringReader.ResolveString(39339106))
             Return
@@ -290,25 +290,7 @@ theend:
         'Pase the directory name from the file path
         DirectoryName = FileHelpers.GetFileNameFromPath(FileHelpers.GetParentFolder(FullName))
 
-        RenameSelectedFiles(DirectoryName & GetTextBox40().Text, 0, False)
-
-    End Sub
-
-    Private Sub OpenSelectedFileItem(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItem49.Click
-        If GetFileListView().SelectedItems.Count = 0 Then
-            MsgBox(ResourceStringReader.ResolveString(39339106))
-            Return
-        End If
-        'Make sure that we have a file listview item.
-        If GetFileListView().SelectedItems(0).SubItems(GetTypeColumnHeader().Index).Text <> ResourceStringReader.ResolveString(39329711) Then Return
-
-        Dim FullName As String = String.Empty
-        Dim DirectoryName As String = String.Empty
-        FullName = GetFileListView().SelectedItems(0).SubItems(GetColumnHeader2().Index).Text
-        'Pase the directory name from the file path
-        DirectoryName = FileHelpers.GetFileNameFromPath(FileHelpers.GetParentFolder(FullName))
-
-        RenameSelectedFiles(DirectoryName & GetTextBox40().Text, 0, False)
+        InsertTextInSelectedFiles(DirectoryName & GetTextBox40().Text, 0, False)
     End Sub
 
     Private Sub ReloadView(ByVal sender As Object, ByVal e As System.EventArgs)
@@ -324,17 +306,17 @@ theend:
         GetTextBox29().Text = GetTextBox29().Text & strCurDate
     End Sub
 
-    Private Sub OnRefreshClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem54.Click
+    Private Sub OnMoveToSingleFolderClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem54.Click
         MoveSelectedFiles()
     End Sub
 
-    Private Sub OnMoveFilesClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItem55.Click
-        MoveSelectedFiles2()
+    Private Sub OnMoveToReplicatedFoldersClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItem55.Click
+        MoveSelectedFilesToReplicatedFolders()
     End Sub
 #End Region  '"Popup Menu Methods"
 
 #Region "Move Files Code"
-    Private Sub MoveSelectedFiles2()
+    Private Sub MoveSelectedFilesToReplicatedFolders()
         Dim intProcessed As Integer
 
         If GetFileListView().SelectedItems.Count = 0 Then
@@ -507,7 +489,7 @@ theend:
     Private Sub HandleNoOp(sender As System.Object, e As System.EventArgs)
 
     End Sub
-    Private Sub CountAndRefreshTree(sender As System.Object, e As System.EventArgs) Handles ToolStripMenuItem56.Click
+    Private Sub RemoveEmptyFolders(sender As System.Object, e As System.EventArgs) Handles ToolStripMenuItem56.Click
         'Remove empty folders
         Dim intRtRemove As Integer = 0
         Dim DirectoryPath As String = GetDirectoryTree().SelectedItem.Path
@@ -570,12 +552,12 @@ theend:
     End Function
 #End Region '"Paste Method"
 
-    Private Sub OnSelectionRefresh(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CopyFilesToSingleFolderMenu.Click, CopyFilesToSingleFolderToolItem.Click
+    Private Sub OnCopyToSingleFolderClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CopyFilesToSingleFolderMenu.Click, CopyFilesToSingleFolderToolItem.Click
         CopySelectedFiles()
     End Sub
 
-    Private Sub OnSecondaryAction(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CopyFilesToReplicatedFoldersMenu.Click, CopyFilesToStructuresToolItem.Click
-        CopySelectedFiles2()
+    Private Sub OnCopyToReplicatedFoldersClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CopyFilesToReplicatedFoldersMenu.Click, CopyFilesToStructuresToolItem.Click
+        CopySelectedFilesToReplicatedFolders()
     End Sub
 
 #End Region '"Directory Methods"

@@ -3,7 +3,7 @@ Partial Public Class frmMainForm
 
 #Region " Method Code "
 
-    Private Sub RenameSelectedFiles(ByVal strFind As String, ByVal intOccurance As Integer, ByVal booRemoveUntil As Boolean)
+    Private Sub InsertTextInSelectedFiles(ByVal strFind As String, ByVal intOccurance As Integer, ByVal booRemoveUntil As Boolean)
 
         If GetFileListView().SelectedItems.Count = 0 Then
             MsgBox(ResourceStringReader.ResolveString(39334294))

@@ -77,7 +77,7 @@ Partial Public Class frmMainForm
 #End Region
 
 #Region "** Font Dialogs"
-    Private Sub SelectControlFont(ByVal sender As Object, ByVal e As System.EventArgs) Handles SetDisplayFontsTreeViewMenu.Click
+    Private Sub SelectTreeViewFont(ByVal sender As Object, ByVal e As System.EventArgs) Handles SetDisplayFontsTreeViewMenu.Click
         ' Set before the dialog opens so that ApplyFontFromSender, which writes to
         ' LastFocusedControl, targets the tree while the dialog is showing.
         LastFocusedControl = GetDirectoryTree()

@@ -16,7 +16,7 @@ Partial Public Class frmMainForm
 #Region " Form Code "
 
 
-    Private Sub RenameSelectedFilesByDigits()
+    Private Sub TrimLeadingDigitsOfSelectedFiles()
         If GetFileListView().SelectedItems.Count = 0 Then
             MsgBox("Please select one or more items to rename.")
             Exit Sub
@@ -131,7 +131,7 @@ Hop_One_WasFound:
         System.Windows.Forms.Application.DoEvents()
     End Sub
 
-    Private Sub RenameSelectedFilesByExtension()
+    Private Sub TrimTrailingDigitsOfSelectedFiles()
         If GetFileListView().SelectedItems.Count = 0 Then
             MsgBox("Please select one or more items to rename.")
             Exit Sub

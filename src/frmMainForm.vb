@@ -152,7 +152,7 @@ Partial Public Class frmMainForm
 
 #Region "Properties"
 
-    Private IsBusy As Boolean = False
+    Private IsHoverEffectsOn As Boolean = False
     Private SortColumnHeader As ColumnHeader
 
     ''' <summary>
@@ -163,7 +163,7 @@ Partial Public Class frmMainForm
     Public iFoldersProcessed As Integer   ' total number of folders iterated through
     Public iFilesFoundCnt As Integer    ' total number of files found
 
-    Private IsScanning As Boolean = False
+    Private IsGoingBack As Boolean = False
     Private CurrentFolder As String = String.Empty
     ''' <summary>
     ''' Non-generic, so popped entries come back as Object and need a cast.
@@ -248,7 +248,7 @@ Partial Public Class frmMainForm
     ''' </summary>
     Private SelectedFiles() As String
     Private SelectedIndexes() As Integer
-    Private IsListLoaded As Boolean
+    Private IsThumbnailShown As Boolean
 
     ' used to track the focus control
     Private LastFocusedControl As Control = Nothing
