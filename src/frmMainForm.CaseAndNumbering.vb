@@ -151,18 +151,18 @@ Partial Public Class frmMainForm
     ''' <summary>
     ''' adds a numbered prefix/suffix to the selected file names
     ''' </summary>
-    ''' <param name="strPadChar"></param>
-    ''' <param name="intNumofPadChars"></param>
+    ''' <param name="strDigitMask"></param>
+    ''' <param name="intNumberStep"></param>
     ''' <param name="booAdd"></param>
-    ''' <param name="strChartoAdd"></param>
-    ''' <param name="strStartChar"></param>
-    Private Sub RenameSelectedFilesWithNumbering(ByVal strPadChar As String, ByVal intNumofPadChars As Integer, ByVal booAdd As Boolean, ByVal strChartoAdd As String, ByVal strStartChar As String)
+    ''' <param name="strSeparator"></param>
+    ''' <param name="strReplacementName"></param>
+    Private Sub RenameSelectedFilesWithNumbering(ByVal strDigitMask As String, ByVal intNumberStep As Integer, ByVal booAdd As Boolean, ByVal strSeparator As String, ByVal strReplacementName As String)
         'Automatically pads a suffix/prefix to the existing filename
-        'strPadChar is the pattern whose "0" characters set the number of digits
-        'intNumofPadChars is the step added to the counter for each file, 0 means 1
+        'strDigitMask is the pattern whose "0" characters set the number of digits
+        'intNumberStep is the step added to the counter for each file, 0 means 1
         'booAdd is a boolen variable, if you want to pad as a suffix it is set as true, else it is false.
-        'strChartoAdd is the text placed between the number and the name
-        'strStartChar, if given, replaces the original name of all the selected files
+        'strSeparator is the text placed between the number and the name
+        'strReplacementName, if given, replaces the original name of all the selected files
 
         'if no item is selected then get out
         If GetFileListView().SelectedItems.Count = 0 Then
@@ -190,13 +190,13 @@ Partial Public Class frmMainForm
 
         Dim lvItem As Object
         ' strPadF becomes the String.Format pattern applied to the counter. It is an opening
-        ' piece, then one piece for each "0" (code 48) in strPadChar, then a closing piece. Other
-        ' characters add nothing, so "0x00" yields three pieces and an empty strPadChar yields
+        ' piece, then one piece for each "0" (code 48) in strDigitMask, then a closing piece. Other
+        ' characters add nothing, so "0x00" yields three pieces and an empty strDigitMask yields
         ' none.
         Dim strPadF As String = ResourceStringReader.ResolveString(39338120)
 
-        For intIndex As Integer = 1 To Len(strPadChar)
-            If Asc(Mid(strPadChar, intIndex, 1)) = 48 Then
+        For intIndex As Integer = 1 To Len(strDigitMask)
+            If Asc(Mid(strDigitMask, intIndex, 1)) = 48 Then
                 strPadF &= ResourceStringReader.ResolveString(39323279)
             End If
         Next
@@ -216,10 +216,10 @@ Partial Public Class frmMainForm
 
                 ' Only file rows advance the counter. With a step of 5 the files get 5, 10, 15 and
                 ' so on; with 0 they get 1, 2, 3.
-                If intNumofPadChars = 0 Then
+                If intNumberStep = 0 Then
                     intTempCounter = intTempCounter + 1
                 Else
-                    intTempCounter = intTempCounter + intNumofPadChars
+                    intTempCounter = intTempCounter + intNumberStep
                 End If
 
                 strPadding = String.Format(strPadF, intTempCounter)
@@ -253,24 +253,24 @@ Partial Public Class frmMainForm
                 'Find the suffix or prefix
                 If booAdd Then
 
-                    If Len(strStartChar) > 0 Then
+                    If Len(strReplacementName) > 0 Then
                         ' The new text replaces the original name. Only the part after the
                         ' separator is kept.
-                        strNewName = strStartChar & strChartoAdd & strPadding & strHolder
+                        strNewName = strReplacementName & strSeparator & strPadding & strHolder
                     Else
                         ' Left with intCount - 1 keeps the name up to, but not including, the
                         ' separator. In the example above that is the first 5 characters.
-                        strNewName = Microsoft.VisualBasic.Left(strCurrentFileName, intCount - 1) & strChartoAdd & strPadding & strHolder
+                        strNewName = Microsoft.VisualBasic.Left(strCurrentFileName, intCount - 1) & strSeparator & strPadding & strHolder
                     End If
 
                 Else
 
-                    If Len(strStartChar) > 0 Then
-                        strNewName = strPadding & strChartoAdd & strStartChar & strHolder
+                    If Len(strReplacementName) > 0 Then
+                        strNewName = strPadding & strSeparator & strReplacementName & strHolder
                     Else
                         ' The whole current name follows the padding, so the extension stays as it
                         ' was without being split off.
-                        strNewName = strPadding & strChartoAdd & strCurrentFileName
+                        strNewName = strPadding & strSeparator & strCurrentFileName
                     End If
 
                 End If

@@ -23,10 +23,10 @@ Partial Public Class frmMainForm
         End If
 
         ' Once any of these is set, the conflict dialog is not shown again in this run. Later
-        ' conflicts are handled by the first set flag, in the order OverwriteAll, SkipAll,
+        ' conflicts are handled by the first set flag, in the order SkipAll, ReplaceAll,
         ' KeepBoth.
-        Dim blnOverwriteAll As Boolean = False
         Dim blnSkipAll As Boolean = False
+        Dim blnReplaceAll As Boolean = False
         Dim blnKeepBoth As Boolean = False
 
         ' LastCopyPath is the same setting MoveSelectedFiles reads and writes, so both share the
@@ -84,13 +84,13 @@ Partial Public Class frmMainForm
                     Try
                         Dim blnFileCopied As Boolean = False
                         Dim blnFileCopySkipped As Boolean = False
-                        Dim blnCopyError As Boolean = False
-                        Dim blnFileSourceDeleted As Boolean = False
+                        Dim blnFileReplaced As Boolean = False
+                        Dim blnFileRenamed As Boolean = False
                         Dim fiSource As New System.IO.FileInfo(objItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text)
                         ' A conflict is detected by name in the target folder only; the sizes and
                         ' dates below are shown to the user, not compared.
                         If My.Computer.FileSystem.FileExists(strFullFileName & "\" & strFileName) Then
-                            If Not blnOverwriteAll AndAlso Not blnSkipAll AndAlso Not blnKeepBoth Then
+                            If Not blnSkipAll AndAlso Not blnReplaceAll AndAlso Not blnKeepBoth Then
                                 Dim fiTarget As New System.IO.FileInfo(strFullFileName & "\" & strFileName)
                                 Dim dlgOverwriteConfirm As New dlgFileOverwriteConfirm()
                                 dlgOverwriteConfirm.FullFileName = fiSource.FullName
@@ -113,32 +113,32 @@ Partial Public Class frmMainForm
                                     ' goes to the Catch message.
                                     My.Computer.FileSystem.DeleteFile(strFullFileName & "\" & strFileName)
                                     fiSource.CopyTo(strFullFileName & "\" & strFileName)
-                                    blnCopyError = True
+                                    blnFileReplaced = True
                                 ElseIf dlgOverwriteConfirm.dlgResult = 8 Then
-                                    blnOverwriteAll = True
+                                    blnSkipAll = True
                                     blnFileCopySkipped = True
                                 ElseIf dlgOverwriteConfirm.dlgResult = 6 Then
-                                    blnSkipAll = True
+                                    blnReplaceAll = True
                                     My.Computer.FileSystem.DeleteFile(strFullFileName & "\" & strFileName)
                                     fiSource.CopyTo(strFullFileName & "\" & strFileName)
-                                    blnCopyError = True
+                                    blnFileReplaced = True
                                 ElseIf dlgOverwriteConfirm.dlgResult = 10 Then
                                     blnKeepBoth = True
                                     ' Keep-both writes under the name MakeUniqueFileName returns
                                     ' for this folder; the existing target is left untouched.
                                     fiSource.CopyTo(strFullFileName & "\" & MakeUniqueFileName(strFullFileName, strFileName))
-                                    blnFileSourceDeleted = True
+                                    blnFileRenamed = True
                                 End If
                                 dlgOverwriteConfirm.Dispose()
-                            ElseIf blnOverwriteAll Then
-                                blnFileCopySkipped = True
                             ElseIf blnSkipAll Then
+                                blnFileCopySkipped = True
+                            ElseIf blnReplaceAll Then
                                 My.Computer.FileSystem.DeleteFile(strFullFileName & "\" & strFileName)
                                 fiSource.CopyTo(strFullFileName & "\" & strFileName)
-                                blnCopyError = True
+                                blnFileReplaced = True
                             ElseIf blnKeepBoth Then
                                 fiSource.CopyTo(strFullFileName & "\" & MakeUniqueFileName(strFullFileName, strFileName))
-                                blnFileSourceDeleted = True
+                                blnFileRenamed = True
                             End If
                         Else
                             fiSource.CopyTo(strFullFileName & "\" & strFileName)
@@ -152,16 +152,16 @@ Partial Public Class frmMainForm
                         End If
                         ' With no flag set nothing was written, so the row keeps its earlier
                         ' status text.
-                        If Not blnFileCopied AndAlso Not blnCopyError AndAlso Not blnFileSourceDeleted Then
+                        If Not blnFileCopied AndAlso Not blnFileReplaced AndAlso Not blnFileRenamed Then
                             GoTo iCont
                         End If
                         ' intPos counts only rows actually written and feeds the final status bar
                         ' message.
                         If blnFileCopied Then
                             objItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329893))).Text = "Copied"
-                        ElseIf blnCopyError Then
+                        ElseIf blnFileReplaced Then
                             objItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329893))).Text = ResourceStringReader.ResolveString(39333951)
-                        ElseIf blnFileSourceDeleted Then
+                        ElseIf blnFileRenamed Then
                             objItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329893))).Text = "Renamed/Copied"
                         End If
                         intPos += 1
@@ -216,8 +216,8 @@ iCont3:
             Exit Sub
         End If
 
-        Dim blnOverwriteAll As Boolean = False
         Dim blnSkipAll As Boolean = False
+        Dim blnReplaceAll As Boolean = False
         Dim blnKeepBoth As Boolean = False
 
         If Len(AppConfig.UiSettings.LastCopyPath) > 0 Then
@@ -266,11 +266,11 @@ iCont3:
                     Try
                         Dim blnFileMoved As Boolean = False
                         Dim blnFileMoveSkipped As Boolean = False
-                        Dim blnMoveError As Boolean = False
-                        Dim blnFileSourceDeleted As Boolean = False
+                        Dim blnFileReplaced As Boolean = False
+                        Dim blnFileRenamed As Boolean = False
                         Dim fiSource As New System.IO.FileInfo(objItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text)
                         If My.Computer.FileSystem.FileExists(strFullFileName & "\" & strFileName) Then
-                            If Not blnOverwriteAll AndAlso Not blnSkipAll AndAlso Not blnKeepBoth Then
+                            If Not blnSkipAll AndAlso Not blnReplaceAll AndAlso Not blnKeepBoth Then
                                 Dim fiTarget As New System.IO.FileInfo(strFullFileName & "\" & strFileName)
                                 Dim dlgOverwriteConfirm As New dlgFileOverwriteConfirm()
                                 dlgOverwriteConfirm.FullFileName = fiSource.FullName
@@ -287,30 +287,30 @@ iCont3:
                                     ' to come first.
                                     fiSource.MoveTo(strFullFileName & "\" & strFileName)
                                     objItem.Remove()
-                                    blnMoveError = True
+                                    blnFileReplaced = True
                                 ElseIf dlgOverwriteConfirm.dlgResult = 8 Then
-                                    blnOverwriteAll = True
+                                    blnSkipAll = True
                                     blnFileMoveSkipped = True
                                 ElseIf dlgOverwriteConfirm.dlgResult = 6 Then
-                                    blnSkipAll = True
+                                    blnReplaceAll = True
                                     My.Computer.FileSystem.DeleteFile(strFullFileName & "\" & strFileName)
                                     fiSource.MoveTo(strFullFileName & "\" & strFileName)
-                                    blnMoveError = True
+                                    blnFileReplaced = True
                                 ElseIf dlgOverwriteConfirm.dlgResult = 10 Then
                                     blnKeepBoth = True
                                     fiSource.MoveTo(strFullFileName & "\" & MakeUniqueFileName(strFullFileName, strFileName))
-                                    blnFileSourceDeleted = True
+                                    blnFileRenamed = True
                                 End If
                                 dlgOverwriteConfirm.Dispose()
-                            ElseIf blnOverwriteAll Then
-                                blnFileMoveSkipped = True
                             ElseIf blnSkipAll Then
+                                blnFileMoveSkipped = True
+                            ElseIf blnReplaceAll Then
                                 My.Computer.FileSystem.DeleteFile(strFullFileName & "\" & strFileName)
                                 fiSource.MoveTo(strFullFileName & "\" & strFileName)
-                                blnMoveError = True
+                                blnFileReplaced = True
                             ElseIf blnKeepBoth Then
                                 fiSource.MoveTo(strFullFileName & "\" & MakeUniqueFileName(strFullFileName, strFileName))
-                                blnFileSourceDeleted = True
+                                blnFileRenamed = True
                             End If
                         Else
                             fiSource.MoveTo(strFullFileName & "\" & strFileName)
@@ -322,7 +322,7 @@ iCont3:
                             GoTo iCont3    'do not process
                         End If
 
-                        If Not blnFileMoved AndAlso Not blnMoveError AndAlso Not blnFileSourceDeleted Then
+                        If Not blnFileMoved AndAlso Not blnFileReplaced AndAlso Not blnFileRenamed Then
                             GoTo iCont
                         End If
                         ' A moved row is removed from the list rather than given a status text.

@@ -503,13 +503,13 @@ theend:
     ''' <summary>
     ''' Deletes every empty folder below StartDirectoryPath, but never StartDirectoryPath itself,
     ''' and returns how many it removed. The counters are Static, so all recursive calls share them
-    ''' and they persist between top-level calls. Only the outermost call sees RecentCount at zero;
-    ''' it returns the total and resets PendingCount for the next run.
+    ''' and they persist between top-level calls. Only the outermost call sees NestingDepth at zero;
+    ''' it returns the total and resets DeletedCount for the next run.
     ''' </summary>
     Private Function DeleteEmptyDirectories(ByVal StartDirectoryPath As String) As Integer
-        Static PendingCount As Integer = 0
-        Static RecentCount As Integer = 0
-        Dim Zero As Integer = 0
+        Static DeletedCount As Integer = 0
+        Static NestingDepth As Integer = 0
+        Dim Total As Integer = 0
 
         Dim DirectoryInfo As New System.IO.DirectoryInfo(StartDirectoryPath)
         'Get the array of sub directories
@@ -521,33 +521,33 @@ theend:
             ' returns, so the count is back to zero only when the outermost call finishes.
             ' Example: a root holding empty A, and B containing empty C, deletes A, then C, then
             ' B, and returns 3.
-            RecentCount = RecentCount + 1
+            NestingDepth = NestingDepth + 1
             ' Recursing before the emptiness test lets a folder that became empty once its
             ' children were deleted be removed in the same pass, like B in the example above. The
-            ' nested call's return value is ignored because the shared PendingCount already holds
+            ' nested call's return value is ignored because the shared DeletedCount already holds
             ' the running total.
             DeleteEmptyDirectories(SubDir.FullName)
             'Delete subdirectory only if it is empty and it has no sub directory
             If (SubDir.Exists = True And SubDir.GetFiles().Length = 0) And (SubDir.Exists = True And SubDir.GetDirectories().Length = 0) Then
                 Try
                     SubDir.Delete()
-                    PendingCount = PendingCount + 1
+                    DeletedCount = DeletedCount + 1
                 Catch Excp As Exception
                     ' A failed delete propagates to the caller and ends the whole walk; the
                     ' counters start again from zero for the next run.
-                    RecentCount = 0 : PendingCount = 0
+                    NestingDepth = 0 : DeletedCount = 0
                     Throw Excp
 
                 End Try
             End If
         Next
 
-        If RecentCount = 0 Then
-            Zero = PendingCount : PendingCount = 0
-            Return Zero
+        If NestingDepth = 0 Then
+            Total = DeletedCount : DeletedCount = 0
+            Return Total
         Else
-            RecentCount = RecentCount - 1
-            Return PendingCount
+            NestingDepth = NestingDepth - 1
+            Return DeletedCount
         End If
     End Function
 #End Region '"Paste Method"

@@ -16,9 +16,9 @@ Partial Public Class frmMainForm
         Dim intModifiedFilesCount As Integer = 0
 
         Dim tempLVI As Object
-        Dim strOldFullPath As String = String.Empty
+        Dim strOldFileName As String = String.Empty
         Dim strFileName As String = String.Empty
-        Dim strNewFullPath As String = String.Empty
+        Dim strFolderPath As String = String.Empty
 
         ' The maximum is the whole selection, but skipped rows never advance the bar, so it can
         ' stop short of full.
@@ -35,9 +35,9 @@ Partial Public Class frmMainForm
             ' left untouched.
             If tempLVI.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329814))).Text = ResourceStringReader.ResolveString(39329711) Then
 
-                strNewFullPath = FileHelpers.GetParentFolder(CStr(tempLVI.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text))
+                strFolderPath = FileHelpers.GetParentFolder(CStr(tempLVI.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text))
                 strFileName = FileHelpers.GetFileNameFromPath(CStr(tempLVI.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text))
-                strOldFullPath = FileHelpers.GetFileNameFromPath(CStr(tempLVI.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text))
+                strOldFileName = FileHelpers.GetFileNameFromPath(CStr(tempLVI.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text))
 
                 GetStatusBar().Text = ResourceStringReader.ResolveString(39338130) & strFileName & ResourceStringReader.ResolveString(39333913)
 
@@ -66,7 +66,7 @@ Partial Public Class frmMainForm
                         ' unchanged.
                         strFileName = Strings.Left(strFileName, intLoop - 1) & strFind & ResourceStringReader.ResolveString(39322432) & strTempFileName
 
-                        strNewFileName = strNewFullPath & ResourceStringReader.ResolveString(39322866) & strFileName
+                        strNewFileName = strFolderPath & ResourceStringReader.ResolveString(39322866) & strFileName
 
                     Else
 
@@ -113,7 +113,7 @@ Partial Public Class frmMainForm
                             strFileName = strTempFileName & strFind & Strings.Right(strFileName, Len(strFileName) - (intLoop - 1))
                         End If
 
-                        strNewFileName = strNewFullPath & ResourceStringReader.ResolveString(39322866) & Trim$(strFileName)
+                        strNewFileName = strFolderPath & ResourceStringReader.ResolveString(39322866) & Trim$(strFileName)
 
                     End If
 
@@ -183,24 +183,24 @@ Partial Public Class frmMainForm
         If tempLVI.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329814))).Text = ResourceStringReader.ResolveString(39329711) Then
 
             Dim strOldFullPath As String = CStr(tempLVI.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text)
-            Dim strNewFullPath As String = FileHelpers.GetParentFolder(CStr(tempLVI.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text))
+            Dim strFolderPath As String = FileHelpers.GetParentFolder(CStr(tempLVI.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text))
             Dim strFileName As String = CStr(tempLVI.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39330094))).Text)
 
             Dim strRenameSelection_Text As String = GetTextBox35().Text
 
             Try
                 Dim NewFileInfo As New System.IO.FileInfo(CStr(tempLVI.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text))
-                NewFileInfo.MoveTo(strNewFullPath & ResourceStringReader.ResolveString(39322866) & strRenameSelection_Text) ' Rename
+                NewFileInfo.MoveTo(strFolderPath & ResourceStringReader.ResolveString(39322866) & strRenameSelection_Text) ' Rename
                 intModifiedFilesCount += 1
 
                 ' Update subitem info if filename change was successful
-                UpdateLogFile(strNewFullPath & ResourceStringReader.ResolveString(39322866) & Trim(strRenameSelection_Text), strOldFullPath, CStr(tempLVI.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329893))).Text))
+                UpdateLogFile(strFolderPath & ResourceStringReader.ResolveString(39322866) & Trim(strRenameSelection_Text), strOldFullPath, CStr(tempLVI.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329893))).Text))
 
                 ' The path column is overwritten below, so UpdateLogFile has to run first while it
                 ' still holds the old path.
                 tempLVI.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39330094))).Text = strRenameSelection_Text
                 tempLVI.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39330256))).Text = Mid(IO.Path.GetExtension(strRenameSelection_Text), 2)
-                tempLVI.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text = strNewFullPath & ResourceStringReader.ResolveString(39322866) & strRenameSelection_Text
+                tempLVI.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text = strFolderPath & ResourceStringReader.ResolveString(39322866) & strRenameSelection_Text
                 tempLVI.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329893))).Text = ResourceStringReader.ResolveString(39339361)
 
                 booFileListDirtyFlag = True

@@ -42,7 +42,7 @@ Partial Public Class frmMainForm
             If TempLoopItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329814))).Text = ResourceStringReader.ResolveString(39329711) Then
                 strFileOldName = TempLoopItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text
                 strFileNewName = TempLoopItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39330094))).Text
-                Dim blLetterAlreadyMet As Boolean = False
+                Dim blDigitsFound As Boolean = False
 
                 ' First, we get rid of the front of the name if it
                 ' starts with digits
@@ -52,13 +52,13 @@ Partial Public Class frmMainForm
                     ' "Song.mp3" when IsSpecialCharacter accepts "-".
                     If Asc(Mid$(strFileNewName, p, 1)) > 47 And _
                        Asc(Mid$(strFileNewName, p, 1)) < 58 Then
-                        blLetterAlreadyMet = True
+                        blDigitsFound = True
                     Else
-                        If blLetterAlreadyMet Then
+                        If blDigitsFound Then
                             strTemp = Trim$(Microsoft.VisualBasic.Right(strFileNewName, Len(strFileNewName) - (p - 1)))
                             For f As Integer = 1 To Len(strTemp)
                                 If IsSpecialCharacter(Mid$(strTemp, f, 1)) Then
-                                    blLetterAlreadyMet = True
+                                    blDigitsFound = True
                                 Else
                                     strTemp = Trim$(Microsoft.VisualBasic.Right(strTemp, Len(strTemp) - (f - 1)))
                                     GoTo Hop_One_WasFound
@@ -80,7 +80,7 @@ Hop_One_WasFound:
                 ' empty name.
                 If Len(strTemp) = 0 Then strTemp = strFileNewName
 
-                If blLetterAlreadyMet Then
+                If blDigitsFound Then
                     blPerformFileListUpdate = True
 
                     Try
@@ -155,7 +155,7 @@ Hop_One_WasFound:
             If TempLoopItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329814))).Text = ResourceStringReader.ResolveString(39329711) Then
                 strFileOldName = TempLoopItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text
                 strFileNewName = TempLoopItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39330094))).Text
-                Dim blLetterAlreadyMet As Boolean = False
+                Dim blDigitsFound As Boolean = False
                 Dim intLastPeriod As Integer = 0
                 Dim strExtension As String = String.Empty
 
@@ -180,12 +180,12 @@ Hop_One_WasFound:
                 For p As Integer = intLastPeriod To 1 Step -1
                     If Asc(Mid$(strFileNewName, p, 1)) > 47 And _
                        Asc(Mid$(strFileNewName, p, 1)) < 58 Then
-                        blLetterAlreadyMet = True
+                        blDigitsFound = True
                     Else
                         strTemp = Trim$(Microsoft.VisualBasic.Left(strFileNewName, p)) & strExtension
                         For f As Integer = p - 1 To 1 Step -1
                             If IsSpecialCharacter(Mid$(strTemp, f, 1)) Then
-                                blLetterAlreadyMet = True
+                                blDigitsFound = True
                             Else
                                 strTemp = Trim$(Microsoft.VisualBasic.Left(strTemp, f)) & strExtension
                                 GoTo Hop_One_WasFound
@@ -197,7 +197,7 @@ Hop_One_WasFound:
 
 Hop_One_WasFound:
 
-                If blLetterAlreadyMet Then
+                If blDigitsFound Then
                     blPerformFileListUpdate = True
 
                     Try
