@@ -153,7 +153,7 @@ Friend Module FileHelpers
             ' D's drive kind, for example "D:\ [DRV_REMOVABLE".
             For Each bit As Boolean In mask
                 If (bit) Then
-                    Dim driveletter As String = CStr(VB.Chr(driveNumber))
+                    Dim driveletter As String = VB.Chr(driveNumber)
                     Return driveletter & ":\ [" & GetDriveType(driveletter & ":\").ToString()
                 End If
                 driveNumber = (driveNumber + 1)

@@ -58,10 +58,10 @@ Module LocaleInfo
         Dim sTemp As String
         sLCID = GetSystemDefaultLCID()
         ' Each value gets its own modal box, so the report waits for the user between values.
-        MsgBox(CStr(ResourceStringReader.ResolveString(39346576)) & GetLocaleString(sLCID, 1))
-        MsgBox(CStr(ResourceStringReader.ResolveString(39346596)) & GetLocaleString(sLCID, 2))
+        MsgBox(ResourceStringReader.ResolveString(39346576) & GetLocaleString(sLCID, 1))
+        MsgBox(ResourceStringReader.ResolveString(39346596) & GetLocaleString(sLCID, 2))
 
-        MsgBox(CStr(ResourceStringReader.ResolveString(39346244)) & GetLocaleString(sLCID, 4097))
+        MsgBox(ResourceStringReader.ResolveString(39346244) & GetLocaleString(sLCID, 4097))
 
         'These values & explanations may be obtained from
         'Publishing Date and Time Formats in MSDN
@@ -77,7 +77,7 @@ Module LocaleInfo
 
         'These values & explanations may be obtained from
         'Publishing Date and Time Formats in MSDN
-        MsgBox(CStr(ResourceStringReader.ResolveString(39346431)) & GetLocaleString(sLCID, 32))
+        MsgBox(ResourceStringReader.ResolveString(39346431) & GetLocaleString(sLCID, 32))
         rtn = GetLocaleString(sLCID, 4099)
         ' As above, an unmatched format shows no message.
         If rtn = "hh:mm:ss" Then
@@ -88,9 +88,9 @@ Module LocaleInfo
             MsgBox(ResourceStringReader.ResolveString(39350143), , Nothing)
         End If
 
-        MsgBox(CStr(ResourceStringReader.ResolveString(39350063)) & GetLocaleString(sLCID, 31))
-        MsgBox(CStr(ResourceStringReader.ResolveString(39350222)) & GetLocaleString(sLCID, 36))
-        MsgBox(CStr(ResourceStringReader.ResolveString(39350257)) & GetLocaleString(sLCID, 29))
+        MsgBox(ResourceStringReader.ResolveString(39350063) & GetLocaleString(sLCID, 31))
+        MsgBox(ResourceStringReader.ResolveString(39350222) & GetLocaleString(sLCID, 36))
+        MsgBox(ResourceStringReader.ResolveString(39350257) & GetLocaleString(sLCID, 29))
 
 
     End Sub

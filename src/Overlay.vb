@@ -55,7 +55,7 @@ Friend NotInheritable Class Overlay
         ' Scales the fraction to a percent before rounding, so 0.1234 gives "12.34". Midpoints
         ' round to even, and the text uses the current culture's decimal separator with no "%"
         ' sign.
-        Return Math.Round(CType(Me.fActualPercent * 100, Double), 2).ToString
+        Return Math.Round(Me.fActualPercent * 100, 2).ToString
     End Function 'FormatOpacityPercent
 
 #End Region

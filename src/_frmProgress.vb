@@ -9,7 +9,7 @@ Public Class _frmProgress
         CreateMouseEnterAndLeaveEvents(Me.GrpProgress, AppConfig.UiSettings.HoverEffects)
         ' Visual style back colour is turned off while hover effects are on, so the hover
         ' BackColor can show.
-        SetAllButtonUseVisualStyleBackColor(Me, IIf(AppConfig.UiSettings.HoverEffects, False, True))
+        SetAllButtonUseVisualStyleBackColor(Me, Not AppConfig.UiSettings.HoverEffects)
 
         Me.ActiveControl = Me.GrpProgress
     End Sub

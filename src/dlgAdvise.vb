@@ -7,7 +7,7 @@ Public Class dlgAdvise
         ' Hover handlers cover only buttons inside LayoutPanel.
         CreateMouseEnterAndLeaveEvents(Me.LayoutPanel, AppConfig.UiSettings.HoverEffects)
         ' Visual style back colour must be off for the hover BackColor to show.
-        SetAllButtonUseVisualStyleBackColor(Me, IIf(AppConfig.UiSettings.HoverEffects, False, True))
+        SetAllButtonUseVisualStyleBackColor(Me, Not AppConfig.UiSettings.HoverEffects)
     End Sub
     Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OkButton.Click
         ' The result is set before Close so a caller using ShowDialog reads OK.

@@ -88,8 +88,7 @@ Public Class dlgFileOverwriteConfirm
     ''' </summary>
     Public ReadOnly Property dlgResult() As Int32
         Get
-            Dim retVal As Int32 = miDialogResult
-            Return retVal
+            Return miDialogResult
         End Get
     End Property
 
@@ -103,7 +102,7 @@ Public Class dlgFileOverwriteConfirm
         AddHandlersRecursionBtns(Me, AppConfig.UiSettings.HoverEffects)
         ' UseVisualStyleBackColor is set to the inverse of the hover setting. With visual styles
         ' on, a button ignores BackColor, so hover colours only show when it is False.
-        FlatButtonsCorners(Me, CBool(IIf(AppConfig.UiSettings.HoverEffects, False, True)))
+        FlatButtonsCorners(Me, Not AppConfig.UiSettings.HoverEffects)
 
         ' Overwrites the designer's placeholder text each time the form loads.
         Me.txtTargetFileName.Text = "The destination folder already contains the file, """ & FileHelpers.GetFileNameFromPath(Me.msFullFileName) & """."

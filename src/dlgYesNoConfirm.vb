@@ -9,7 +9,7 @@ Public Class dlgYesNoConfirm
 
         ' with hover effects on, the buttons don't use the 
         '   visual style back color so the hover color shows
-        SetupControlState(Me, CBool(IIf(AppConfig.UiSettings.HoverEffects, False, True)))
+        SetupControlState(Me, Not AppConfig.UiSettings.HoverEffects)
 
     End Sub
     Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click

@@ -66,7 +66,7 @@ Partial Public Class frmAbout
         ' The argument is the inverse of HoverEffects. With hover effects on, buttons stop drawing
         ' the visual-style background so that the BackColor set by EnterMouse and ExitMouse is
         ' visible.
-        SetControlStatus(Me, CBool(IIf(AppConfig.UiSettings.HoverEffects, False, True)))
+        SetControlStatus(Me, Not AppConfig.UiSettings.HoverEffects)
 
         Me.ActiveControl = Me.GrpAbout
 

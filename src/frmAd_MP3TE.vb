@@ -18,7 +18,7 @@ Public Class frmAd_MP3TE
         SetFocusColor(Me, AppConfig.UiSettings.HoverEffects)
         ' Buttons keep visual-style colors only when hover effects are off. With hover on, the
         ' hover handlers set BackColor directly.
-        FadeFormColor(Me, CBool(IIf(AppConfig.UiSettings.HoverEffects, False, True)))
+        FadeFormColor(Me, Not AppConfig.UiSettings.HoverEffects)
     End Sub
 
     Private Sub btnVisitMP3TE_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnVisitMP3TE.Click

@@ -90,7 +90,7 @@ Public Class frmAppMessage
         rtbAppMessage.ScrollToCaret()
 
         SetFocusColor(Me, AppConfig.UiSettings.HoverEffects)
-        FadeFormColor(Me, CBool(IIf(AppConfig.UiSettings.HoverEffects, False, True)))
+        FadeFormColor(Me, Not AppConfig.UiSettings.HoverEffects)
 
         Me.ActiveControl = rtbAppMessage
     End Sub

@@ -42,7 +42,7 @@ Public Class frmAppMsgEULA
             EnableMouseEnterMouseLeaveEvent(Me, AppConfig.UiSettings.HoverEffects)
             ' Visual-style back colors override BackColor, so they are turned off when hover
             ' effects are on. Otherwise the hover color would not show.
-            ReverseUseVisualStyleBackColorOnAllButtons(Me, CBool(IIf(AppConfig.UiSettings.HoverEffects, False, True)))
+            ReverseUseVisualStyleBackColorOnAllButtons(Me, Not AppConfig.UiSettings.HoverEffects)
 
             Me.ActiveControl = rtbEULA
         End With

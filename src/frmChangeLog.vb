@@ -18,7 +18,7 @@ Public Class frmChangeLog
 
         ' With hover effects on, visual-style back colors are turned off so the hover BackColor
         ' can show.
-        SetButtonStyles(Me, CBool(IIf(AppConfig.UiSettings.HoverEffects, False, True)))
+        SetButtonStyles(Me, Not AppConfig.UiSettings.HoverEffects)
 
     End Sub
 #End Region

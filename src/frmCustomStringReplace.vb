@@ -30,7 +30,7 @@ Partial Public Class frmCustomStringReplace
         'Add or remove the mouse hover effects for buttons
         frmCustomStringReplaceToggleFlatStyle(Me, AppConfig.UiSettings.HoverEffects)
         'Disable visualbackcolor if using hover effects
-        frmCustomStringReplaceToggleVisualBackColor(Me, CBool(IIf(AppConfig.UiSettings.HoverEffects, False, True)))
+        frmCustomStringReplaceToggleVisualBackColor(Me, Not AppConfig.UiSettings.HoverEffects)
         'Streamline text entry
         Me.ActiveControl = ReplaceButton
         ' The last assignment wins, so the dialog opens with the caret in the find box, whose

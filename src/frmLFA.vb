@@ -56,7 +56,7 @@ Public Class frmLFA
         ' IIf returns Object, so Option Strict needs the CType; the value is simply Not
         ' HoverEffects. Hover colours only show once UseVisualStyleBackColor is False. This walks
         ' the whole form, while handlers go only on pnlButtons.
-        SetControlButtonBack(Me, CType(IIf(AppConfig.UiSettings.HoverEffects, False, True), Boolean))
+        SetControlButtonBack(Me, Not AppConfig.UiSettings.HoverEffects)
     End Sub
 
     Private Sub btnContinue_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnContinue.Click

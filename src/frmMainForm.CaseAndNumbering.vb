@@ -55,9 +55,9 @@ Partial Public Class frmMainForm
                 Select Case strCaseType
 
                     Case ResourceStringReader.ResolveString(39329711)
-                        Dim strCurrentFilePath As String = CStr(lvItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text)
-                        Dim strCurrentDirectoryPath As String = FileHelpers.GetParentFolder(CStr(lvItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text))
-                        Dim strCurrentFileName As String = CStr(lvItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39330094))).Text)
+                        Dim strCurrentFilePath As String = lvItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text
+                        Dim strCurrentDirectoryPath As String = FileHelpers.GetParentFolder(lvItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text)
+                        Dim strCurrentFileName As String = lvItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39330094))).Text
 
                         'Convert the file name to ProperCase
                         strNewName = StrConv(strCurrentFileName, VbStrConv.ProperCase)
@@ -70,7 +70,7 @@ Partial Public Class frmMainForm
 
                             ' The FileInfo is built inside the Try, so a malformed path in the
                             ' column is reported in the row's status like a failed move.
-                            Dim objFileInfo As New FileInfo(CStr(lvItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text))
+                            Dim objFileInfo As New FileInfo(lvItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text)
 
                             'rename the old file name to new file name
                             objFileInfo.MoveTo(strCurrentDirectoryPath & ResourceStringReader.ResolveString(39322866) & strNewName)
@@ -79,7 +79,7 @@ Partial Public Class frmMainForm
                             intSuccessfulFileRenames += 1
 
                             'rename item
-                            UpdateLogFile(strCurrentDirectoryPath & ResourceStringReader.ResolveString(39322866) & Trim(strNewName), strCurrentFilePath, CStr(lvItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329893))).Text))
+                            UpdateLogFile(strCurrentDirectoryPath & ResourceStringReader.ResolveString(39322866) & Trim(strNewName), strCurrentFilePath, lvItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329893))).Text)
 
                             'update information columns
                             lvItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39330094))).Text = strNewName
@@ -210,9 +210,9 @@ Partial Public Class frmMainForm
             'then change file name
             If lvItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329814))).Text = ResourceStringReader.ResolveString(39329711) Then
 
-                Dim strCurrentFilePath As String = CStr(lvItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text)
-                Dim strCurrentDirectoryPath As String = FileHelpers.GetParentFolder(CStr(lvItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text))
-                Dim strCurrentFileName As String = CStr(lvItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39330094))).Text)
+                Dim strCurrentFilePath As String = lvItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text
+                Dim strCurrentDirectoryPath As String = FileHelpers.GetParentFolder(lvItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text)
+                Dim strCurrentFileName As String = lvItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39330094))).Text
 
                 ' Only file rows advance the counter. With a step of 5 the files get 5, 10, 15 and
                 ' so on; with 0 they get 1, 2, 3.
@@ -279,7 +279,7 @@ Partial Public Class frmMainForm
                 Try
 
                     ' Built inside the Try so that path errors are reported per row.
-                    Dim objFileInfo As New FileInfo(CStr(lvItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text))
+                    Dim objFileInfo As New FileInfo(lvItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text)
 
                     'rename the old file name to new file name
                     objFileInfo.MoveTo(strCurrentDirectoryPath & ResourceStringReader.ResolveString(39322866) & strNewName)
@@ -288,7 +288,7 @@ Partial Public Class frmMainForm
                     intSuccessfulFileRenames += 1
 
                     'rename item
-                    UpdateLogFile(strCurrentDirectoryPath & ResourceStringReader.ResolveString(39322866) & Trim(strNewName), strCurrentFilePath, CStr(lvItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329893))).Text))
+                    UpdateLogFile(strCurrentDirectoryPath & ResourceStringReader.ResolveString(39322866) & Trim(strNewName), strCurrentFilePath, lvItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329893))).Text)
 
                     'update information columns
                     lvItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39330094))).Text = strNewName

@@ -511,8 +511,8 @@ Partial Public Class frmMainForm
             ' Only handle Files
             If objItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329814))).Text = ResourceStringReader.ResolveString(39329711) Then
                 ' Get original file name and path
-                strOrgFilePath = FileHelpers.GetParentFolder(CStr(objItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text))
-                strOrgFileName = FileHelpers.GetFileNameFromPath(CStr(objItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text))
+                strOrgFilePath = FileHelpers.GetParentFolder(objItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text)
+                strOrgFileName = FileHelpers.GetFileNameFromPath(objItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text)
 
                 GetStatusBar().Text = ResourceStringReader.ResolveString(39338099) & strOrgFileName & ResourceStringReader.ResolveString(39333913)
 
@@ -522,7 +522,7 @@ Partial Public Class frmMainForm
                         GetPreviewForm().GetPictureBox50().Image = Nothing
                     End If
 
-                    Dim oCurrFileInfo As New FileInfo(CStr(objItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text))
+                    Dim oCurrFileInfo As New FileInfo(objItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text)
                     ' Rebuilds the source folder structure under the destination before the move.
                     Dim strTargetFolder As String = FileHelpers.CreateDirectoryPath(strDestFolder, strOrgFilePath, True)
                     ' FileInfo.MoveTo raises IOException when the target file exists, so that file

@@ -35,9 +35,9 @@ Partial Public Class frmMainForm
             ' left untouched.
             If tempLVI.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329814))).Text = ResourceStringReader.ResolveString(39329711) Then
 
-                strFolderPath = FileHelpers.GetParentFolder(CStr(tempLVI.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text))
-                strFileName = FileHelpers.GetFileNameFromPath(CStr(tempLVI.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text))
-                strOldFileName = FileHelpers.GetFileNameFromPath(CStr(tempLVI.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text))
+                strFolderPath = FileHelpers.GetParentFolder(tempLVI.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text)
+                strFileName = FileHelpers.GetFileNameFromPath(tempLVI.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text)
+                strOldFileName = FileHelpers.GetFileNameFromPath(tempLVI.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text)
 
                 GetStatusBar().Text = ResourceStringReader.ResolveString(39338130) & strFileName & ResourceStringReader.ResolveString(39333913)
 
@@ -117,7 +117,7 @@ Partial Public Class frmMainForm
 
                     End If
 
-                    Dim NewFileInfo As New System.IO.FileInfo(CStr(tempLVI.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text))
+                    Dim NewFileInfo As New System.IO.FileInfo(tempLVI.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text)
                     ' MoveTo throws if the target already exists. The Catch then leaves this row's
                     ' name and path columns as they were.
                     NewFileInfo.MoveTo(strNewFileName) ' Nope, can't rename, only move.
@@ -126,7 +126,7 @@ Partial Public Class frmMainForm
 
                     ' Update subitem info if filename change was successful
 
-                    UpdateLogFile(strNewFileName, CStr(tempLVI.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text), CStr(tempLVI.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329893))).Text))
+                    UpdateLogFile(strNewFileName, tempLVI.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text, tempLVI.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329893))).Text)
 
                     ' UpdateLogFile above reads the old path from the path column, so these updates
                     ' must stay after it.
@@ -182,19 +182,19 @@ Partial Public Class frmMainForm
 
         If tempLVI.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329814))).Text = ResourceStringReader.ResolveString(39329711) Then
 
-            Dim strOldFullPath As String = CStr(tempLVI.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text)
-            Dim strFolderPath As String = FileHelpers.GetParentFolder(CStr(tempLVI.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text))
-            Dim strFileName As String = CStr(tempLVI.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39330094))).Text)
+            Dim strOldFullPath As String = tempLVI.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text
+            Dim strFolderPath As String = FileHelpers.GetParentFolder(tempLVI.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text)
+            Dim strFileName As String = tempLVI.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39330094))).Text
 
             Dim strRenameSelection_Text As String = GetTextBox35().Text
 
             Try
-                Dim NewFileInfo As New System.IO.FileInfo(CStr(tempLVI.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text))
+                Dim NewFileInfo As New System.IO.FileInfo(tempLVI.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text)
                 NewFileInfo.MoveTo(strFolderPath & ResourceStringReader.ResolveString(39322866) & strRenameSelection_Text) ' Rename
                 intModifiedFilesCount += 1
 
                 ' Update subitem info if filename change was successful
-                UpdateLogFile(strFolderPath & ResourceStringReader.ResolveString(39322866) & Trim(strRenameSelection_Text), strOldFullPath, CStr(tempLVI.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329893))).Text))
+                UpdateLogFile(strFolderPath & ResourceStringReader.ResolveString(39322866) & Trim(strRenameSelection_Text), strOldFullPath, tempLVI.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329893))).Text)
 
                 ' The path column is overwritten below, so UpdateLogFile has to run first while it
                 ' still holds the old path.

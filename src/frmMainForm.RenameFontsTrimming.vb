@@ -42,7 +42,7 @@ Partial Public Class frmMainForm
                         objFileItem.MoveTo(strFilePath & ResourceStringReader.ResolveString(39322866) & strNewFileName)
                         intCounter += 1
 
-                        Me.UpdateLogFile(strFilePath & ResourceStringReader.ResolveString(39322866) & Trim(strNewFileName), strOldFileName, CType(lsiListItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329893))).Text, String))
+                        Me.UpdateLogFile(strFilePath & ResourceStringReader.ResolveString(39322866) & Trim(strNewFileName), strOldFileName, lsiListItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329893))).Text)
 
                         lsiListItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text = strFilePath & ResourceStringReader.ResolveString(39322866) & Trim(strNewFileName)
                         lsiListItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39330094))).Text = Trim(strNewFileName)
@@ -83,7 +83,7 @@ Partial Public Class frmMainForm
         LastFocusedControl = GetDirectoryTree()
         TreeFont = SelectFont(Me.LastFocusedControl.Font)
 
-        CType(GetDirectoryTree(), Control).Font = Me.TreeFont
+        GetDirectoryTree().Font = Me.TreeFont
         ' ** save font
         AppConfig.FontSettings.Font = Me.TreeFont.Name
         ' FontStyle is a flags value, so Bold (1) plus Italic (2) is saved as 3.
@@ -126,7 +126,7 @@ Partial Public Class frmMainForm
     ''' has no control to write to.
     ''' </summary>
     Private Sub ApplyFontFromSender(ByVal sender As Object, ByVal e As System.EventArgs) Handles FontPickerDialog.Apply
-        LastFocusedControl.Font = CType(sender.Font, Font)
+        LastFocusedControl.Font = sender.Font
     End Sub
 #End Region
 
@@ -162,8 +162,8 @@ Partial Public Class frmMainForm
                     For Each li As Object In GetFileListView().SelectedItems
                         ' ** run appropriate rename action(s)
                         If li.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329814))).Text = ResourceStringReader.ResolveString(39329711) Then
-                            strSourceFilename = CType(li.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39330094))).Text, String)
-                            strOriginalFilename = CType(li.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text, String)
+                            strSourceFilename = li.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39330094))).Text
+                            strOriginalFilename = li.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text
                             strExistingFileName = FileHelpers.GetParentFolder(strOriginalFilename)
                             strNewFilename = Trim(strSourceFilename.Replace(frmSringTrimming.strValueToReplace, frmSringTrimming.strReplaceValue))
                             Try
@@ -171,7 +171,7 @@ Partial Public Class frmMainForm
                                 objFileItem.MoveTo(strExistingFileName & ResourceStringReader.ResolveString(39322866) & Trim(strNewFilename))
                                 intCounter += 1
 
-                                UpdateLogFile(strExistingFileName & ResourceStringReader.ResolveString(39322866) & Trim(strNewFilename), strOriginalFilename, CType(li.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329893))).Text, String))
+                                UpdateLogFile(strExistingFileName & ResourceStringReader.ResolveString(39322866) & Trim(strNewFilename), strOriginalFilename, li.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329893))).Text)
 
                                 li.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text = strExistingFileName & ResourceStringReader.ResolveString(39322866) & Trim(strNewFilename)
                                 li.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39330094))).Text = Trim(strNewFilename)
@@ -233,8 +233,8 @@ Partial Public Class frmMainForm
                         ' ** run appropriate rename action(s)
                         If li.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329814))).Text = ResourceStringReader.ResolveString(39329711) Then
                             ' ** basic variables
-                            strSourceFilePath = CType(li.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text, String)
-                            strSourceFilename = CType(li.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39330094))).Text, String)
+                            strSourceFilePath = li.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text
+                            strSourceFilename = li.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39330094))).Text
 
                             ' Starting from the current name means that with no option enabled the
                             ' name stays the same, and the file is still moved onto the identical
@@ -258,12 +258,12 @@ Partial Public Class frmMainForm
                                     End If
                                 Next
                                 Try
-                                    Dim strNewTargetPath As String = FileHelpers.GetParentFolder(CType(li.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text, String))
+                                    Dim strNewTargetPath As String = FileHelpers.GetParentFolder(li.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text)
                                     Dim objFileItem As New FileInfo(strSourceFilePath)
                                     objFileItem.MoveTo(strNewTargetPath & ResourceStringReader.ResolveString(39322866) & Trim(strNewFilename))
                                     intCounter += 1
 
-                                    UpdateLogFile(strNewTargetPath & ResourceStringReader.ResolveString(39322866) & Trim(strNewFilename), strSourceFilePath, CType(li.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329893))).Text, String))
+                                    UpdateLogFile(strNewTargetPath & ResourceStringReader.ResolveString(39322866) & Trim(strNewFilename), strSourceFilePath, li.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329893))).Text)
 
                                     li.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text = strNewTargetPath & ResourceStringReader.ResolveString(39322866) & Trim(strNewFilename)
                                     li.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39330094))).Text = Trim(strNewFilename)

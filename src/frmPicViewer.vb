@@ -24,7 +24,7 @@ Public Class frmPicViewer
         SetThemeColorEvents(Me, AppConfig.UiSettings.HoverEffects)
         ' Buttons use the visual style back colour only when hover effects are off, since the
         ' hover handlers set BackColor themselves.
-        SetThemeColorEx(Me, CBool(IIf(AppConfig.UiSettings.HoverEffects, False, True)))
+        SetThemeColorEx(Me, Not AppConfig.UiSettings.HoverEffects)
 
         ' A saved position of 0,0 is taken to mean none was saved, so a window placed exactly at
         ' the top-left corner opens centred instead. Size is restored only together with position.

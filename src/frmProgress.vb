@@ -76,7 +76,7 @@ Public Class frmProgress
         Me.ProgBarPlusCurrentProgress.Maximum = intMaximum
         Me.WS_ForeColorLiveOnHover(Me, AppConfig.UiSettings.HoverEffects)
         ' Visual-style button backgrounds are on exactly when hover effects are off.
-        Me.WS_3D(Me, CBool(IIf(AppConfig.UiSettings.HoverEffects, False, True)))
+        Me.WS_3D(Me, Not AppConfig.UiSettings.HoverEffects)
     End Sub
 
     Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click

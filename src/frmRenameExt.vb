@@ -34,7 +34,7 @@ Public Class frmRenameExt
     Private Sub frmRenameExt_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         WS_Pos()
         WS_ForeColorLiveOnHover(Me, AppConfig.UiSettings.HoverEffects)
-        WS_3D(Me, CBool(IIf(AppConfig.UiSettings.HoverEffects, False, True)))
+        WS_3D(Me, Not AppConfig.UiSettings.HoverEffects)
         Dim slen, i As Integer
         Dim temp As String = String.Empty
         slen = Len(strOldFilename)

@@ -65,7 +65,7 @@ Public Class frmRenameFile
         SetControlMouseEvents(Me, AppConfig.UiSettings.HoverEffects)
 
         ' Set the buttons style.
-        SetButtonStyle(Me, CBool(IIf(AppConfig.UiSettings.HoverEffects, False, True)))
+        SetButtonStyle(Me, Not AppConfig.UiSettings.HoverEffects)
 
         ' Loop the filename then backword until find the first '.' for remove the file extension.
         Dim strOldFilenameWithoutExt As String = String.Empty

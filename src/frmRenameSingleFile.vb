@@ -40,7 +40,7 @@ Public Class frmRenameSingleFile
         '09/05/06 adding the mouse enter/leave effect to the form controls
         SetControlsMouseEnterLeaveEffect(Me, AppConfig.UiSettings.HoverEffects)
         'not using the visualstylesbackcolor property for the buttons when hover effects are on
-        SetControlsVisualStyle(Me, CBool(IIf(AppConfig.UiSettings.HoverEffects, False, True)))
+        SetControlsVisualStyle(Me, Not AppConfig.UiSettings.HoverEffects)
         'set txtbox to old filename
         txtNewFilename.Text = strOldFilename
         'item active
@@ -118,12 +118,12 @@ Public Class frmRenameSingleFile
             If TypeOf c Is Button Then
                 If enable Then
                     'assign the event
-                    AddHandler CType(c, Button).MouseEnter, AddressOf button_MouseEnter
-                    AddHandler CType(c, Button).MouseLeave, AddressOf button_MouseLeave
+                    AddHandler c.MouseEnter, AddressOf button_MouseEnter
+                    AddHandler c.MouseLeave, AddressOf button_MouseLeave
                 Else
                     'remove the event 
-                    RemoveHandler CType(c, Button).MouseEnter, AddressOf button_MouseEnter
-                    RemoveHandler CType(c, Button).MouseLeave, AddressOf button_MouseLeave
+                    RemoveHandler c.MouseEnter, AddressOf button_MouseEnter
+                    RemoveHandler c.MouseLeave, AddressOf button_MouseLeave
                 End If
             End If
         Next

@@ -5,7 +5,7 @@ Public Class frmSetMaxUndoLevels
         Me.SetFlatButtons(Me, AppConfig.UiSettings.HoverEffects)
         ' Visual style back colour is turned off when hover effects are on, otherwise the hover
         ' colours would not show.
-        Me.UseVisualStyleBackColor(Me, IIf(AppConfig.UiSettings.HoverEffects = True, False, True))
+        Me.UseVisualStyleBackColor(Me, Not AppConfig.UiSettings.HoverEffects)
 
         ' Value must lie within 0 to 10000 set in the designer, or this assignment throws and the
         ' dialog fails to load.

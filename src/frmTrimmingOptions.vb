@@ -33,7 +33,7 @@ Public Class frmTrimmingOptions
         ' With hover effects on, visual-style back colors are switched off on every button. A
         ' button drawing its themed background does not show the BackColor that ButtonMouseEnter
         ' sets.
-        recurseShowForomControls(Me, IIf(AppConfig.UiSettings.HoverEffects, False, True))
+        recurseShowForomControls(Me, Not AppConfig.UiSettings.HoverEffects)
 
     End Sub
 
