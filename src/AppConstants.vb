@@ -4,7 +4,7 @@
 ''' </summary>
 Public NotInheritable Class AppConstants
 
-    Public Shared CommandLine, AppDirectory, CurrentAppData, CurrentAppDataFolder, CurrentVersion, CurrentType, CurrentURL, CurrentManUrl, CopyrightYear, RegistryLocation As String
+    Public Shared CommandLine, AppDirectory, CurrentAppData, CurrentAppDataFolder, CurrentVersion, CurrentType, CurrentURL, CurrentManUrl, CopyrightYear, DateSeparator As String
     Public Shared NotForDistribution, SkipInstanceCheck, bfq As Boolean
     Public Shared AppPath As String = AppDomain.CurrentDomain.BaseDirectory
     ' Index 8 is the row cap of a folder listing, which stops at half of it.

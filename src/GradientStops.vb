@@ -7,9 +7,9 @@ Friend NotInheritable Class GradientStops
 
     End Sub
 
-    Public Sub New(ByVal cba_c As Drawing.Color(), ByVal cbf_a As Single())
-        SetColors(cba_c)
-        SetPositions(cbf_a)
+    Public Sub New(ByVal colors As Drawing.Color(), ByVal positions As Single())
+        SetColors(colors)
+        SetPositions(positions)
     End Sub
 
     Public Function GetColors() As Drawing.Color()

@@ -35,7 +35,7 @@ Module LocaleInfo
         Return sTemp
     End Function
 
-    Public Function GetSystemLanguage() As String
+    Public Function GetShortDatePattern() As String
         Dim sLCID As Long
         Dim sTemp As String
         sLCID = GetSystemDefaultLCID()
@@ -44,7 +44,7 @@ Module LocaleInfo
 
     End Function
 
-    Public Function GetSystemRegion() As String
+    Public Function GetDateSeparator() As String
         Dim sLCID As Long
         Dim sTemp As String
         sLCID = GetSystemDefaultLCID()

@@ -154,16 +154,16 @@ Module StartupModule
 
 #Region "Threaded Init"
     ''' <summary>
-    ''' If the system region cannot be read, the user is told and RegistryLocation falls back to a
+    ''' If the date separator cannot be read, the user is told and DateSeparator falls back to a
     ''' fixed resource value.
     ''' </summary>
     Private Sub ThreadedInit()
 
         Try
-            AppConstants.RegistryLocation = LocaleInfo.GetSystemRegion()
+            AppConstants.DateSeparator = LocaleInfo.GetDateSeparator()
         Catch ex As Exception
             MsgBox(ResourceStringReader.ResolveString(39349746) & AppConstants.CurrentAppData & ResourceStringReader.ResolveString(39349314))
-            AppConstants.RegistryLocation = ResourceStringReader.ResolveString(39339037)
+            AppConstants.DateSeparator = ResourceStringReader.ResolveString(39339037)
         End Try
 
 

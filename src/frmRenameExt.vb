@@ -79,7 +79,7 @@ Public Class frmRenameExt
 
     Private Sub frmRenameExt_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
         ' KeyPreview is on, so Enter pressed in any control runs Rename.
-        If e.KeyChar = Microsoft.VisualBasic.ChrW(13) Then
+        If e.KeyChar = Microsoft.VisualBasic.ChrW(Keys.Enter) Then
             btnGo_Click(New Object(), New EventArgs())
             e.Handled = True
         End If

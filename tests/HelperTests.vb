@@ -138,11 +138,11 @@ Public Class HelperTests
     ''' </summary>
     <Fact>
     Public Sub LocaleInfoFailsAndStartupFallsBack()
-        Assert.ThrowsAny(Of Exception)(Function() LocaleInfo.GetSystemRegion())
+        Assert.ThrowsAny(Of Exception)(Function() LocaleInfo.GetDateSeparator())
         Dim seen = Answering(Sub() StartupModule.Main(), Sub(d) d.Close())
         Assert.Single(seen)
         Assert.StartsWith("MessageBoxForm:PowerFileRenamer|39349746", seen(0))
-        Assert.Equal("39339037", AppConstants.RegistryLocation)
+        Assert.Equal("39339037", AppConstants.DateSeparator)
     End Sub
 
 End Class
