@@ -102,7 +102,7 @@ Public Class dlgFileOverwriteConfirm
         AddHandlersRecursionBtns(Me, AppConfig.UiSettings.HoverEffects)
         ' UseVisualStyleBackColor is set to the inverse of the hover setting. With visual styles
         ' on, a button ignores BackColor, so hover colours only show when it is False.
-        FlatButtonsCorners(Me, Not AppConfig.UiSettings.HoverEffects)
+        SetButtonVisualStyles(Me, Not AppConfig.UiSettings.HoverEffects)
 
         ' Overwrites the designer's placeholder text each time the form loads.
         Me.txtTargetFileName.Text = "The destination folder already contains the file, """ & FileHelpers.GetFileNameFromPath(Me.msFullFileName) & """."
@@ -141,11 +141,11 @@ Public Class dlgFileOverwriteConfirm
     ''' <summary>
     ''' Recurses before checking the type, so buttons nested in the layout panels are reached.
     ''' </summary>
-    Private Sub FlatButtonsCorners(ByVal frmCtrl As Control, ByVal blnRounded As Boolean)
+    Private Sub SetButtonVisualStyles(ByVal frmCtrl As Control, ByVal booUseVisualStyle As Boolean)
         For Each ctrl As Control In frmCtrl.Controls
-            FlatButtonsCorners(ctrl, blnRounded)
+            SetButtonVisualStyles(ctrl, booUseVisualStyle)
             If TypeOf ctrl Is Button Then
-                CType(ctrl, Button).UseVisualStyleBackColor = blnRounded
+                CType(ctrl, Button).UseVisualStyleBackColor = booUseVisualStyle
             End If
         Next
     End Sub

@@ -9,7 +9,7 @@ Public Class dlgYesNoConfirm
 
         ' with hover effects on, the buttons don't use the 
         '   visual style back color so the hover color shows
-        SetupControlState(Me, Not AppConfig.UiSettings.HoverEffects)
+        SetButtonVisualStyles(Me, Not AppConfig.UiSettings.HoverEffects)
 
     End Sub
     Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
@@ -29,16 +29,16 @@ Public Class dlgYesNoConfirm
 
     ' Set the UseVisualStyleBackColor flag of every
     '   button inside the given control
-    Private Sub SetupControlState(ByVal ctrl As Control, ByVal bState As Boolean)
+    Private Sub SetButtonVisualStyles(ByVal ctrl As Control, ByVal booUseVisualStyle As Boolean)
 
         Dim ctrlNext As Control
         For Each ctrlNext In ctrl.Controls
 
             ' recursive..
-            SetupControlState(ctrlNext, bState)
+            SetButtonVisualStyles(ctrlNext, booUseVisualStyle)
 
             If TypeOf (ctrlNext) Is Button Then
-                CType(ctrlNext, Button).UseVisualStyleBackColor = bState
+                CType(ctrlNext, Button).UseVisualStyleBackColor = booUseVisualStyle
             End If
 
         Next ctrlNext

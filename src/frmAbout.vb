@@ -62,11 +62,11 @@ Partial Public Class frmAbout
 
         ' Adds the hover handlers when HoverEffects is true and removes them when it is false.
         ' Each call with true adds another copy, so this should run once per form instance.
-        SetControlStatusOld(Me.GrpAbout, AppConfig.UiSettings.HoverEffects)
+        SetButtonHoverEffects(Me.GrpAbout, AppConfig.UiSettings.HoverEffects)
         ' The argument is the inverse of HoverEffects. With hover effects on, buttons stop drawing
         ' the visual-style background so that the BackColor set by EnterMouse and ExitMouse is
         ' visible.
-        SetControlStatus(Me, Not AppConfig.UiSettings.HoverEffects)
+        SetButtonVisualStyles(Me, Not AppConfig.UiSettings.HoverEffects)
 
         Me.ActiveControl = Me.GrpAbout
 
@@ -89,14 +89,14 @@ Partial Public Class frmAbout
     ''' Also iterate all controls in container and subcontainers
     ''' </remarks>
     ''' -----------------------------------------------------------------------------
-    Private Sub SetControlStatus(ByVal ctlContainer As System.Windows.Forms.Control, ByVal noHelp As Boolean)
+    Private Sub SetButtonVisualStyles(ByVal ctlContainer As System.Windows.Forms.Control, ByVal booUseVisualStyle As Boolean)
 
         ' Children are handled first, so buttons inside nested containers at any depth are
         ' reached.
         For Each ctlChild As System.Windows.Forms.Control In ctlContainer.Controls
-            Call SetControlStatus(ctlChild, noHelp)
+            Call SetButtonVisualStyles(ctlChild, booUseVisualStyle)
             If TypeOf ctlChild Is Button Then
-                DirectCast(ctlChild, Button).UseVisualStyleBackColor = noHelp
+                DirectCast(ctlChild, Button).UseVisualStyleBackColor = booUseVisualStyle
             End If
         Next
 
@@ -112,12 +112,12 @@ Partial Public Class frmAbout
     ''' Also iterate all controls in container and subcontainers
     ''' </remarks>
     ''' -----------------------------------------------------------------------------
-    Private Sub SetControlStatusOld(ByVal ctlContainer As System.Windows.Forms.Control, ByVal noHelp As Boolean)
+    Private Sub SetButtonHoverEffects(ByVal ctlContainer As System.Windows.Forms.Control, ByVal booHover As Boolean)
 
         For Each ctlChild As System.Windows.Forms.Control In ctlContainer.Controls
-            Call SetControlStatusOld(ctlChild, noHelp)
+            Call SetButtonHoverEffects(ctlChild, booHover)
             If TypeOf ctlChild Is Button Then
-                If noHelp Then
+                If booHover Then
                     AddHandler ctlChild.MouseEnter, AddressOf EnterMouse
                     AddHandler ctlChild.MouseLeave, AddressOf ExitMouse
                 Else

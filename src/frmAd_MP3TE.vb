@@ -18,7 +18,7 @@ Public Class frmAd_MP3TE
         SetFocusColor(Me, AppConfig.UiSettings.HoverEffects)
         ' Buttons keep visual-style colors only when hover effects are off. With hover on, the
         ' hover handlers set BackColor directly.
-        FadeFormColor(Me, Not AppConfig.UiSettings.HoverEffects)
+        SetButtonVisualStyles(Me, Not AppConfig.UiSettings.HoverEffects)
     End Sub
 
     Private Sub btnVisitMP3TE_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnVisitMP3TE.Click
@@ -49,12 +49,12 @@ Public Class frmAd_MP3TE
     ''' <summary>
     ''' Recurses before the type test, so buttons inside nested containers are reached as well.
     ''' </summary>
-    Private Sub FadeFormColor(ByVal frmCommandFormControl As Control, ByVal boolUseFormBgColor As Boolean)
+    Private Sub SetButtonVisualStyles(ByVal frmCommandFormControl As Control, ByVal booUseVisualStyle As Boolean)
         For Each object_form_control As Control In frmCommandFormControl.Controls
-            FadeFormColor(object_form_control, boolUseFormBgColor)
+            SetButtonVisualStyles(object_form_control, booUseVisualStyle)
 
             If TypeOf object_form_control Is Button Then
-                DirectCast(object_form_control, Button).UseVisualStyleBackColor = boolUseFormBgColor
+                DirectCast(object_form_control, Button).UseVisualStyleBackColor = booUseVisualStyle
             End If
         Next object_form_control
     End Sub

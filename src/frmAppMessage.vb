@@ -90,17 +90,17 @@ Public Class frmAppMessage
         rtbAppMessage.ScrollToCaret()
 
         SetFocusColor(Me, AppConfig.UiSettings.HoverEffects)
-        FadeFormColor(Me, Not AppConfig.UiSettings.HoverEffects)
+        SetButtonVisualStyles(Me, Not AppConfig.UiSettings.HoverEffects)
 
         Me.ActiveControl = rtbAppMessage
     End Sub
 
-    Private Sub FadeFormColor(ByVal frmCommandFormControl As Control, ByVal boolUseFormBgColor As Boolean)
+    Private Sub SetButtonVisualStyles(ByVal frmCommandFormControl As Control, ByVal booUseVisualStyle As Boolean)
         For Each object_form_control As Control In frmCommandFormControl.Controls
-            FadeFormColor(object_form_control, boolUseFormBgColor)
+            SetButtonVisualStyles(object_form_control, booUseVisualStyle)
 
             If TypeOf object_form_control Is Button Then
-                DirectCast(object_form_control, Button).UseVisualStyleBackColor = boolUseFormBgColor
+                DirectCast(object_form_control, Button).UseVisualStyleBackColor = booUseVisualStyle
             End If
         Next object_form_control
     End Sub

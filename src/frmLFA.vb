@@ -13,12 +13,12 @@ Public Class frmLFA
 
 #Region "Private methods"
     'used to toggle the button style cursor-not-hover <--> hover
-    Private Sub SetControlButtonBack(ByVal ctlParent As Control, ByVal blnToUse As Boolean)
+    Private Sub SetButtonVisualStyles(ByVal ctlParent As Control, ByVal booUseVisualStyle As Boolean)
         For Each ctlButton As Control In ctlParent.Controls
             ' Recurse before the type check so buttons inside panels are reached too.
-            SetControlButtonBack(ctlButton, blnToUse)
+            SetButtonVisualStyles(ctlButton, booUseVisualStyle)
             If TypeOf (ctlButton) Is Button Then
-                CType(ctlButton, Button).UseVisualStyleBackColor = blnToUse
+                CType(ctlButton, Button).UseVisualStyleBackColor = booUseVisualStyle
             End If
         Next
 
@@ -56,7 +56,7 @@ Public Class frmLFA
         ' IIf returns Object, so Option Strict needs the CType; the value is simply Not
         ' HoverEffects. Hover colours only show once UseVisualStyleBackColor is False. This walks
         ' the whole form, while handlers go only on pnlButtons.
-        SetControlButtonBack(Me, Not AppConfig.UiSettings.HoverEffects)
+        SetButtonVisualStyles(Me, Not AppConfig.UiSettings.HoverEffects)
     End Sub
 
     Private Sub btnContinue_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnContinue.Click

@@ -24,7 +24,7 @@ Public Class frmPicViewer
         SetThemeColorEvents(Me, AppConfig.UiSettings.HoverEffects)
         ' Buttons use the visual style back colour only when hover effects are off, since the
         ' hover handlers set BackColor themselves.
-        SetThemeColorEx(Me, Not AppConfig.UiSettings.HoverEffects)
+        SetButtonVisualStyles(Me, Not AppConfig.UiSettings.HoverEffects)
 
         ' A saved position of 0,0 is taken to mean none was saved, so a window placed exactly at
         ' the top-left corner opens centred instead. Size is restored only together with position.
@@ -102,19 +102,19 @@ Public Class frmPicViewer
         Clipboard.SetDataObject(data)
     End Sub
 
-#Region "SetThemeColorEx"
+#Region "SetButtonVisualStyles"
     ''' <summary>
     ''' Set Theme Color Extended
     ''' </summary>
     ''' <param name="ctl">Control</param>
     ''' <param name="booSet">Boolean. Value applied to UseVisualStyleBackColor of each button</param>
     ''' <remarks></remarks>
-    Private Sub SetThemeColorEx(ByVal ctl As Control, ByVal booSet As Boolean)
+    Private Sub SetButtonVisualStyles(ByVal ctl As Control, ByVal booUseVisualStyle As Boolean)
         For Each c As Control In ctl.Controls
             ' Recursing first reaches buttons nested in containers such as GroupBox1.
-            SetThemeColorEx(c, booSet)
+            SetButtonVisualStyles(c, booUseVisualStyle)
             If TypeOf (c) Is Button Then
-                DirectCast(c, Button).UseVisualStyleBackColor = booSet
+                DirectCast(c, Button).UseVisualStyleBackColor = booUseVisualStyle
             End If
         Next
     End Sub

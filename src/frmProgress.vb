@@ -76,19 +76,19 @@ Public Class frmProgress
         Me.ProgBarPlusCurrentProgress.Maximum = intMaximum
         Me.WS_ForeColorLiveOnHover(Me, AppConfig.UiSettings.HoverEffects)
         ' Visual-style button backgrounds are on exactly when hover effects are off.
-        Me.WS_3D(Me, Not AppConfig.UiSettings.HoverEffects)
+        Me.SetButtonVisualStyles(Me, Not AppConfig.UiSettings.HoverEffects)
     End Sub
 
     Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
         blnCancel = True
     End Sub
 
-    Private Sub WS_3D(ByVal ctl As Control, ByVal By3D As Boolean)
+    Private Sub SetButtonVisualStyles(ByVal ctl As Control, ByVal booUseVisualStyle As Boolean)
         Dim c As Control
         For Each c In ctl.Controls
-            WS_3D(c, By3D)
+            SetButtonVisualStyles(c, booUseVisualStyle)
             If TypeOf c Is Button Then
-                CType(c, Button).UseVisualStyleBackColor = By3D
+                CType(c, Button).UseVisualStyleBackColor = booUseVisualStyle
             End If
         Next
     End Sub

@@ -34,7 +34,7 @@ Public Class frmRenameExt
     Private Sub frmRenameExt_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         WS_Pos()
         WS_ForeColorLiveOnHover(Me, AppConfig.UiSettings.HoverEffects)
-        WS_3D(Me, Not AppConfig.UiSettings.HoverEffects)
+        SetButtonVisualStyles(Me, Not AppConfig.UiSettings.HoverEffects)
         Dim slen, i As Integer
         Dim temp As String = String.Empty
         slen = Len(strOldFilename)
@@ -100,11 +100,11 @@ Public Class frmRenameExt
         Me.Close()
     End Sub
 
-    Private Sub WS_3D(ByVal ctl As Control, ByVal By3D As Boolean)
+    Private Sub SetButtonVisualStyles(ByVal ctl As Control, ByVal booUseVisualStyle As Boolean)
         Dim c As Control
         For Each c In ctl.Controls
-            WS_3D(c, By3D)
-            If TypeOf c Is Button Then CType(c, Button).UseVisualStyleBackColor = By3D
+            SetButtonVisualStyles(c, booUseVisualStyle)
+            If TypeOf c Is Button Then CType(c, Button).UseVisualStyleBackColor = booUseVisualStyle
         Next
     End Sub
 

@@ -33,7 +33,7 @@ Public Class frmTrimmingOptions
         ' With hover effects on, visual-style back colors are switched off on every button. A
         ' button drawing its themed background does not show the BackColor that ButtonMouseEnter
         ' sets.
-        recurseShowForomControls(Me, Not AppConfig.UiSettings.HoverEffects)
+        SetButtonVisualStyles(Me, Not AppConfig.UiSettings.HoverEffects)
 
     End Sub
 
@@ -457,14 +457,14 @@ Public Class frmTrimmingOptions
         Me.Close()
     End Sub
 
-    Private Sub recurseShowForomControls(ByVal aCtrl As System.Windows.Forms.Control, ByVal bool As Boolean)
+    Private Sub SetButtonVisualStyles(ByVal aCtrl As System.Windows.Forms.Control, ByVal booUseVisualStyle As Boolean)
         Dim ctl As System.Windows.Forms.Control
         ' Children are visited before the control itself, so buttons nested at any depth are
         ' reached.
         For Each ctl In aCtrl.Controls
-            recurseShowForomControls(ctl, bool)
+            SetButtonVisualStyles(ctl, booUseVisualStyle)
             If TypeOf (ctl) Is System.Windows.Forms.Button Then
-                CType(ctl, System.Windows.Forms.Button).UseVisualStyleBackColor = bool
+                CType(ctl, System.Windows.Forms.Button).UseVisualStyleBackColor = booUseVisualStyle
             End If
         Next ctl
     End Sub
