@@ -7,7 +7,7 @@ Namespace ProgBar
     ''' -1 means unset). The progress dialog calls the same values LowerLeft, LowerRight,
     ''' UpperLeft, UpperRight and All.
     ''' </summary>
-    <TypeConverter(GetType(VerticalPaddingConverter))> _
+    <TypeConverter(GetType(CornersConverter))> _
     Friend Class CornersProperty
 
         Public Property BottomLeft As Short

@@ -107,7 +107,7 @@ Public Class BarControlTests
 
     <Fact>
     Public Sub CornersTextTakesTheCornersInConstructorOrder()
-        Dim converter As New VerticalPaddingConverter
+        Dim converter As New CornersConverter
         Dim corners = CType(converter.ConvertFrom(Nothing, Nothing, "1" & "39323628" & "2" & "39323628" & "3" & "39323628" & "4"), ProgBar.CornersProperty)
         Assert.Equal({1S, 2S, 3S, 4S}, {corners.BottomLeft, corners.BottomRight, corners.TopLeft, corners.TopRight})
         Assert.Throws(Of ArgumentException)(Function() converter.ConvertFrom(Nothing, Nothing, "1"))

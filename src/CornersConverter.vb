@@ -7,7 +7,7 @@ Imports System.Globalization
 ''' <summary>
 ''' Lets ProgBar.CornersProperty be edited as one delimited string.
 ''' </summary>
-Friend NotInheritable Class VerticalPaddingConverter
+Friend NotInheritable Class CornersConverter
     Inherits ExpandableObjectConverter
     Public Overrides Function CanConvertFrom( _
      ByVal context As System.ComponentModel.ITypeDescriptorContext, _
