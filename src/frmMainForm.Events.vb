@@ -1,7 +1,8 @@
 Imports System.IO
 
 ''' <summary>
-''' The main window's own events and the members its routines call that had no body.
+''' The main window's own events, its list rows, the rename log, the views and its controls'
+''' events.
 ''' </summary>
 Partial Public Class frmMainForm
     Inherits System.Windows.Forms.Form

@@ -66,15 +66,15 @@ Partial Public Class frmMainForm
                 ' are skipped and not counted.
                 If Item.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329814))).Text = ResourceStringReader.ResolveString(39329711) Then
 
-                    Dim tmp1 As String = Item.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text
-                    Dim NewFilePath As String = FileHelpers.GetParentFolder(Item.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text)
-                    Dim NewNameFileNoPath As String = Item.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39330094))).Text
+                    Dim OldFilePath As String = Item.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text
+                    Dim FolderPath As String = FileHelpers.GetParentFolder(Item.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text)
+                    Dim CurrentFileName As String = Item.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39330094))).Text
                     Dim NewFileName As String = String.Empty
-                    Dim FilenameNew As String = Mid(Path.GetExtension(NewNameFileNoPath), 2)
+                    Dim OldExtension As String = Mid(Path.GetExtension(CurrentFileName), 2)
                     ' The new name keeps the start of the name column, drops as many trailing
                     ' characters as its extension has, and appends the chosen
                     ' extension.
-                    NewFileName = Strings.Left(NewNameFileNoPath, Len(NewNameFileNoPath) - Len(FilenameNew)) + strNewExt
+                    NewFileName = Strings.Left(CurrentFileName, Len(CurrentFileName) - Len(OldExtension)) + strNewExt
 
 
                     Dim myInfo As FileInfo
@@ -82,18 +82,18 @@ Partial Public Class frmMainForm
                         'get file info for the current file
                         myInfo = New FileInfo(Item.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text)
                         'try to move file to new name 
-                        myInfo.MoveTo(NewFilePath + ResourceStringReader.ResolveString(39322866) + NewFileName)
+                        myInfo.MoveTo(FolderPath + ResourceStringReader.ResolveString(39322866) + NewFileName)
                         ' The counter only rises after MoveTo succeeds, so failed files are left
                         ' out of the count passed to SetListviewItemAfterFileAction.
                         ittCount = ittCount + 1
-                        'write the change to the error log as success
-                        UpdateLogFile(NewFilePath + ResourceStringReader.ResolveString(39322866) + Trim(NewFileName), tmp1, Item.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329893))).Text)
+                        'write the change to the rename log
+                        UpdateLogFile(FolderPath + ResourceStringReader.ResolveString(39322866) + Trim(NewFileName), OldFilePath, Item.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329893))).Text)
                         'update the file list with the new name
                         Item.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39330094))).Text = NewFileName
                         'update the file list with the new extension
                         Item.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39330256))).Text = strNewExt
                         'update the file list with the file path
-                        Item.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text = NewFilePath + ResourceStringReader.ResolveString(39322866) + NewFileName
+                        Item.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text = FolderPath + ResourceStringReader.ResolveString(39322866) + NewFileName
                         'update the file list with the status
                         Item.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329893))).Text = ResourceStringReader.ResolveString(39338225)
                         'set dirty flag
