@@ -12,7 +12,7 @@ Partial Public Class frmMainForm
         Dim strFileNamePath As String
         Dim strFileName As String
         Dim strPath As String
-        Dim strFullFileName As String
+        Dim strDestFolder As String
         Dim intPos As Integer
         Dim intCopied As Integer
         Dim intFiles As Integer
@@ -52,7 +52,7 @@ Partial Public Class frmMainForm
             strFileNamePath = String.Empty
             strFileName = String.Empty
             strPath = String.Empty
-            strFullFileName = String.Empty
+            strDestFolder = String.Empty
             intPos = 0
             intCopied = 0
             intFiles = 0
@@ -79,7 +79,7 @@ Partial Public Class frmMainForm
                 If objItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329814))).Text = ResourceStringReader.ResolveString(39329711) Then
                     strPath = FileHelpers.GetParentFolder(objItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text)
                     strFileName = FileHelpers.GetFileNameFromPath(objItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text)
-                    strFullFileName = GetFolderBrowserDialog().SelectedPath
+                    strDestFolder = GetFolderBrowserDialog().SelectedPath
                     fpwCopyProgress.UpdateStatus("Copying " & strFileName & ResourceStringReader.ResolveString(39333913))
                     Try
                         Dim blnFileCopied As Boolean = False
@@ -89,9 +89,9 @@ Partial Public Class frmMainForm
                         Dim fiSource As New System.IO.FileInfo(objItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text)
                         ' A conflict is detected by name in the target folder only; the sizes and
                         ' dates below are shown to the user, not compared.
-                        If My.Computer.FileSystem.FileExists(strFullFileName & "\" & strFileName) Then
+                        If My.Computer.FileSystem.FileExists(strDestFolder & "\" & strFileName) Then
                             If Not blnSkipAll AndAlso Not blnReplaceAll AndAlso Not blnKeepBoth Then
-                                Dim fiTarget As New System.IO.FileInfo(strFullFileName & "\" & strFileName)
+                                Dim fiTarget As New System.IO.FileInfo(strDestFolder & "\" & strFileName)
                                 Dim dlgOverwriteConfirm As New dlgFileOverwriteConfirm()
                                 dlgOverwriteConfirm.FullFileName = fiSource.FullName
                                 dlgOverwriteConfirm.CopySize = fiSource.Length.ToString() & " bytes"
@@ -111,37 +111,37 @@ Partial Public Class frmMainForm
                                     ' the overwrite argument throws when the target exists. If the
                                     ' copy then throws, the target is already gone and the error
                                     ' goes to the Catch message.
-                                    My.Computer.FileSystem.DeleteFile(strFullFileName & "\" & strFileName)
-                                    fiSource.CopyTo(strFullFileName & "\" & strFileName)
+                                    My.Computer.FileSystem.DeleteFile(strDestFolder & "\" & strFileName)
+                                    fiSource.CopyTo(strDestFolder & "\" & strFileName)
                                     blnFileReplaced = True
                                 ElseIf dlgOverwriteConfirm.dlgResult = 8 Then
                                     blnSkipAll = True
                                     blnFileCopySkipped = True
                                 ElseIf dlgOverwriteConfirm.dlgResult = 6 Then
                                     blnReplaceAll = True
-                                    My.Computer.FileSystem.DeleteFile(strFullFileName & "\" & strFileName)
-                                    fiSource.CopyTo(strFullFileName & "\" & strFileName)
+                                    My.Computer.FileSystem.DeleteFile(strDestFolder & "\" & strFileName)
+                                    fiSource.CopyTo(strDestFolder & "\" & strFileName)
                                     blnFileReplaced = True
                                 ElseIf dlgOverwriteConfirm.dlgResult = 10 Then
                                     blnKeepBoth = True
                                     ' Keep-both writes under the name MakeUniqueFileName returns
                                     ' for this folder; the existing target is left untouched.
-                                    fiSource.CopyTo(strFullFileName & "\" & MakeUniqueFileName(strFullFileName, strFileName))
+                                    fiSource.CopyTo(strDestFolder & "\" & MakeUniqueFileName(strDestFolder, strFileName))
                                     blnFileRenamed = True
                                 End If
                                 dlgOverwriteConfirm.Dispose()
                             ElseIf blnSkipAll Then
                                 blnFileCopySkipped = True
                             ElseIf blnReplaceAll Then
-                                My.Computer.FileSystem.DeleteFile(strFullFileName & "\" & strFileName)
-                                fiSource.CopyTo(strFullFileName & "\" & strFileName)
+                                My.Computer.FileSystem.DeleteFile(strDestFolder & "\" & strFileName)
+                                fiSource.CopyTo(strDestFolder & "\" & strFileName)
                                 blnFileReplaced = True
                             ElseIf blnKeepBoth Then
-                                fiSource.CopyTo(strFullFileName & "\" & MakeUniqueFileName(strFullFileName, strFileName))
+                                fiSource.CopyTo(strDestFolder & "\" & MakeUniqueFileName(strDestFolder, strFileName))
                                 blnFileRenamed = True
                             End If
                         Else
-                            fiSource.CopyTo(strFullFileName & "\" & strFileName)
+                            fiSource.CopyTo(strDestFolder & "\" & strFileName)
                             blnFileCopied = True
                         End If
                         ' Skipped rows jump past the status and count updates to iCont3, but still
@@ -206,7 +206,7 @@ iCont3:
         Dim strFileNamePath As String
         Dim strFileName As String
         Dim strPath As String
-        Dim strFullFileName As String
+        Dim strDestFolder As String
         Dim intPos As Integer
         Dim intMoved As Integer
         Dim intFiles As Integer
@@ -237,7 +237,7 @@ iCont3:
             strFileNamePath = String.Empty
             strFileName = String.Empty
             strPath = String.Empty
-            strFullFileName = String.Empty
+            strDestFolder = String.Empty
             intPos = 0
             intMoved = 0
             intFiles = 0
@@ -261,7 +261,7 @@ iCont3:
                 If objItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329814))).Text = ResourceStringReader.ResolveString(39329711) Then
                     strPath = FileHelpers.GetParentFolder(objItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text)
                     strFileName = FileHelpers.GetFileNameFromPath(objItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text)
-                    strFullFileName = GetFolderBrowserDialog().SelectedPath
+                    strDestFolder = GetFolderBrowserDialog().SelectedPath
                     fpwMoveProgress.UpdateStatus("Moving " & strFileName & ResourceStringReader.ResolveString(39333913))
                     Try
                         Dim blnFileMoved As Boolean = False
@@ -269,9 +269,9 @@ iCont3:
                         Dim blnFileReplaced As Boolean = False
                         Dim blnFileRenamed As Boolean = False
                         Dim fiSource As New System.IO.FileInfo(objItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text)
-                        If My.Computer.FileSystem.FileExists(strFullFileName & "\" & strFileName) Then
+                        If My.Computer.FileSystem.FileExists(strDestFolder & "\" & strFileName) Then
                             If Not blnSkipAll AndAlso Not blnReplaceAll AndAlso Not blnKeepBoth Then
-                                Dim fiTarget As New System.IO.FileInfo(strFullFileName & "\" & strFileName)
+                                Dim fiTarget As New System.IO.FileInfo(strDestFolder & "\" & strFileName)
                                 Dim dlgOverwriteConfirm As New dlgFileOverwriteConfirm()
                                 dlgOverwriteConfirm.FullFileName = fiSource.FullName
                                 dlgOverwriteConfirm.CopySize = fiSource.Length.ToString() & " bytes"
@@ -282,10 +282,10 @@ iCont3:
                                 If dlgOverwriteConfirm.dlgResult = 4 Then
                                     blnFileMoveSkipped = True
                                 ElseIf dlgOverwriteConfirm.dlgResult = 2 Then
-                                    My.Computer.FileSystem.DeleteFile(strFullFileName & "\" & strFileName)
+                                    My.Computer.FileSystem.DeleteFile(strDestFolder & "\" & strFileName)
                                     ' MoveTo also throws when the target exists, so the delete has
                                     ' to come first.
-                                    fiSource.MoveTo(strFullFileName & "\" & strFileName)
+                                    fiSource.MoveTo(strDestFolder & "\" & strFileName)
                                     objItem.Remove()
                                     blnFileReplaced = True
                                 ElseIf dlgOverwriteConfirm.dlgResult = 8 Then
@@ -293,27 +293,27 @@ iCont3:
                                     blnFileMoveSkipped = True
                                 ElseIf dlgOverwriteConfirm.dlgResult = 6 Then
                                     blnReplaceAll = True
-                                    My.Computer.FileSystem.DeleteFile(strFullFileName & "\" & strFileName)
-                                    fiSource.MoveTo(strFullFileName & "\" & strFileName)
+                                    My.Computer.FileSystem.DeleteFile(strDestFolder & "\" & strFileName)
+                                    fiSource.MoveTo(strDestFolder & "\" & strFileName)
                                     blnFileReplaced = True
                                 ElseIf dlgOverwriteConfirm.dlgResult = 10 Then
                                     blnKeepBoth = True
-                                    fiSource.MoveTo(strFullFileName & "\" & MakeUniqueFileName(strFullFileName, strFileName))
+                                    fiSource.MoveTo(strDestFolder & "\" & MakeUniqueFileName(strDestFolder, strFileName))
                                     blnFileRenamed = True
                                 End If
                                 dlgOverwriteConfirm.Dispose()
                             ElseIf blnSkipAll Then
                                 blnFileMoveSkipped = True
                             ElseIf blnReplaceAll Then
-                                My.Computer.FileSystem.DeleteFile(strFullFileName & "\" & strFileName)
-                                fiSource.MoveTo(strFullFileName & "\" & strFileName)
+                                My.Computer.FileSystem.DeleteFile(strDestFolder & "\" & strFileName)
+                                fiSource.MoveTo(strDestFolder & "\" & strFileName)
                                 blnFileReplaced = True
                             ElseIf blnKeepBoth Then
-                                fiSource.MoveTo(strFullFileName & "\" & MakeUniqueFileName(strFullFileName, strFileName))
+                                fiSource.MoveTo(strDestFolder & "\" & MakeUniqueFileName(strDestFolder, strFileName))
                                 blnFileRenamed = True
                             End If
                         Else
-                            fiSource.MoveTo(strFullFileName & "\" & strFileName)
+                            fiSource.MoveTo(strDestFolder & "\" & strFileName)
                             blnFileMoved = True
                         End If
 

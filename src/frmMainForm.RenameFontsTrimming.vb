@@ -140,16 +140,16 @@ Partial Public Class frmMainForm
         If GetFileListView().SelectedItems.Count = 0 Then
             MsgBox(ResourceStringReader.ResolveString(39334294))
         Else
-            Dim frmSringTrimming As New frmCustomStringReplace
-            frmSringTrimming.ShowDialog()
+            Dim frmStringReplace As New frmCustomStringReplace
+            frmStringReplace.ShowDialog()
             Application.DoEvents()
-            If frmSringTrimming.booProceedWithReplace Then
+            If frmStringReplace.booProceedWithReplace Then
                 ' String.Replace throws on an empty search string, so an empty value skips the
                 ' whole batch.
-                If frmSringTrimming.strValueToReplace.Length > 0 Then
+                If frmStringReplace.strValueToReplace.Length > 0 Then
                     ' ** reset values
                     Dim strSourceFilename As String = String.Empty
-                    Dim strExistingFileName As String = String.Empty
+                    Dim strFolderPath As String = String.Empty
                     Dim strOriginalFilename As String = String.Empty
                     Dim strNewFilename As String = String.Empty
                     Dim strTargetPath As String = String.Empty
@@ -164,16 +164,16 @@ Partial Public Class frmMainForm
                         If li.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329814))).Text = ResourceStringReader.ResolveString(39329711) Then
                             strSourceFilename = li.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39330094))).Text
                             strOriginalFilename = li.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text
-                            strExistingFileName = FileHelpers.GetParentFolder(strOriginalFilename)
-                            strNewFilename = Trim(strSourceFilename.Replace(frmSringTrimming.strValueToReplace, frmSringTrimming.strReplaceValue))
+                            strFolderPath = FileHelpers.GetParentFolder(strOriginalFilename)
+                            strNewFilename = Trim(strSourceFilename.Replace(frmStringReplace.strValueToReplace, frmStringReplace.strReplaceValue))
                             Try
                                 Dim objFileItem As New FileInfo(strOriginalFilename)
-                                objFileItem.MoveTo(strExistingFileName & ResourceStringReader.ResolveString(39322866) & Trim(strNewFilename))
+                                objFileItem.MoveTo(strFolderPath & ResourceStringReader.ResolveString(39322866) & Trim(strNewFilename))
                                 intCounter += 1
 
-                                UpdateLogFile(strExistingFileName & ResourceStringReader.ResolveString(39322866) & Trim(strNewFilename), strOriginalFilename, li.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329893))).Text)
+                                UpdateLogFile(strFolderPath & ResourceStringReader.ResolveString(39322866) & Trim(strNewFilename), strOriginalFilename, li.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329893))).Text)
 
-                                li.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text = strExistingFileName & ResourceStringReader.ResolveString(39322866) & Trim(strNewFilename)
+                                li.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text = strFolderPath & ResourceStringReader.ResolveString(39322866) & Trim(strNewFilename)
                                 li.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39330094))).Text = Trim(strNewFilename)
                                 li.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329893))).Text = ResourceStringReader.ResolveString(39339361)
                                 booFileListDirtyFlag = True ' global sub var

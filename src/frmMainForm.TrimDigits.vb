@@ -24,8 +24,8 @@ Partial Public Class frmMainForm
 
         Me.Cursor = Cursors.WaitCursor
 
-        Dim strFileNewName As String = String.Empty
-        Dim strFileOldName As String = String.Empty
+        Dim strCurrentName As String = String.Empty
+        Dim strOldFilePath As String = String.Empty
         Dim strTemp As String = String.Empty
         Dim TempPath As String = String.Empty
 
@@ -40,22 +40,22 @@ Partial Public Class frmMainForm
 
         For Each TempLoopItem As Object In GetFileListView().SelectedItems
             If TempLoopItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329814))).Text = ResourceStringReader.ResolveString(39329711) Then
-                strFileOldName = TempLoopItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text
-                strFileNewName = TempLoopItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39330094))).Text
+                strOldFilePath = TempLoopItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text
+                strCurrentName = TempLoopItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39330094))).Text
                 Dim blDigitsFound As Boolean = False
 
                 ' First, we get rid of the front of the name if it
                 ' starts with digits
-                For p As Integer = 1 To Len(strFileNewName)
+                For p As Integer = 1 To Len(strCurrentName)
                     ' Codes 48 to 57 are the ASCII digits 0-9. Example: "01 - Song.mp3" keeps "-
                     ' Song.mp3" after the digits, then the inner scan skips separators, giving
                     ' "Song.mp3" when IsSpecialCharacter accepts "-".
-                    If Asc(Mid$(strFileNewName, p, 1)) > 47 And _
-                       Asc(Mid$(strFileNewName, p, 1)) < 58 Then
+                    If Asc(Mid$(strCurrentName, p, 1)) > 47 And _
+                       Asc(Mid$(strCurrentName, p, 1)) < 58 Then
                         blDigitsFound = True
                     Else
                         If blDigitsFound Then
-                            strTemp = Trim$(Microsoft.VisualBasic.Right(strFileNewName, Len(strFileNewName) - (p - 1)))
+                            strTemp = Trim$(Microsoft.VisualBasic.Right(strCurrentName, Len(strCurrentName) - (p - 1)))
                             For f As Integer = 1 To Len(strTemp)
                                 If IsSpecialCharacter(Mid$(strTemp, f, 1)) Then
                                     blDigitsFound = True
@@ -68,7 +68,7 @@ Partial Public Class frmMainForm
                         Else
                             ' A name whose first character is not a digit keeps its name and the
                             ' flag stays False, so it is not renamed.
-                            strTemp = strFileNewName
+                            strTemp = strCurrentName
                             Exit For
                         End If
                     End If
@@ -78,14 +78,14 @@ Hop_One_WasFound:
 
                 ' An empty result falls back to the listed name, so the move never targets an
                 ' empty name.
-                If Len(strTemp) = 0 Then strTemp = strFileNewName
+                If Len(strTemp) = 0 Then strTemp = strCurrentName
 
                 If blDigitsFound Then
                     blPerformFileListUpdate = True
 
                     Try
                         TempPath = FileHelpers.GetParentFolder(TempLoopItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text)
-                        Dim TempFile As New FileInfo(strFileOldName)
+                        Dim TempFile As New FileInfo(strOldFilePath)
                         ' The move runs first, so a failed rename leaves the name columns
                         ' untouched and only Status and Tag record the error.
                         TempFile.MoveTo(TempPath & "\" & Trim(strTemp))
@@ -94,7 +94,7 @@ Hop_One_WasFound:
 
                         ' The status column is logged before it is overwritten below, so the log
                         ' receives the row's previous status, not "File Renamed".
-                        Me.UpdateLogFile(TempPath & "\" & Trim(strTemp), strFileOldName, TempLoopItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329893))).Text)
+                        Me.UpdateLogFile(TempPath & "\" & Trim(strTemp), strOldFilePath, TempLoopItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329893))).Text)
                         TempLoopItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text = TempPath & "\" & Trim(strTemp)
                         TempLoopItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39330094))).Text = Trim(strTemp)
                         TempLoopItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329893))).Text = "File Renamed"
@@ -139,8 +139,8 @@ Hop_One_WasFound:
 
         Me.Cursor = Cursors.WaitCursor
 
-        Dim strFileNewName As String = String.Empty
-        Dim strFileOldName As String = String.Empty
+        Dim strCurrentName As String = String.Empty
+        Dim strOldFilePath As String = String.Empty
         Dim strTemp As String = String.Empty
         Dim TempPath As String = String.Empty
 
@@ -153,21 +153,21 @@ Hop_One_WasFound:
 
         For Each TempLoopItem As Object In GetFileListView().SelectedItems
             If TempLoopItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329814))).Text = ResourceStringReader.ResolveString(39329711) Then
-                strFileOldName = TempLoopItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text
-                strFileNewName = TempLoopItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39330094))).Text
+                strOldFilePath = TempLoopItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text
+                strCurrentName = TempLoopItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39330094))).Text
                 Dim blDigitsFound As Boolean = False
                 Dim intLastPeriod As Integer = 0
                 Dim strExtension As String = String.Empty
 
                 ' First, we get rid of the back of the name if it
                 ' ends with digits
-                For p As Integer = Len(strFileNewName) To 1 Step -1
+                For p As Integer = Len(strCurrentName) To 1 Step -1
                     ' Finds the last dot: intLastPeriod becomes the stem length and strExtension
                     ' keeps the dot ("Song - 01.mp3" gives 9 and ".mp3"). With no dot,
                     ' intLastPeriod stays 0, the next loop never runs and the file is not renamed.
-                    If Mid$(strFileNewName, p, 1) = "." Then
+                    If Mid$(strCurrentName, p, 1) = "." Then
                         intLastPeriod = p - 1
-                        strExtension = Microsoft.VisualBasic.Right(strFileNewName, Len(strFileNewName) - intLastPeriod)
+                        strExtension = Microsoft.VisualBasic.Right(strCurrentName, Len(strCurrentName) - intLastPeriod)
                         Exit For
                     End If
                 Next
@@ -178,11 +178,11 @@ Hop_One_WasFound:
                 ' scan drops the separators, giving "Song.mp3" when IsSpecialCharacter accepts
                 ' "-".
                 For p As Integer = intLastPeriod To 1 Step -1
-                    If Asc(Mid$(strFileNewName, p, 1)) > 47 And _
-                       Asc(Mid$(strFileNewName, p, 1)) < 58 Then
+                    If Asc(Mid$(strCurrentName, p, 1)) > 47 And _
+                       Asc(Mid$(strCurrentName, p, 1)) < 58 Then
                         blDigitsFound = True
                     Else
-                        strTemp = Trim$(Microsoft.VisualBasic.Left(strFileNewName, p)) & strExtension
+                        strTemp = Trim$(Microsoft.VisualBasic.Left(strCurrentName, p)) & strExtension
                         For f As Integer = p - 1 To 1 Step -1
                             If IsSpecialCharacter(Mid$(strTemp, f, 1)) Then
                                 blDigitsFound = True
@@ -202,7 +202,7 @@ Hop_One_WasFound:
 
                     Try
                         TempPath = FileHelpers.GetParentFolder(TempLoopItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text)
-                        Dim TempFile As New FileInfo(strFileOldName)
+                        Dim TempFile As New FileInfo(strOldFilePath)
                         ' The move runs first, so a failed rename leaves the name columns
                         ' untouched and only Status and Tag record the error.
                         TempFile.MoveTo(TempPath & "\" & Trim(strTemp))
@@ -211,7 +211,7 @@ Hop_One_WasFound:
 
                         ' The status column is logged before it is overwritten below, so the log
                         ' receives the row's previous status, not "File Renamed".
-                        Me.UpdateLogFile(TempPath & "\" & Trim(strTemp), strFileOldName, TempLoopItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329893))).Text)
+                        Me.UpdateLogFile(TempPath & "\" & Trim(strTemp), strOldFilePath, TempLoopItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329893))).Text)
                         TempLoopItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329848))).Text = TempPath & "\" & Trim(strTemp)
                         TempLoopItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39330094))).Text = Trim(strTemp)
                         TempLoopItem.SubItems(FileHelpers.FindColumnIndexByTag(GetFileListView(), ResourceStringReader.ResolveString(39329893))).Text = "File Renamed"
